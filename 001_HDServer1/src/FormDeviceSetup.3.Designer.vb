@@ -1,0 +1,50 @@
+Partial Class FormDeviceSetup
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents PictureBox4B_5D As System.Windows.Forms.PictureBox
+    Public WithEvents PictureBox4B_4D As System.Windows.Forms.PictureBox
+    Public WithEvents PictureBox4B_3D As System.Windows.Forms.PictureBox
+    Public WithEvents PictureBox4B_2D As System.Windows.Forms.PictureBox
+    Public WithEvents PictureBox4B_1D As System.Windows.Forms.PictureBox
+    Public WithEvents PictureBox4B_12U As System.Windows.Forms.PictureBox
+    Public WithEvents PictureBox4B_11U As System.Windows.Forms.PictureBox
+    Public WithEvents PictureBox4B_10U As System.Windows.Forms.PictureBox
+    Public WithEvents PictureBox4B_9U As System.Windows.Forms.PictureBox
+    Public WithEvents PictureBox4B_2U As System.Windows.Forms.PictureBox
+    Public WithEvents PictureBox4B_8U As System.Windows.Forms.PictureBox
+    Public WithEvents Label4B_12 As System.Windows.Forms.Label
+    Public WithEvents NumericUpDown4B_12B As System.Windows.Forms.NumericUpDown
+    Public WithEvents NumericUpDown4B_12A As System.Windows.Forms.NumericUpDown
+    Public WithEvents Label4B_11 As System.Windows.Forms.Label
+    Public WithEvents NumericUpDown4B_11B As System.Windows.Forms.NumericUpDown
+    Public WithEvents NumericUpDown4B_11A As System.Windows.Forms.NumericUpDown
+    Public WithEvents Label4B_10 As System.Windows.Forms.Label
+    Public WithEvents NumericUpDown4B_10B As System.Windows.Forms.NumericUpDown
+    Public WithEvents NumericUpDown4B_10A As System.Windows.Forms.NumericUpDown
+    Public WithEvents Label4B_9 As System.Windows.Forms.Label
+    Public WithEvents NumericUpDown4B_9B As System.Windows.Forms.NumericUpDown
+    Public WithEvents NumericUpDown4B_9A As System.Windows.Forms.NumericUpDown
+    Public WithEvents Label4B_8 As System.Windows.Forms.Label
+    Public WithEvents NumericUpDown4B_8B As System.Windows.Forms.NumericUpDown
+    Public WithEvents NumericUpDown4B_8A As System.Windows.Forms.NumericUpDown
+    Public WithEvents PictureBox4B_7U As System.Windows.Forms.PictureBox
+    Public WithEvents PictureBox4B_6U As System.Windows.Forms.PictureBox
+    Public WithEvents PictureBox4B_5U As System.Windows.Forms.PictureBox
+    Public WithEvents PictureBox4B_4U As System.Windows.Forms.PictureBox
+    Public WithEvents PictureBox4B_3U As System.Windows.Forms.PictureBox
+    Public WithEvents PictureBox4B_1U As System.Windows.Forms.PictureBox
+    Public WithEvents NumericUpDown4B_1B As System.Windows.Forms.NumericUpDown
+    Public WithEvents NumericUpDown4B_2B As System.Windows.Forms.NumericUpDown
+    Public WithEvents NumericUpDown4B_1A As System.Windows.Forms.NumericUpDown
+    Public WithEvents NumericUpDown4B_3B As System.Windows.Forms.NumericUpDown
+    Public WithEvents NumericUpDown4B_2A As System.Windows.Forms.NumericUpDown
+    Public WithEvents NumericUpDown4B_4B As System.Windows.Forms.NumericUpDown
+    Public WithEvents Label4B_7 As System.Windows.Forms.Label
+    Public WithEvents NumericUpDown4B_5B As System.Windows.Forms.NumericUpDown
+    Public WithEvents NumericUpDown4B_3A As System.Windows.Forms.NumericUpDown
+    Public WithEvents NumericUpDown4B_6B As System.Windows.Forms.NumericUpDown
+    Public WithEvents Label4B_6 As System.Windows.Forms.Label
+    Public WithEvents NumericUpDown4B_7B As System.Windows.Forms.NumericUpDown
+    Public WithEvents NumericUpDown4B_4A As System.Windows.Forms.NumericUpDown
+    Public WithEvents Label4B_5 As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,63 @@
+Partial Class FormDeviceSetup
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Panel_body As System.Windows.Forms.Panel
+    Friend WithEvents Panel_bottom2 As System.Windows.Forms.Panel
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Bt_exit As System.Windows.Forms.Button
+    Friend WithEvents Button_Apply As System.Windows.Forms.Button
+    Friend WithEvents Panel9 As System.Windows.Forms.Panel
+    Friend WithEvents Panel9A As System.Windows.Forms.Panel
+    Friend WithEvents Label37 As System.Windows.Forms.Label
+    Friend WithEvents Label9A As System.Windows.Forms.Label
+    Friend WithEvents PictureBox9A As System.Windows.Forms.PictureBox
+    Friend WithEvents Panel8A As System.Windows.Forms.Panel
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label8A As System.Windows.Forms.Label
+    Friend WithEvents PictureBox8A As System.Windows.Forms.PictureBox
+    Friend WithEvents Panel4A As System.Windows.Forms.Panel
+    Friend WithEvents Label70 As System.Windows.Forms.Label
+    Friend WithEvents Label4A As System.Windows.Forms.Label
+    Friend WithEvents PictureBox4A As System.Windows.Forms.PictureBox
+    Friend WithEvents Panel2A As System.Windows.Forms.Panel
+    Friend WithEvents Label74 As System.Windows.Forms.Label
+    Friend WithEvents Label2A As System.Windows.Forms.Label
+    Friend WithEvents PictureBox2A As System.Windows.Forms.PictureBox
+    Friend WithEvents Panel2B As System.Windows.Forms.Panel
+    Public WithEvents PictureBox2B_3 As System.Windows.Forms.PictureBox
+    Public WithEvents PictureBox2B_2 As System.Windows.Forms.PictureBox
+    Friend WithEvents Panel30 As System.Windows.Forms.Panel
+    Friend WithEvents Label58 As System.Windows.Forms.Label
+    Friend WithEvents PictureBox23 As System.Windows.Forms.PictureBox
+    Friend WithEvents Label2B As System.Windows.Forms.Label
+    Friend WithEvents TextBox2B_2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label2B_3 As System.Windows.Forms.Label
+    Friend WithEvents TextBox2B_1 As System.Windows.Forms.TextBox
+    Friend WithEvents Label2B_2 As System.Windows.Forms.Label
+    Public WithEvents PictureBox3B_1 As System.Windows.Forms.PictureBox
+    Friend WithEvents Label3B_3 As System.Windows.Forms.Label
+    Friend WithEvents Label3B_1 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox3B_2 As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboBox3B_1 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label3B_2 As System.Windows.Forms.Label
+    Friend WithEvents Panel9B As System.Windows.Forms.Panel
+    Friend WithEvents ComboBox_9B_I12 As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboBox_9B_I1 As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboBox_9B_I11 As System.Windows.Forms.ComboBox
+    Public WithEvents PictureBox9B_S12 As System.Windows.Forms.PictureBox
+    Friend WithEvents ComboBox_9B_I10 As System.Windows.Forms.ComboBox
+    Public WithEvents PictureBox9B_S11 As System.Windows.Forms.PictureBox
+    Friend WithEvents ComboBox_9B_I9 As System.Windows.Forms.ComboBox
+    Public WithEvents PictureBox9B_S10 As System.Windows.Forms.PictureBox
+    Friend WithEvents ComboBox_9B_I8 As System.Windows.Forms.ComboBox
+    Public WithEvents PictureBox9B_S9 As System.Windows.Forms.PictureBox
+    Friend WithEvents ComboBox_9B_I7 As System.Windows.Forms.ComboBox
+    Public WithEvents PictureBox9B_S8 As System.Windows.Forms.PictureBox
+    Friend WithEvents ComboBox_9B_I6 As System.Windows.Forms.ComboBox
+    Public WithEvents PictureBox9B_S7 As System.Windows.Forms.PictureBox
+    Friend WithEvents ComboBox_9B_I5 As System.Windows.Forms.ComboBox
+    Public WithEvents PictureBox9B_S6 As System.Windows.Forms.PictureBox
+    Friend WithEvents ComboBox_9B_I4 As System.Windows.Forms.ComboBox
+    Public WithEvents PictureBox9B_S5 As System.Windows.Forms.PictureBox
+
+End Class
