@@ -345,7 +345,7 @@ Partial Public Class FormDeviceSetup
             ' Preset to -2 so that closing the dialog without an answer counts as cancel. 0 means
             ' the password was accepted; any other value is rejected.
             fg_verify_Password = -2
-            My.Forms.Form_Req_Password.ShowDialog()
+            My.Forms.Form_Request_Password.ShowDialog()
             Select Case fg_verify_Password
                 Case -2
                     Exit Sub        'utente ha annullato

@@ -393,6 +393,7 @@ Partial Public Class FormDeviceSetup
         fg_req_ED_thu_6 = False
         fg_req_ED_thu_7 = False
         fg_req_ED_thu_8 = False
+        fg_req_ED_thu_9 = False
         fg_req_ED_thu_10 = False
         fg_req_ED_thu_11 = False
         fg_req_ED_thu_12 = False
@@ -405,6 +406,7 @@ Partial Public Class FormDeviceSetup
         fg_req_ED_thd_6 = False
         fg_req_ED_thd_7 = False
         fg_req_ED_thd_8 = False
+        fg_req_ED_thd_9 = False
         fg_req_ED_thd_10 = False
         fg_req_ED_thd_11 = False
         fg_req_ED_thd_12 = False
@@ -472,7 +474,7 @@ Partial Public Class FormDeviceSetup
                     ' cancelled. 0 means verified, and any other value shows the failure message
                     ' and keeps the form open.
                     fg_verify_Password = -2
-                    Form_Req_Password.ShowDialog()
+                    Form_Request_Password.ShowDialog()
                     Select Case fg_verify_Password
                         Case -2
                             e.Cancel = True

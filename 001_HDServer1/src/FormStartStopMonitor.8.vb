@@ -118,9 +118,9 @@ Partial Public Class FormStartStopMonitor
                 '*********************************************************************
                 '*******************************************************************************
                 'Definizione del titolo in testa
-                Dim font_titolo As New Font(iTextSharp.text.Font.FontFamily.HELVETICA, 14, iTextSharp.text.Font.NORMAL, BaseColor.BLACK)
+                Dim font_titolo As New Font(iTextSharp.text.Font.HELVETICA, 14, iTextSharp.text.Font.NORMAL, BaseColor.BLACK)
                 'Definizione del titolo del documento
-                Dim font_sottotitolo As New Font(iTextSharp.text.Font.FontFamily.HELVETICA, 10, iTextSharp.text.Font.NORMAL, BaseColor.BLACK)
+                Dim font_sottotitolo As New Font(iTextSharp.text.Font.HELVETICA, 10, iTextSharp.text.Font.NORMAL, BaseColor.BLACK)
                 '*******************************************************************************
                 '*********************************************************************
 

@@ -408,7 +408,7 @@ Public Class FormUserManagement
         If fg_CFR21_part11 = True Then
 
             fg_verify_Password = -2
-            Form_Req_Password.ShowDialog()
+            Form_Request_Password.ShowDialog()
 
             Select Case fg_verify_Password
                 Case -2
@@ -432,7 +432,7 @@ Public Class FormUserManagement
         'modifica utente
         If fg_CFR21_part11 = True Then
             fg_verify_Password = -2
-            Form_Req_Password.ShowDialog()
+            Form_Request_Password.ShowDialog()
 
             Select Case fg_verify_Password
                 Case -2
@@ -505,7 +505,7 @@ Public Class FormUserManagement
         If fg_CFR21_part11 = True Then
 
             fg_verify_Password = -2
-            Form_Req_Password.ShowDialog()
+            Form_Request_Password.ShowDialog()
 
             Select Case fg_verify_Password
                 Case -2
@@ -625,7 +625,7 @@ Public Class FormUserManagement
         If fg_CFR21_part11 = True Then
 
             fg_verify_Password = -2
-            Form_Req_Password.ShowDialog()
+            Form_Request_Password.ShowDialog()
 
             Select Case fg_verify_Password
                 Case -2
@@ -1024,7 +1024,7 @@ Public Class FormUserManagement
         If fg_CFR21_part11 = True Then
 
             fg_verify_Password = -2
-            Form_Req_Password.ShowDialog()
+            Form_Request_Password.ShowDialog()
 
             Select Case fg_verify_Password
                 Case -2

@@ -49,7 +49,7 @@ Partial Public Class FormDeviceSetup
                     ' Scales the displayed value to the integer the device expects, using res_1 as
                     ' the number of decimals. Example: res_1 = 2 and 12.34 gives 1234. CInt rounds
                     ' halves to even and throws OverflowException outside the Int32 range.
-                    val = CInt(10 ^ CInt(ds_bravinex_server.Tables(0).Rows(itm).Item("res_1").ToString) * NumericUpDown4B_1A.Value)
+                    val = CInt(10 ^ CInt(ds_infonet_server.Tables(0).Rows(itm).Item("res_1").ToString) * NumericUpDown4B_1A.Value)
                     ' Each threshold adds ";index;value". The index is 0-based, so threshold n is
                     ' sent as n-1.
                     soglia = soglia & ";0;" & val
@@ -64,13 +64,13 @@ Partial Public Class FormDeviceSetup
                     ' The old value comes from the stored al_low_1 column, converted with the same
                     ' res_1. The new value is the spinner value as shown. Both use the label text
                     ' as key, for example "Label=12.34".
-                    tmp2 = Conver(CDbl(ds_bravinex_server.Tables(0).Rows(itm).Item("al_low_1").ToString), ds_bravinex_server.Tables(0).Rows(itm).Item("res_1").ToString)
+                    tmp2 = Conver(CDbl(ds_infonet_server.Tables(0).Rows(itm).Item("al_low_1").ToString), ds_infonet_server.Tables(0).Rows(itm).Item("res_1").ToString)
                     Info_Activity.old_data = Info_Activity.old_data & Label4B_1.Text & "=" & tmp2
 
                 End If
 
                 If (fg_req_ED_thd_2) Then
-                    val = CInt(10 ^ CInt(ds_bravinex_server.Tables(0).Rows(itm).Item("res_2").ToString) * NumericUpDown4B_2A.Value)
+                    val = CInt(10 ^ CInt(ds_infonet_server.Tables(0).Rows(itm).Item("res_2").ToString) * NumericUpDown4B_2A.Value)
                     soglia = soglia & ";1;" & val
                     If (Info_Activity.new_data <> "") Then
                         Info_Activity.new_data = Info_Activity.new_data & ";"
@@ -79,12 +79,12 @@ Partial Public Class FormDeviceSetup
                         Info_Activity.old_data = Info_Activity.old_data & ";"
                     End If
                     Info_Activity.new_data = Info_Activity.new_data & Label4B_2.Text & "=" & NumericUpDown4B_2A.Value.ToString
-                    tmp2 = Conver(CDbl(ds_bravinex_server.Tables(0).Rows(itm).Item("al_low_2").ToString), ds_bravinex_server.Tables(0).Rows(itm).Item("res_2").ToString)
+                    tmp2 = Conver(CDbl(ds_infonet_server.Tables(0).Rows(itm).Item("al_low_2").ToString), ds_infonet_server.Tables(0).Rows(itm).Item("res_2").ToString)
                     Info_Activity.old_data = Info_Activity.old_data & Label4B_2.Text & "=" & tmp2
                 End If
 
                 If (fg_req_ED_thd_3) Then
-                    val = CInt(10 ^ CInt(ds_bravinex_server.Tables(0).Rows(itm).Item("res_3").ToString) * NumericUpDown4B_3A.Value)
+                    val = CInt(10 ^ CInt(ds_infonet_server.Tables(0).Rows(itm).Item("res_3").ToString) * NumericUpDown4B_3A.Value)
                     soglia = soglia & ";2;" & val
                     If (Info_Activity.new_data <> "") Then
                         Info_Activity.new_data = Info_Activity.new_data & ";"
@@ -93,12 +93,12 @@ Partial Public Class FormDeviceSetup
                         Info_Activity.old_data = Info_Activity.old_data & ";"
                     End If
                     Info_Activity.new_data = Info_Activity.new_data & Label4B_3.Text & "=" & NumericUpDown4B_3A.Value.ToString
-                    tmp2 = Conver(CDbl(ds_bravinex_server.Tables(0).Rows(itm).Item("al_low_3").ToString), ds_bravinex_server.Tables(0).Rows(itm).Item("res_3").ToString)
+                    tmp2 = Conver(CDbl(ds_infonet_server.Tables(0).Rows(itm).Item("al_low_3").ToString), ds_infonet_server.Tables(0).Rows(itm).Item("res_3").ToString)
                     Info_Activity.old_data = Info_Activity.old_data & Label4B_3.Text & "=" & tmp2
                 End If
 
                 If (fg_req_ED_thd_4) Then
-                    val = CInt(10 ^ CInt(ds_bravinex_server.Tables(0).Rows(itm).Item("res_4").ToString) * NumericUpDown4B_4A.Value)
+                    val = CInt(10 ^ CInt(ds_infonet_server.Tables(0).Rows(itm).Item("res_4").ToString) * NumericUpDown4B_4A.Value)
                     soglia = soglia & ";3;" & val
                     If (Info_Activity.new_data <> "") Then
                         Info_Activity.new_data = Info_Activity.new_data & ";"
@@ -107,12 +107,12 @@ Partial Public Class FormDeviceSetup
                         Info_Activity.old_data = Info_Activity.old_data & ";"
                     End If
                     Info_Activity.new_data = Info_Activity.new_data & Label4B_4.Text & "=" & NumericUpDown4B_4A.Value.ToString
-                    tmp2 = Conver(CDbl(ds_bravinex_server.Tables(0).Rows(itm).Item("al_low_4").ToString), ds_bravinex_server.Tables(0).Rows(itm).Item("res_4").ToString)
+                    tmp2 = Conver(CDbl(ds_infonet_server.Tables(0).Rows(itm).Item("al_low_4").ToString), ds_infonet_server.Tables(0).Rows(itm).Item("res_4").ToString)
                     Info_Activity.old_data = Info_Activity.old_data & Label4B_4.Text & "=" & tmp2
                 End If
 
                 If (fg_req_ED_thd_5) Then
-                    val = CInt(10 ^ CInt(ds_bravinex_server.Tables(0).Rows(itm).Item("res_5").ToString) * NumericUpDown4B_5A.Value)
+                    val = CInt(10 ^ CInt(ds_infonet_server.Tables(0).Rows(itm).Item("res_5").ToString) * NumericUpDown4B_5A.Value)
                     soglia = soglia & ";4;" & val
                     If (Info_Activity.new_data <> "") Then
                         Info_Activity.new_data = Info_Activity.new_data & ";"
@@ -121,12 +121,12 @@ Partial Public Class FormDeviceSetup
                         Info_Activity.old_data = Info_Activity.old_data & ";"
                     End If
                     Info_Activity.new_data = Info_Activity.new_data & Label4B_5.Text & "=" & NumericUpDown4B_5A.Value.ToString
-                    tmp2 = Conver(CDbl(ds_bravinex_server.Tables(0).Rows(itm).Item("al_low_5").ToString), ds_bravinex_server.Tables(0).Rows(itm).Item("res_5").ToString)
+                    tmp2 = Conver(CDbl(ds_infonet_server.Tables(0).Rows(itm).Item("al_low_5").ToString), ds_infonet_server.Tables(0).Rows(itm).Item("res_5").ToString)
                     Info_Activity.old_data = Info_Activity.old_data & Label4B_5.Text & "=" & tmp2
                 End If
 
                 If (fg_req_ED_thd_6) Then
-                    val = CInt(10 ^ CInt(ds_bravinex_server.Tables(0).Rows(itm).Item("res_6").ToString) * NumericUpDown4B_6A.Value)
+                    val = CInt(10 ^ CInt(ds_infonet_server.Tables(0).Rows(itm).Item("res_6").ToString) * NumericUpDown4B_6A.Value)
                     soglia = soglia & ";5;" & val
                     If (Info_Activity.new_data <> "") Then
                         Info_Activity.new_data = Info_Activity.new_data & ";"
@@ -135,12 +135,12 @@ Partial Public Class FormDeviceSetup
                         Info_Activity.old_data = Info_Activity.old_data & ";"
                     End If
                     Info_Activity.new_data = Info_Activity.new_data & Label4B_6.Text & "=" & NumericUpDown4B_6A.Value.ToString
-                    tmp2 = Conver(CDbl(ds_bravinex_server.Tables(0).Rows(itm).Item("al_low_6").ToString), ds_bravinex_server.Tables(0).Rows(itm).Item("res_6").ToString)
+                    tmp2 = Conver(CDbl(ds_infonet_server.Tables(0).Rows(itm).Item("al_low_6").ToString), ds_infonet_server.Tables(0).Rows(itm).Item("res_6").ToString)
                     Info_Activity.old_data = Info_Activity.old_data & Label4B_6.Text & "=" & tmp2
                 End If
 
                 If (fg_req_ED_thd_7) Then
-                    val = CInt(10 ^ CInt(ds_bravinex_server.Tables(0).Rows(itm).Item("res_7").ToString) * NumericUpDown4B_7A.Value)
+                    val = CInt(10 ^ CInt(ds_infonet_server.Tables(0).Rows(itm).Item("res_7").ToString) * NumericUpDown4B_7A.Value)
                     soglia = soglia & ";6;" & val
                     If (Info_Activity.new_data <> "") Then
                         Info_Activity.new_data = Info_Activity.new_data & ";"
@@ -149,12 +149,12 @@ Partial Public Class FormDeviceSetup
                         Info_Activity.old_data = Info_Activity.old_data & ";"
                     End If
                     Info_Activity.new_data = Info_Activity.new_data & Label4B_7.Text & "=" & NumericUpDown4B_7A.Value.ToString
-                    tmp2 = Conver(CDbl(ds_bravinex_server.Tables(0).Rows(itm).Item("al_low_7").ToString), ds_bravinex_server.Tables(0).Rows(itm).Item("res_7").ToString)
+                    tmp2 = Conver(CDbl(ds_infonet_server.Tables(0).Rows(itm).Item("al_low_7").ToString), ds_infonet_server.Tables(0).Rows(itm).Item("res_7").ToString)
                     Info_Activity.old_data = Info_Activity.old_data & Label4B_7.Text & "=" & tmp2
                 End If
 
                 If (fg_req_ED_thd_8) Then
-                    val = CInt(10 ^ CInt(ds_bravinex_server.Tables(0).Rows(itm).Item("res_8").ToString) * NumericUpDown4B_8A.Value)
+                    val = CInt(10 ^ CInt(ds_infonet_server.Tables(0).Rows(itm).Item("res_8").ToString) * NumericUpDown4B_8A.Value)
                     soglia = soglia & ";7;" & val
                     If (Info_Activity.new_data <> "") Then
                         Info_Activity.new_data = Info_Activity.new_data & ";"
@@ -163,12 +163,12 @@ Partial Public Class FormDeviceSetup
                         Info_Activity.old_data = Info_Activity.old_data & ";"
                     End If
                     Info_Activity.new_data = Info_Activity.new_data & Label4B_8.Text & "=" & NumericUpDown4B_8A.Value.ToString
-                    tmp2 = Conver(CDbl(ds_bravinex_server.Tables(0).Rows(itm).Item("al_low_8").ToString), ds_bravinex_server.Tables(0).Rows(itm).Item("res_8").ToString)
+                    tmp2 = Conver(CDbl(ds_infonet_server.Tables(0).Rows(itm).Item("al_low_8").ToString), ds_infonet_server.Tables(0).Rows(itm).Item("res_8").ToString)
                     Info_Activity.old_data = Info_Activity.old_data & Label4B_8.Text & "=" & tmp2
                 End If
 
                 If (fg_req_ED_thd_9) Then
-                    val = CInt(10 ^ CInt(ds_bravinex_server.Tables(0).Rows(itm).Item("res_9").ToString) * NumericUpDown4B_9A.Value)
+                    val = CInt(10 ^ CInt(ds_infonet_server.Tables(0).Rows(itm).Item("res_9").ToString) * NumericUpDown4B_9A.Value)
                     soglia = soglia & ";8;" & val
                     If (Info_Activity.new_data <> "") Then
                         Info_Activity.new_data = Info_Activity.new_data & ";"
@@ -177,12 +177,12 @@ Partial Public Class FormDeviceSetup
                         Info_Activity.old_data = Info_Activity.old_data & ";"
                     End If
                     Info_Activity.new_data = Info_Activity.new_data & Label4B_9.Text & "=" & NumericUpDown4B_9A.Value.ToString
-                    tmp2 = Conver(CDbl(ds_bravinex_server.Tables(0).Rows(itm).Item("al_low_9").ToString), ds_bravinex_server.Tables(0).Rows(itm).Item("res_9").ToString)
+                    tmp2 = Conver(CDbl(ds_infonet_server.Tables(0).Rows(itm).Item("al_low_9").ToString), ds_infonet_server.Tables(0).Rows(itm).Item("res_9").ToString)
                     Info_Activity.old_data = Info_Activity.old_data & Label4B_9.Text & "=" & tmp2
                 End If
 
                 If (fg_req_ED_thd_10) Then
-                    val = CInt(10 ^ CInt(ds_bravinex_server.Tables(0).Rows(itm).Item("res_10").ToString) * NumericUpDown4B_10A.Value)
+                    val = CInt(10 ^ CInt(ds_infonet_server.Tables(0).Rows(itm).Item("res_10").ToString) * NumericUpDown4B_10A.Value)
                     soglia = soglia & ";9;" & val
                     If (Info_Activity.new_data <> "") Then
                         Info_Activity.new_data = Info_Activity.new_data & ";"
@@ -191,12 +191,12 @@ Partial Public Class FormDeviceSetup
                         Info_Activity.old_data = Info_Activity.old_data & ";"
                     End If
                     Info_Activity.new_data = Info_Activity.new_data & Label4B_10.Text & "=" & NumericUpDown4B_10A.Value.ToString
-                    tmp2 = Conver(CDbl(ds_bravinex_server.Tables(0).Rows(itm).Item("al_low_10").ToString), ds_bravinex_server.Tables(0).Rows(itm).Item("res_10").ToString)
+                    tmp2 = Conver(CDbl(ds_infonet_server.Tables(0).Rows(itm).Item("al_low_10").ToString), ds_infonet_server.Tables(0).Rows(itm).Item("res_10").ToString)
                     Info_Activity.old_data = Info_Activity.old_data & Label4B_10.Text & "=" & tmp2
                 End If
 
                 If (fg_req_ED_thd_11) Then
-                    val = CInt(10 ^ CInt(ds_bravinex_server.Tables(0).Rows(itm).Item("res_11").ToString) * NumericUpDown4B_11A.Value)
+                    val = CInt(10 ^ CInt(ds_infonet_server.Tables(0).Rows(itm).Item("res_11").ToString) * NumericUpDown4B_11A.Value)
                     soglia = soglia & ";10;" & val
                     If (Info_Activity.new_data <> "") Then
                         Info_Activity.new_data = Info_Activity.new_data & ";"
@@ -205,12 +205,12 @@ Partial Public Class FormDeviceSetup
                         Info_Activity.old_data = Info_Activity.old_data & ";"
                     End If
                     Info_Activity.new_data = Info_Activity.new_data & Label4B_11.Text & "=" & NumericUpDown4B_11A.Value.ToString
-                    tmp2 = Conver(CDbl(ds_bravinex_server.Tables(0).Rows(itm).Item("al_low_11").ToString), ds_bravinex_server.Tables(0).Rows(itm).Item("res_11").ToString)
+                    tmp2 = Conver(CDbl(ds_infonet_server.Tables(0).Rows(itm).Item("al_low_11").ToString), ds_infonet_server.Tables(0).Rows(itm).Item("res_11").ToString)
                     Info_Activity.old_data = Info_Activity.old_data & Label4B_11.Text & "=" & tmp2
                 End If
 
                 If (fg_req_ED_thd_12) Then
-                    val = CInt(10 ^ CInt(ds_bravinex_server.Tables(0).Rows(itm).Item("res_12").ToString) * NumericUpDown4B_12A.Value)
+                    val = CInt(10 ^ CInt(ds_infonet_server.Tables(0).Rows(itm).Item("res_12").ToString) * NumericUpDown4B_12A.Value)
                     soglia = soglia & ";11;" & val
                     If (Info_Activity.new_data <> "") Then
                         Info_Activity.new_data = Info_Activity.new_data & ";"
@@ -219,12 +219,12 @@ Partial Public Class FormDeviceSetup
                         Info_Activity.old_data = Info_Activity.old_data & ";"
                     End If
                     Info_Activity.new_data = Info_Activity.new_data & Label4B_12.Text & "=" & NumericUpDown4B_12A.Value.ToString
-                    tmp2 = Conver(CDbl(ds_bravinex_server.Tables(0).Rows(itm).Item("al_low_12").ToString), ds_bravinex_server.Tables(0).Rows(itm).Item("res_12").ToString)
+                    tmp2 = Conver(CDbl(ds_infonet_server.Tables(0).Rows(itm).Item("al_low_12").ToString), ds_infonet_server.Tables(0).Rows(itm).Item("res_12").ToString)
                     Info_Activity.old_data = Info_Activity.old_data & Label4B_12.Text & "=" & tmp2
                 End If
                 ' The command looks like "<addrid>TD;0;1234;3;500", with thresholds in ascending
                 ' index order.
-                Addr_Device = "<" & ds_bravinex_server.Tables(0).Rows(itm).Item("addrid").ToString & ">" & "TD" & soglia
+                Addr_Device = "<" & ds_infonet_server.Tables(0).Rows(itm).Item("addrid").ToString & ">" & "TD" & soglia
                 Dim item_cmd As String = Addr_Device
                 ' The command is only queued in ListBox_SerCmd here and is not sent from this
                 ' method.
