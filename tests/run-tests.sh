@@ -3,7 +3,7 @@
 set -euo pipefail
 cd "$(dirname "$0")/.."
 dotnet build HDServer1.sln -c Release -v q -nologo
-runner=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
+runner=$(ls ${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
 export MONO_IOMAP=all
 set +e
 xvfb-run -a mono "$runner" tests/HDServer1.Tests/bin/Release/net48/HDServer1.Tests.dll -parallel none -xml /tmp/hdserver1-tests.xml

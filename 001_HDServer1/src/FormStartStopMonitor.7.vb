@@ -398,9 +398,7 @@ Partial Public Class FormStartStopMonitor
 
         frmServer.CaricaStringhe_frmserver()
         RefreshfromDB()
-        ' Requires a selected item in ListView_devices. With none, SelectedItems(0) throws and the
-        ' choice is never written to Language.txt.
-        ListView_devices.SelectedItems(0).Selected = True
+        If ListView_devices.SelectedItems.Count > 0 Then ListView_devices.SelectedItems(0).Selected = True
 
         Dim tmp As String
         tmp = Variabili.Language
@@ -420,7 +418,7 @@ Partial Public Class FormStartStopMonitor
 
         frmServer.CaricaStringhe_frmserver()
         RefreshfromDB()
-        ListView_devices.SelectedItems(0).Selected = True
+        If ListView_devices.SelectedItems.Count > 0 Then ListView_devices.SelectedItems(0).Selected = True
 
         Dim tmp As String
         tmp = Variabili.Language
@@ -438,7 +436,7 @@ Partial Public Class FormStartStopMonitor
 
         frmServer.CaricaStringhe_frmserver()
         RefreshfromDB()
-        ListView_devices.SelectedItems(0).Selected = True
+        If ListView_devices.SelectedItems.Count > 0 Then ListView_devices.SelectedItems(0).Selected = True
 
         Dim tmp As String
         tmp = Variabili.Language
@@ -455,7 +453,7 @@ Partial Public Class FormStartStopMonitor
 
         frmServer.CaricaStringhe_frmserver()
         RefreshfromDB()
-        ListView_devices.SelectedItems(0).Selected = True
+        If ListView_devices.SelectedItems.Count > 0 Then ListView_devices.SelectedItems(0).Selected = True
 
         Dim tmp As String
         tmp = Variabili.Language
@@ -472,7 +470,7 @@ Partial Public Class FormStartStopMonitor
 
         frmServer.CaricaStringhe_frmserver()
         RefreshfromDB()
-        ListView_devices.SelectedItems(0).Selected = True
+        If ListView_devices.SelectedItems.Count > 0 Then ListView_devices.SelectedItems(0).Selected = True
 
         Dim tmp As String
         tmp = Variabili.Language
@@ -489,7 +487,7 @@ Partial Public Class FormStartStopMonitor
 
         frmServer.CaricaStringhe_frmserver()
         RefreshfromDB()
-        ListView_devices.SelectedItems(0).Selected = True
+        If ListView_devices.SelectedItems.Count > 0 Then ListView_devices.SelectedItems(0).Selected = True
 
         Dim tmp As String
         tmp = Variabili.Language
@@ -506,7 +504,7 @@ Partial Public Class FormStartStopMonitor
 
         frmServer.CaricaStringhe_frmserver()
         RefreshfromDB()
-        ListView_devices.SelectedItems(0).Selected = True
+        If ListView_devices.SelectedItems.Count > 0 Then ListView_devices.SelectedItems(0).Selected = True
 
         Dim tmp As String
         tmp = Variabili.Language

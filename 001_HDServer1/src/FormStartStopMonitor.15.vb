@@ -1,0 +1,5 @@
+Imports MySql.Data.MySqlClient
+
+Partial Public Class FormStartStopMonitor
+
+End Class
