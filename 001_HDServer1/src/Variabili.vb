@@ -15,6 +15,13 @@ Public Module Variabili
     Public Info_USER As struct_User
     Public Info_CFR21 As struct_CFR21
     Public NOME_DELTALOG As String = "HDServer1"
+    Public SeparatoreElenco As String
+    Public Info_AP As struct_info_AP
+    Public fg_en_ViewMac As Boolean = True
+    Public IP_server_address As String = "127.0.0.1"
+    Public IP_server_port As String = "1"
+    Public IP_server_status As String = "0"
+    Public IP_server_rate As String = "-1"
     Public _Debug As Boolean
     Public addr_AP As String
     Public alarm_delay As String()
@@ -320,6 +327,7 @@ Public Module Variabili
         SeparatoreDecimale = culture.NumberFormat.NumberDecimalSeparator
         SeparatoreData = culture.DateTimeFormat.DateSeparator
         SeparatoreOre = culture.DateTimeFormat.TimeSeparator
+        SeparatoreElenco = culture.TextInfo.ListSeparator
         Language = LeggiImpostazione("Language.txt", "ENG")
         CaricaLabel_Dizionario()
         Dim mysql() As String = LeggiImpostazione("MySQL.txt", "127.0.0.1;3306;hdserver;hdserver").Split(";"c)

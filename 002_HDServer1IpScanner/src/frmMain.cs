@@ -484,10 +484,10 @@ namespace HDServer1.IpScanner
                 fg_load = true;
 
                 // Captures the current culture's separators into Globals once, at start-up.
-                Globals.SeparatoreDecimale = System.Globalization.NumberFormatInfo.CurrentInfo.NumberDecimalSeparator;
-                Globals.SeparatoreOre = System.Globalization.DateTimeFormatInfo.CurrentInfo.TimeSeparator;
-                Globals.SeparatoreData = System.Globalization.DateTimeFormatInfo.CurrentInfo.DateSeparator;
-                Globals.SeparatoreElenco = System.Globalization.CultureInfo.CurrentCulture.TextInfo.ListSeparator;
+                Variabili.SeparatoreDecimale = System.Globalization.NumberFormatInfo.CurrentInfo.NumberDecimalSeparator;
+                Variabili.SeparatoreOre = System.Globalization.DateTimeFormatInfo.CurrentInfo.TimeSeparator;
+                Variabili.SeparatoreData = System.Globalization.DateTimeFormatInfo.CurrentInfo.DateSeparator;
+                Variabili.SeparatoreElenco = System.Globalization.CultureInfo.CurrentCulture.TextInfo.ListSeparator;
 
 
                 DirectoryInfo currentDirectory = new DirectoryInfo(GetAppDir());
@@ -495,42 +495,42 @@ namespace HDServer1.IpScanner
 
                 // The settings folder is Documents\<NOME_DELTALOG>\; listmac.txt and
                 // tcpclientport.txt live there.
-                Globals.DirectoryIni = Environment.GetFolderPath(Environment.SpecialFolder.Personal) + @"\" + Globals.NOME_DELTALOG + @"\";
+                Variabili.DirectoryIni = Environment.GetFolderPath(Environment.SpecialFolder.Personal) + @"\" + Variabili.NOME_DELTALOG + @"\";
 
-                if (!Directory.Exists(Globals.DirectoryIni))
+                if (!Directory.Exists(Variabili.DirectoryIni))
                 {
-                    Directory.CreateDirectory(Globals.DirectoryIni);
+                    Directory.CreateDirectory(Variabili.DirectoryIni);
                 }
 
-                if (File.Exists(Globals.DirectoryIni + "listmac.txt"))
+                if (File.Exists(Variabili.DirectoryIni + "listmac.txt"))
                 {
-                    string allmac = File.ReadAllText(Globals.DirectoryIni + "listmac.txt");
+                    string allmac = File.ReadAllText(Variabili.DirectoryIni + "listmac.txt");
 
                     // If either of these two prefixes is missing, the file is replaced by the full
                     // default list, which drops any other lines the user added. The defaults use
                     // CR LF because LoadFilterMac splits on the carriage return.
-                    if ((allmac.Contains("B4:3A:31") == false) || (allmac.Contains("4C:5B:B3") == false)) File.WriteAllText(Globals.DirectoryIni + "listmac.txt", "00:03:94\r\n40:2C:F4\r\nFC:4D:D4\r\nB4:3A:31\r\n4C:5B:B3\r\n");
+                    if ((allmac.Contains("B4:3A:31") == false) || (allmac.Contains("4C:5B:B3") == false)) File.WriteAllText(Variabili.DirectoryIni + "listmac.txt", "00:03:94\r\n40:2C:F4\r\nFC:4D:D4\r\nB4:3A:31\r\n4C:5B:B3\r\n");
                 }
 
                 // Runs after the check above, so a missing file gets the same default list.
-                if (!File.Exists(Globals.DirectoryIni + "listmac.txt"))
+                if (!File.Exists(Variabili.DirectoryIni + "listmac.txt"))
                 {
-                    File.WriteAllText(Globals.DirectoryIni + "listmac.txt", "00:03:94\r\n40:2C:F4\r\nFC:4D:D4\r\nB4:3A:31\r\n4C:5B:B3\r\n");
+                    File.WriteAllText(Variabili.DirectoryIni + "listmac.txt", "00:03:94\r\n40:2C:F4\r\nFC:4D:D4\r\nB4:3A:31\r\n4C:5B:B3\r\n");
                 }
 
-                if (!File.Exists(Globals.DirectoryIni + "tcpclientport.txt"))
+                if (!File.Exists(Variabili.DirectoryIni + "tcpclientport.txt"))
                 {
-                    File.WriteAllText(Globals.DirectoryIni + "tcpclientport.txt", "5100");
+                    File.WriteAllText(Variabili.DirectoryIni + "tcpclientport.txt", "5100");
                 }
 
                 // caricaLabel must run before the labels below read StringaTesto. An unknown
                 // language code leaves every entry null.
-                caricaLabel(Globals.Language);
+                caricaLabel(Variabili.Language);
 
 
                 tS_scan.Text = "";
 
-                Text = Globals.NOME_DELTALOG + "   " + StringaTesto[25] + " [" + ProductVersion + "]";
+                Text = Variabili.NOME_DELTALOG + "   " + StringaTesto[25] + " [" + ProductVersion + "]";
 
                 tabInterface.Text = StringaTesto[0];
                 lblInterfaceDetails.Text = StringaTesto[1];
@@ -575,11 +575,11 @@ namespace HDServer1.IpScanner
 
                 tS_scan.Text = "";
 
-                Globals.Info_AP = new Globals.struct_info_AP();
+                Variabili.Info_AP = new Variabili.struct_info_AP();
 
-                // Globals.fg_en_ViewMac gates the filter, the list viewer, scan-only mode and the
+                // Variabili.fg_en_ViewMac gates the filter, the list viewer, scan-only mode and the
                 // client port setting.
-                if (Globals.fg_en_ViewMac)
+                if (Variabili.fg_en_ViewMac)
                 {
                     this.chkMacList.Enabled = true;
                     this.bt_ViewMacList.Enabled = true;
@@ -627,10 +627,10 @@ namespace HDServer1.IpScanner
                 FillInterfaces();
                 LoadSettings();
 
-                tB_ipaddr_server.Text = Globals.IP_server_address;
+                tB_ipaddr_server.Text = Variabili.IP_server_address;
                 // IP_server_port must be a whole number from 1 to 65535, the range of
                 // Nm_ipport_server, or this assignment throws.
-                Nm_ipport_server.Value = Convert.ToInt32(Globals.IP_server_port);
+                Nm_ipport_server.Value = Convert.ToInt32(Variabili.IP_server_port);
             }
             catch (Exception pEx)
             {
@@ -647,9 +647,9 @@ namespace HDServer1.IpScanner
         /// </summary>
         private void LoadTcpClientPort()
         {
-            if (File.Exists(Globals.DirectoryIni + "tcpclientport.txt"))
+            if (File.Exists(Variabili.DirectoryIni + "tcpclientport.txt"))
             {
-                string allporttcpclient = File.ReadAllText(Globals.DirectoryIni + "tcpclientport.txt");
+                string allporttcpclient = File.ReadAllText(Variabili.DirectoryIni + "tcpclientport.txt");
 
                 tcpclientport = allporttcpclient.Trim();
 
@@ -657,7 +657,7 @@ namespace HDServer1.IpScanner
             else
             {
                 tcpclientport = "5100";
-                File.WriteAllText(Globals.DirectoryIni + "tcpclientport.txt", tcpclientport);
+                File.WriteAllText(Variabili.DirectoryIni + "tcpclientport.txt", tcpclientport);
             }
 
             // Runs while fg_load is true, so ValueChanged does not write the file back.
@@ -669,7 +669,7 @@ namespace HDServer1.IpScanner
 
             tcpclientport = Nm_ipport_client.Value.ToString();
 
-            File.WriteAllText(Globals.DirectoryIni + "tcpclientport.txt", tcpclientport);
+            File.WriteAllText(Variabili.DirectoryIni + "tcpclientport.txt", tcpclientport);
         }
 
         /// <summary>
@@ -682,9 +682,9 @@ namespace HDServer1.IpScanner
 
             _ListMac = new List<string>();
 
-            if (File.Exists(Globals.DirectoryIni + "listmac.txt"))
+            if (File.Exists(Variabili.DirectoryIni + "listmac.txt"))
             {
-                string allmac = File.ReadAllText(Globals.DirectoryIni + "listmac.txt");
+                string allmac = File.ReadAllText(Variabili.DirectoryIni + "listmac.txt");
 
                 if (allmac.Contains("\r"))
                 {
@@ -703,7 +703,7 @@ namespace HDServer1.IpScanner
             }
             else
             {
-                File.WriteAllText(Globals.DirectoryIni + "listmac.txt", "\r");
+                File.WriteAllText(Variabili.DirectoryIni + "listmac.txt", "\r");
             }
 
         }
@@ -754,7 +754,7 @@ namespace HDServer1.IpScanner
         {
             try
             {
-                cmbInterfaces.SelectedItem = Properties.Settings.Default.network_interface;
+                if (cmbInterfaces.Items.Contains(Properties.Settings.Default.network_interface)) cmbInterfaces.SelectedItem = Properties.Settings.Default.network_interface;
                 // A stored timeout of 0 or less falls back to 200 ms.
                 numTimeOut.Value = Properties.Settings.Default.ping_timeout > 0 ? Properties.Settings.Default.ping_timeout : 200;
 
@@ -1061,9 +1061,9 @@ namespace HDServer1.IpScanner
             bt_IP_Connect.Enabled = false;
 
 
-            // Copied to Globals now because setCMD_DGSWSERVER builds its command from Globals.
-            Globals.IP_server_address = tB_ipaddr_server.Text; ;
-            Globals.IP_server_port = Nm_ipport_server.Value.ToString();
+            // Copied to Globals now because setCMD_DGSWSERVER builds its command from Variabili.
+            Variabili.IP_server_address = tB_ipaddr_server.Text; ;
+            Variabili.IP_server_port = Nm_ipport_server.Value.ToString();
 
             if (lvwHosts.Items.Count > 0)
             {
@@ -1078,7 +1078,7 @@ namespace HDServer1.IpScanner
 
                 if (checked_check == false)
                 {
-                    MessageBox.Show(StringaTesto[27], Globals.NOME_DELTALOG, MessageBoxButtons.OK, MessageBoxIcon.Information);
+                    MessageBox.Show(StringaTesto[27], Variabili.NOME_DELTALOG, MessageBoxButtons.OK, MessageBoxIcon.Information);
                     tS_scan.Text = "";
 
                     bt_IP_Connect.Enabled = true;
@@ -1237,7 +1237,7 @@ namespace HDServer1.IpScanner
                                         case 4: //Info lette
                                             // InstrSN and ModelType hold the last P1 and G0
                                             // replies; step 4 copies them into this row.
-                                            lvwHosts.Items[n_h].SubItems[3].Text = Globals.Info_AP.InstrSN;
+                                            lvwHosts.Items[n_h].SubItems[3].Text = Variabili.Info_AP.InstrSN;
                                             lvwHosts.Items[n_h].SubItems[4].Text = ModelType;
                                             lvwHosts.Items[n_h].SubItems[5].Text = IP_server;
                                             lvwHosts.Items[n_h].SubItems[6].Text = IP_status;
@@ -1524,7 +1524,7 @@ namespace HDServer1.IpScanner
         private bool creoDataBase_Instrument_cfr21_MySQL()
         {
             //per uso Locale Server_MySQL
-            string connectionString = string.Format("server={0};port={1};user id={2}; password={3};Allow User Variables=True", Globals.Server_MySQL_Text, Globals.Port_MySQL_Text, Globals.UserId_MySQL_Text, Globals.Password_MySQL_Text);
+            string connectionString = string.Format("server={0};port={1};user id={2}; password={3};Allow User Variables=True", Variabili.Server_MySQL_Text, Variabili.Port_MySQL_Text, Variabili.UserId_MySQL_Text, Variabili.Password_MySQL_Text);
             MySqlConnection conn = new MySqlConnection(connectionString);
             conn.Open();
 
@@ -1620,9 +1620,9 @@ namespace HDServer1.IpScanner
                 // Level 1 reply: look up the serial in the database before moving on to step 1.
                 case 8:
 
-                    // The lookup runs only when Globals.fg_CFR21_part11 is set; otherwise the step
+                    // The lookup runs only when Variabili.fg_CFR21_part11 is set; otherwise the step
                     // ends as it does for level 0.
-                    if (Globals.fg_CFR21_part11)
+                    if (Variabili.fg_CFR21_part11)
                     {
 
                         if (fg_CMD_PC == -1)
@@ -1637,7 +1637,7 @@ namespace HDServer1.IpScanner
                         // server.
                         if (creoDataBase_Instrument_cfr21_MySQL())
                         {
-                            string connectionString = string.Format("server={0};port={1};user id={2}; password={3};Allow User Variables=True", Globals.Server_MySQL_Text, Globals.Port_MySQL_Text, Globals.UserId_MySQL_Text, Globals.Password_MySQL_Text);
+                            string connectionString = string.Format("server={0};port={1};user id={2}; password={3};Allow User Variables=True", Variabili.Server_MySQL_Text, Variabili.Port_MySQL_Text, Variabili.UserId_MySQL_Text, Variabili.Password_MySQL_Text);
                             MySqlConnection conn = new MySqlConnection(connectionString);
                             conn.Open();
 
@@ -1647,7 +1647,7 @@ namespace HDServer1.IpScanner
                                 // first matching row's password is kept, and an empty result marks
                                 // the instrument as not registered.
                                 MySqlCommand selectCmd = new MySqlCommand("select * from hd35ap_s.ap_cfr21 where serial = @serial;", conn);
-                                selectCmd.Parameters.AddWithValue("@serial", Globals.Info_AP.InstrSN);
+                                selectCmd.Parameters.AddWithValue("@serial", Variabili.Info_AP.InstrSN);
                                 MySqlDataAdapter cmd_sql2 = new MySqlDataAdapter(selectCmd);
                                 MySqlCommandBuilder cmdb2 = new MySqlCommandBuilder(cmd_sql2);
                                 cmd_sql2.Fill(tab1);
@@ -1663,16 +1663,16 @@ namespace HDServer1.IpScanner
                             GetIni_NET = retNET;
                             fg_CMD_P1 = -1;
 
-                            Globals.password_database_AP = "";
+                            Variabili.password_database_AP = "";
 
                             if (tab1.Rows.Count > 0)
                             {
-                                Globals.password_database_AP = tab1.Rows[0]["password"].ToString();
-                                Globals.fg_ap_registrato_cfr21 = true;
+                                Variabili.password_database_AP = tab1.Rows[0]["password"].ToString();
+                                Variabili.fg_ap_registrato_cfr21 = true;
                             }
                             else
                             {
-                                Globals.fg_ap_registrato_cfr21 = false;
+                                Variabili.fg_ap_registrato_cfr21 = false;
                             }
 
 
@@ -1863,7 +1863,7 @@ namespace HDServer1.IpScanner
 
                     fg_CMD_DGSWSERVER = 1;
 
-                    string cmdtx = addr_ap + CMD_DGSWSERVER + @";" + Globals.IP_server_address + @";" + Globals.IP_server_port;
+                    string cmdtx = addr_ap + CMD_DGSWSERVER + @";" + Variabili.IP_server_address + @";" + Variabili.IP_server_port;
 
                     ListBox_SerCmd.Items.Add(cmdtx);
 
@@ -1885,7 +1885,7 @@ namespace HDServer1.IpScanner
                 case 2:
                     GetIni_NET = retNET;
                     fg_CMD_DGSWSERVER = -1;
-                    IP_server = Globals.IP_server_address;
+                    IP_server = Variabili.IP_server_address;
                     break;
 
                 case 3: //Timeout
@@ -1912,13 +1912,13 @@ namespace HDServer1.IpScanner
 
                     fg_CMD_DGSP = 1;
 
-                    Globals.IP_server_status = status;
+                    Variabili.IP_server_status = status;
 
-                    Globals.IP_server_rate = "-1";
+                    Variabili.IP_server_rate = "-1";
 
                     // Example: status "1" gives "<000>DGsP;1;-1". The rate field is always "-1"
                     // here.
-                    String command_TCPCLient = String.Format("{0}{1};{2};{3}", addr_ap, CMD_DGSP, Globals.IP_server_status, Globals.IP_server_rate);
+                    String command_TCPCLient = String.Format("{0}{1};{2};{3}", addr_ap, CMD_DGSP, Variabili.IP_server_status, Variabili.IP_server_rate);
 
                     ListBox_SerCmd.Items.Add(command_TCPCLient);
 
@@ -1943,7 +1943,7 @@ namespace HDServer1.IpScanner
                     fg_CMD_DGSP = -1;
                     // IP_status becomes the value sent, so the row shows "1" after connect and "0"
                     // after disconnect.
-                    IP_status = Globals.IP_server_status;
+                    IP_status = Variabili.IP_server_status;
                     break;
 
                 case 3: //Timeout
@@ -2153,13 +2153,13 @@ namespace HDServer1.IpScanner
                                             // Field positions are fixed: the serial number is the
                                             // sixth field and the level the twelfth. A shorter
                                             // reply throws, and ElaboraDato discards it.
-                                            Globals.Info_AP.InstrSN = buf[5];
+                                            Variabili.Info_AP.InstrSN = buf[5];
 
-                                            Globals.Info_AP.Level = buf[11];
+                                            Variabili.Info_AP.Level = buf[11];
                                             // Level "0" ends the P1 step (state 6). Level "1"
                                             // leads to the database lookup (state 8). Any other
                                             // level leaves state 2, which also ends the step.
-                                            switch (Globals.Info_AP.Level)
+                                            switch (Variabili.Info_AP.Level)
                                             {
                                                 case "0":
                                                     fg_CMD_P1 = 6;
@@ -2244,7 +2244,7 @@ namespace HDServer1.IpScanner
         /// </summary>
         private void bt_ViewMacList_Click(object sender, EventArgs e)
         {
-            string file = Globals.DirectoryIni + "listmac.txt";
+            string file = Variabili.DirectoryIni + "listmac.txt";
 
             System.Diagnostics.Process p1 = new System.Diagnostics.Process();
 
@@ -2413,8 +2413,8 @@ namespace HDServer1.IpScanner
             bt_IP_Disconnect.Enabled = false;
 
 
-            Globals.IP_server_address = tB_ipaddr_server.Text; ;
-            Globals.IP_server_port = Nm_ipport_server.Value.ToString();
+            Variabili.IP_server_address = tB_ipaddr_server.Text; ;
+            Variabili.IP_server_port = Nm_ipport_server.Value.ToString();
 
             if (lvwHosts.Items.Count > 0)
             {
@@ -2429,7 +2429,7 @@ namespace HDServer1.IpScanner
 
                 if (checked_check == false)
                 {
-                    MessageBox.Show(StringaTesto[27], Globals.NOME_DELTALOG, MessageBoxButtons.OK, MessageBoxIcon.Information);
+                    MessageBox.Show(StringaTesto[27], Variabili.NOME_DELTALOG, MessageBoxButtons.OK, MessageBoxIcon.Information);
                     tS_scan.Text = "";
 
                     bt_IP_Disconnect.Enabled = true;
