@@ -78,6 +78,7 @@ Public Class MonitorTests
             Assert.Equal("Über", f.AboutToolStripMenuItem.Text)
             f.EnglishToolStripMenuItem.PerformClick()
         Finally
+            Variabili.fg_reset_visualizzazioni = False
             f.Dispose()
         End Try
     End Sub
