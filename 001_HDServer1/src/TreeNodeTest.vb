@@ -26,6 +26,9 @@ Public Class TreeNodeTest
         mainNode.Name = SelectedDashboard.Name
         mainNode.Text = SelectedDashboard.Text
         mainNode.Tag = SelectedDashboard.Tag
+        For Each n As TreeNode In SelectedDashboard.Nodes
+            mainNode.Nodes.Add(CType(n.Clone(), TreeNode))
+        Next
         treeView_dashboard.Nodes.Add(mainNode)
         leggoListaDevicesDB()
         Label_dashboard.Text = mainNode.Text
@@ -248,7 +251,7 @@ Public Class TreeNodeTest
 
     ''' <summary>
     ''' Double-click and the Add menu share this handler. Level 0 opens the dialog with 2 and level
-    ''' 1 with 3; deeper nodes do nothing.
+    ''' 1 with 3; level 2 renames the parameter with FormNewName.
     ''' </summary>
     Private Sub Tb_new_Click(sender As System.Object, e As System.EventArgs) Handles treeView_dashboard.DoubleClick, AddToolStripMenuItem.Click
         Select Case treeView_dashboard.SelectedNode.Level
@@ -256,7 +259,7 @@ Public Class TreeNodeTest
 
                 ' Reset before the dialog so a result from an earlier run is never taken as this
                 ' one's.
-                newNameGraph = Nothing
+                newNameGraph = New TreeNode
                 Dim f As New FormNewDashboard(2)
                 f.ShowDialog()
                 ' Fields are read from newNameGraph only when the dialog closed with saving.
@@ -300,7 +303,7 @@ Public Class TreeNodeTest
 
             Case 1
 
-                newNameGraph = Nothing
+                newNameGraph = New TreeNode
 
                 Dim f As New FormNewDashboard(3)
                 f.ShowDialog()
@@ -343,7 +346,20 @@ Public Class TreeNodeTest
                 Catch
                 End Try
 
+            Case 2
+                ' The parameter keeps what identifies it (Tag) and shows the new name.
+                newNameGraphMonitor = ""
+                Dim f As New FormNewName(0)
+                f.ShowDialog()
+                If newNameGraphMonitor = "" Then Exit Select
+                If treeView_dashboard.SelectedNode.Tag Is Nothing Then treeView_dashboard.SelectedNode.Tag = treeView_dashboard.SelectedNode.Text
+                treeView_dashboard.SelectedNode.Text = newNameGraphMonitor
         End Select
+    End Sub
+
+    Private Sub Bt_save_Click(sender As Object, e As EventArgs) Handles Bt_save.Click
+        FormStartStopMonitor.Salva_dashboard(mainNode, ds_temp.Tables("infonet_server"))
+        Me.Close()
     End Sub
 
     Private Sub Bt_exit2_Click(sender As Object, e As EventArgs) Handles Bt_exit.Click
