@@ -336,8 +336,8 @@ Retry:
             ' A literal IP address is parsed directly. Anything else falls through to a DNS lookup
             ' that takes the first address returned.
             TcpAddress = ds_infonet_server.Tables(0).Rows(itm)("ipaddress").ToString
-            ' The port is fixed and is not read from the device row.
-            TcpPort = "5100"
+            ' The port is not read from the device row: it comes from tcpclientport.txt (5100 when unset).
+            If TcpPort = "" Then TcpPort = "5100"
             ipAddr = System.Net.IPAddress.Parse(TcpAddress)
         Catch ex As Exception
             Try

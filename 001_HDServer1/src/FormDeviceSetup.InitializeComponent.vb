@@ -1650,7 +1650,7 @@ Partial Class FormDeviceSetup
         'FormDeviceSetup
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.ClientSize = New System.Drawing.Size(697, 526)
         Me.Controls.Add(Me.StatusStrip2)
         Me.Controls.Add(Me.Panel_bottom2)

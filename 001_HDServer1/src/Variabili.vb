@@ -23,7 +23,7 @@ Public Module Variabili
     Public IP_server_status As String = "0"
     Public IP_server_rate As String = "-1"
     Public _Debug As Boolean
-    Public addr_AP As String
+    Public addr_AP As String = "<000>"
     Public alarm_delay As String()
     Public arg_help_view As String
     Public cb As MySqlCommandBuilder
@@ -225,7 +225,7 @@ Public Module Variabili
     Public old_user As UserDescription
     Public password_database_AP As String
     Public Password_MySQL_Text As String
-    Public permission As SocketPermission
+    Public permission As SocketPermission = New SocketPermission(System.Security.Permissions.PermissionState.Unrestricted)
     Public Port_MySQL_Text As String
     Public resul_cfr As String
     Public selectedDashboard As TreeNode = New TreeNode

@@ -2,6 +2,7 @@
 ' configured over TCP by FormDeviceSetup and the IP scanner. Written from those callers' sending
 ' code and reply parsers; keeps its settings in memory only and never connects anywhere.
 ' Usage: DeviceStandIn.exe <127.x.x.x> <port> <seconds> [--refuse-password] [--serial X] [--log file]
+'        [--ed-serial X] [--ed-mac X] [--ap-mac X]   (the identity of the end device and access point it plays)
 Imports System.Collections.Generic
 Imports System.Globalization
 Imports System.IO
@@ -16,7 +17,7 @@ Module Program
     ReadOnly Latin1 As Encoding = Encoding.GetEncoding(28591)
     Dim logFile As String = "", refusePw, unlocked As Boolean
     Dim apSn As String = "12345678", apModel As String = "APSTUB", apMac As String = "020000000001", apCode As String = "AP-1", apGroup As String = "GROUP"
-    Dim edModel As String = "EDSTUB", edMac As String = "020000000002", edCode As String = "ED-1", edGroup As String = "GROUP"
+    Dim edModel As String = "EDSTUB", edMac As String = "020000000002", edCode As String = "ED-1", edGroup As String = "GROUP", edSn As String
     Dim rfLog As String = "3", measIdx As String = "1", srvIp As String = "0.0.0.0", srvPort As String = "0", srvStatus As String = "0"
     ' One value per channel; G* are the channel vectors of the Bx dump, H*/Gmu its channel;value pairs.
     ReadOnly chan As New Dictionary(Of String, String()) From {
@@ -29,18 +30,23 @@ Module Program
         Dim ip As IPAddress = Nothing, port, secs As Integer
         If args.Length < 3 OrElse Not IPAddress.TryParse(args(0), ip) OrElse ip.AddressFamily <> AddressFamily.InterNetwork OrElse
            ip.GetAddressBytes()(0) <> 127 OrElse Not Integer.TryParse(args(1), port) OrElse Not Integer.TryParse(args(2), secs) Then
-            Console.Error.WriteLine("usage: DeviceStandIn <127.x.x.x> <port> <seconds> [--refuse-password] [--serial X] [--log file]")
+            Console.Error.WriteLine("usage: DeviceStandIn <127.x.x.x> <port> <seconds> [--refuse-password] [--serial X] [--log file] [--ed-serial X] [--ed-mac X] [--ap-mac X]")
             Environment.Exit(2)
         End If
         refusePw = args.Contains("--refuse-password")
-        Dim k As Integer = Array.IndexOf(args, "--serial")
-        If k > 2 AndAlso k + 1 < args.Length Then apSn = args(k + 1)
-        k = Array.IndexOf(args, "--log")
-        If k > 2 AndAlso k + 1 < args.Length Then logFile = args(k + 1)
+        Dim opt = Function(name As String, def As String)
+                      Dim k As Integer = Array.IndexOf(args, name)
+                      Return If(k > 2 AndAlso k + 1 < args.Length, args(k + 1), def)
+                  End Function
+        apSn = opt("--serial", apSn)
+        logFile = opt("--log", logFile)
+        edSn = opt("--ed-serial", "E" & If(apSn.Length > 7, apSn.Substring(apSn.Length - 7), apSn))
+        edMac = opt("--ed-mac", edMac)
+        apMac = opt("--ap-mac", apMac)
         Dim stopAt As DateTime = DateTime.Now.AddSeconds(secs)
         Dim l As New TcpListener(ip, port)
         l.Start()
-        Log("listening on " & ip.ToString() & ":" & port & " for " & secs & " s, AP serial " & apSn & ", ED serial " & EdSn())
+        Log("listening on " & ip.ToString() & ":" & port & " for " & secs & " s, AP serial " & apSn & ", ED serial " & edSn)
         While DateTime.Now < stopAt
             If l.Pending() Then Serve(l.AcceptSocket(), stopAt) Else Thread.Sleep(50)
         End While
@@ -137,10 +143,6 @@ Module Program
         Return Idx(s) = ED
     End Function
 
-    Function EdSn() As String
-        Return "E" & If(apSn.Length > 7, apSn.Substring(apSn.Length - 7), apSn)
-    End Function
-
     ' Pairs "ch;value;ch;value..." from field 1 on; nothing is kept unless every pair is valid.
     Function SetPairs(kind As String, f As String(), numeric As Boolean) As Boolean
         Dim a As String() = CType(chan(kind).Clone(), String()), c As Integer
@@ -160,7 +162,7 @@ Module Program
     Function Dump() As String
         Dim e As String = "<" & ED.ToString("000") & ">x;0;0;", mask As String = ((1 << chan("G8").Length) - 1).ToString()
         Dim recs As New List(Of String) From {"<000>x;0;0;P1;&;" & P1Fields(), e & "ND;&;" & edMac, e & "G0;&;" & edModel, e & "G1;&;2;1",
-            e & "G2;&;" & EdSn(), e & "G3;&;" & edCode, e & "G4;&;" & Fw, e & "G5;&;" & FwDate, e & "G6;&;" & edGroup, e & "NT;&;" & rfLog,
+            e & "G2;&;" & edSn, e & "G3;&;" & edCode, e & "G4;&;" & Fw, e & "G5;&;" & FwDate, e & "G6;&;" & edGroup, e & "NT;&;" & rfLog,
             e & "IL;&;" & measIdx & ";0;1", e & "ILD;&;0"}
         For Each kv In chan
             If kv.Key.StartsWith("G") AndAlso kv.Key <> "Gmu" Then

@@ -1,0 +1,171 @@
+Imports System.Diagnostics
+Imports System.Net
+Imports System.Net.Sockets
+
+' Device setup opened from the device list as the user does, against the device stand-in and MariaDB.
+Public Class DeviceSetupTests
+    Implements IDisposable
+
+    Const Sn As String = "33333333"
+    Private porta As Integer, logDevice As String, device As Process
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If device IsNot Nothing AndAlso Not device.HasExited Then device.Kill()
+    End Sub
+
+    ' The program started on one device at 127.0.0.1 whose row holds a full setup; the device port
+    ' comes from tcpclientport.txt, a free loopback port.
+    Private Function Monitor() As FormStartStopMonitor
+        TestDb.Avvia()
+        Dim l As New TcpListener(IPAddress.Loopback, 0)
+        l.Start()
+        porta = CType(l.LocalEndpoint, IPEndPoint).Port
+        l.Stop()
+        File.WriteAllText(DirectoryIni & "tcpclientport.txt", porta.ToString)
+        Dim m As New FormStartStopMonitor
+        NuoviDevice(m, Sn)
+        Esegui("update hd35ap_s.infonet_server set al_low_1=-100, al_high_1=500, al_low_2=100, al_high_2=900, rf_log_time='3', meas_time='1', fg_presenza_isteresi='True', " &
+               "ch0_fgchpresent='True', ch1_fgchpresent='True', ch0_maxth='100', ch1_maxth='100', ch0_minth='-40', ch1_minth='0', ch0_increment='0.1', ch1_increment='0.1', " &
+               "ch0_isteresi_soglia='5', ch1_isteresi_soglia='5', ch0_isteresi_temporale='2', ch1_isteresi_temporale='2', ch0_fgmeasname_config='True', ch1_fgmeasname_config='True', text_1='Temp', text_2='RH'")
+        m.Show()
+        Attendi(Function() m.ListView_devices.SelectedItems.Count > 0)
+        Return m
+    End Function
+
+    ' The stand-in playing this device on the loopback port.
+    Private Sub AvviaDevice()
+        logDevice = Path.GetTempFileName()
+        Dim exe As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../../stubs/DeviceStandIn/bin/Release/net48/DeviceStandIn.exe")
+        device = Process.Start(New ProcessStartInfo("mono", String.Format("""{0}"" 127.0.0.1 {1} 120 --log ""{2}"" --ed-serial {3} --ed-mac 0000{3} --ap-mac AP{3}", exe, porta, logDevice, Sn)) With {.UseShellExecute = False})
+        Attendi(Function() File.ReadAllText(logDevice).Contains("listening"))
+    End Sub
+
+    Private Shared Sub Attendi(ByVal condizione As Func(Of Boolean), Optional ByVal secondi As Integer = 30)
+        Dim fine As DateTime = Now.AddSeconds(secondi)
+        While Not condizione() AndAlso Now < fine
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        End While
+        Assert.True(condizione())
+    End Sub
+
+    Private Shared Function C(ByVal f As Form, ByVal nome As String) As Object
+        Return f.Controls.Find(nome, True)(0)
+    End Function
+
+    ' Ts_DeviceSetup.Click on the selected device; azione runs on the open setup form, which is then closed.
+    Private Shared Sub Setup(ByVal m As FormStartStopMonitor, ByVal azione As Action(Of Form))
+        Dim errore As Exception = New Exception("no setup form")
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               Dim f As Form = Application.OpenForms.OfType(Of FormDeviceSetup)().FirstOrDefault()
+                               If f Is Nothing Then Return
+                               t.Stop()
+                               errore = Nothing
+                               Try
+                                   azione(f)
+                               Catch ex As Exception
+                                   errore = ex
+                               End Try
+                               fg_modifyvalue_ED = False
+                               f.Close()
+                           End Sub
+        t.Start()
+        Chiama(m, "Ts_DeviceSetup_Click", Nothing, EventArgs.Empty)
+        t.Dispose()
+        m.Close()
+        If errore IsNot Nothing Then Throw errore
+    End Sub
+
+    ' Answers the next message box with risposta; returns how many were answered.
+    Private Shared Function Rispondi(ByVal risposta As DialogResult) As Func(Of Integer)
+        Dim n As Integer = 0
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                   If f.GetType().Name = "MessageBoxForm" Then f.DialogResult = risposta : n += 1 : t.Stop()
+                               Next
+                           End Sub
+        t.Start()
+        Return Function() n
+    End Function
+
+    <Fact>
+    Public Sub OpenSetupShowsTheRowInEverySection()
+        Setup(Monitor(), Sub(f)
+                             Assert.Equal("Dev" & Sn, C(f, "TextBox2B_1").Text)
+                             Assert.Equal("Hall", C(f, "TextBox2B_2").Text)
+                             Assert.Equal(table_RFTime(3), C(f, "ComboBox3B_1").Text)
+                             Assert.Equal(table_Logging(1), C(f, "ComboBox3B_2").Text)
+                             Assert.Equal(-10D, C(f, "NumericUpDown4B_1A").Value)
+                             Assert.Equal(90D, C(f, "NumericUpDown4B_2B").Value)
+                             Assert.Equal("RH", C(f, "TextBox8B_02").Text)
+                             Assert.Equal(5D, C(f, "NumericUpDown_9B_S1").Value)
+                             Assert.Equal(alarm_delay(2), C(f, "ComboBox_9B_I2").Text)
+                             Assert.False(C(f, "Button_Apply").Enabled)
+                         End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ChangeAndApplySendsReadsBackAndReloads()
+        Dim m As FormStartStopMonitor = Monitor()
+        AvviaDevice()
+        Setup(m, Sub(f)
+                     C(f, "TextBox2B_1").Text = "Cella 7"
+                     C(f, "ComboBox3B_1").SelectedIndex = 6
+                     Chiama(f, "Panel4A_Click", Nothing, EventArgs.Empty)
+                     C(f, "NumericUpDown4B_1B").Value = 55.5D
+                     Assert.True(C(f, "PictureBox4B_1U").Visible AndAlso C(f, "Button_Apply").Enabled)
+                     Chiama(f, "Panel2A_Click", Nothing, EventArgs.Empty)
+                     Assert.True(C(f, "PictureBox2B_2").Visible AndAlso C(f, "PictureBox3B_1").Visible)
+                     C(f, "Button_Apply").PerformClick()
+                     Attendi(Function() SetED_state = -1)
+                     Dim log As String = File.ReadAllText(logDevice)
+                     Assert.Contains("<001>D3;Cella 7 ->", log)
+                     Assert.Contains("<001>TU;0;555 ->", log)
+                     Assert.Contains("<000>MT;001;6 ->", log)
+                     Dim r As DataRow = Leggi("select * from hd35ap_s.infonet_server where instrsn = @p0", Sn).Rows(0)
+                     Assert.Equal("Cella 7", r("usercode"))
+                     Assert.Equal(555.0, r("al_high_1"))
+                     Assert.Equal("6", r("rf_log_time"))
+                     Assert.Equal("Cella 7", Leggi("select usercode from ap_AP" & Sn & ".infonet where instrsn = @p0", Sn).Rows(0)(0))
+                     Assert.Equal(55.5D, C(f, "NumericUpDown4B_1B").Value)
+                     Assert.Equal(table_RFTime(6), C(f, "ComboBox3B_1").Text)
+                     Assert.False(C(f, "PictureBox2B_2").Visible OrElse C(f, "Button_Apply").Enabled)
+                     C(f, "TextBox2B_1").Text = "Other"
+                     C(f, "Button_Reload").PerformClick()
+                     Assert.Equal("Cella 7", C(f, "TextBox2B_1").Text)
+                 End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub UnsavedChangesAskOnClose()
+        Dim m As FormStartStopMonitor = Monitor()
+        AvviaDevice()
+        Setup(m, Sub(f)
+                     C(f, "TextBox2B_2").Text = "Lab"
+                     Dim risposte = Rispondi(DialogResult.Cancel)
+                     f.Close()
+                     Assert.Equal(1, risposte())
+                     Assert.True(f.Visible)
+                     risposte = Rispondi(DialogResult.Yes)
+                     f.Close()
+                     Assert.Equal(1, risposte())
+                     Attendi(Function() SetED_state = -1)
+                     Assert.Contains("<001>D6;Lab ->", File.ReadAllText(logDevice))
+                     Assert.Equal("Lab", Leggi("select groupname from hd35ap_s.infonet_server where instrsn = @p0", Sn).Rows(0)(0))
+                 End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub UnreachableDeviceWritesNothing()
+        Setup(Monitor(), Sub(f)
+                             C(f, "TextBox2B_1").Text = "Cella 9"
+                             C(f, "Button_Apply").PerformClick()
+                             Attendi(Function() SetED_state = -1)
+                             Assert.True(C(f, "PictureBox_OFF_line").Visible)
+                             Assert.Equal("Dev" & Sn, Leggi("select usercode from hd35ap_s.infonet_server where instrsn = @p0", Sn).Rows(0)(0))
+                         End Sub)
+    End Sub
+
+End Class
