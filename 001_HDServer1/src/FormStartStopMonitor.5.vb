@@ -119,6 +119,11 @@ Partial Public Class FormStartStopMonitor
                 Form_account_user.ShowDialog()
                 If Not Variabili.fg_chiudi_programma Then
                     Leggi_abilitazioni_database()
+                    UtenteLabelToolStripMenuItem.Text = Variabili.Info_USER.login
+                    UtenteLabelToolStripMenuItem.Visible = True
+                Else
+                    Close()
+                    Exit Sub
                 End If
                 ToolStripMenuItem_logo_cfr21.Visible = True
 

@@ -101,6 +101,10 @@ Partial Public Class FormStartStopMonitor
         Dim adapter_user = New MySqlDataAdapter(strUser, myConnS)
         Dim commandBuilder_user = New MySqlCommandBuilder(adapter_user)
         adapter_user.Fill(dt_user)
+        ' A role with no saved row yet gets every privilege, as User_management's own fallback gives.
+        For Each dt As DataTable In {dt_admin, dt_superuser, dt_user}
+            If dt.Rows.Count = 0 Then dt.Rows.Add(dt.Columns.Cast(Of DataColumn).Select(Function(c) If(c.Ordinal < 2, Nothing, CObj(1UL))).ToArray())
+        Next
 
         myConnS.Dispose()
 
@@ -127,6 +131,8 @@ Partial Public Class FormStartStopMonitor
                 Tb_AuditTrail.Enabled = True
 
             Else
+                ' Form_privileges refills the role tables while this runs every second: wait for the rows.
+                If Info_USER.profile >= 0 AndAlso Info_USER.profile <= 2 AndAlso {dt_user, dt_superuser, dt_admin}(Info_USER.profile).Rows.Count = 0 Then Exit Sub
                 Tb_User.Enabled = False
                 Tb_AuditTrail.Enabled = False
 

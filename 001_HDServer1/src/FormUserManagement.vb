@@ -425,6 +425,7 @@ Public Class FormUserManagement
 
         Form_User.Button_clock_update.Enabled = False
         Form_User.ShowDialog()
+        caricaUtenti()
     End Sub
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button_modify_user.Click, ToolStripMenuItem_modify.Click
@@ -496,6 +497,7 @@ Public Class FormUserManagement
 
             Form_User.Button_clock_update.Enabled = True
             Form_User.ShowDialog()
+            caricaUtenti()
 
         End If
     End Sub

@@ -335,6 +335,8 @@ Public Module Variabili
         Port_MySQL_Text = mysql(1)
         UserId_MySQL_Text = mysql(2)
         Password_MySQL_Text = mysql(3)
+        fg_CFR21_part11 = LeggiImpostazione("CFR21.txt", "0") = "1"
+        Info_Activity.computer = Environment.MachineName
         LeggiImpostazione("View.txt", "1;100;1;80;1;80;1;160")
         LeggiImpostazione("ColorList.txt", String.Join(",", {Color.Blue, Color.Red, Color.Green, Color.Orange, Color.Magenta, Color.Brown, Color.DarkCyan, Color.Olive, Color.Purple, Color.Black, Color.Gray, Color.DeepPink}.Select(Function(c) c.ToArgb())))
         StringaMisura = {"Temperature", "Relative humidity", "Dew point", "Pressure", "CO2", "Voltage", "Current", "Light", "Wet bulb", "Absolute humidity", "Mixing ratio", "Enthalpy", "Input"}
@@ -369,8 +371,109 @@ Public Module Variabili
         Return IO.File.ReadAllText(DirectoryIni & file).Trim()
     End Function
 
-    Public Sub AddTo_AuditTrail_MySQL_Connect(ByVal _date As DateTime, ByVal _computer As String, ByVal _user As String, ByVal _category As String, ByVal _remark As String, ByVal _old_data As String, ByVal _new_data As String)
-        Throw New NotImplementedException("Users and 21 CFR Part 11")
+    ' Writes one audit_trail_rev2 row (title_user = the access point), creating the database and table first if they are missing.
+    Public Sub AddTo_AuditTrail_MySQL_Connect(ByVal _date As DateTime, ByVal _computer As String, ByVal _user As String, ByVal _category As String, ByVal _remark As String, ByVal _old_data As String, ByVal _new_data As String, Optional ByVal title_user As String = "-")
+        Dim MySQL_AuditTrail_Connection As MySqlConnection
+
+        If Not fg_MySQL_Connect Then Exit Sub
+
+        Dim dbase As String = "hd35ap_s"
+        Dim str_cmd As String
+        Dim dt_mysql As String
+        Dim idx_dta As Double
+        Dim idx_dta_mysql As String
+
+        Try
+
+            Dim mysqlConStr As String = String.Format("server={0};port={1};user id={2}; password={3};allow user variables=true", Server_MySQL_Text, Port_MySQL_Text, UserId_MySQL_Text, Password_MySQL_Text)
+            MySQL_AuditTrail_Connection = New MySqlConnection(mysqlConStr)
+            MySQL_AuditTrail_Connection.Open()
+
+            str_cmd = "create database if not exists " + dbase + ";"
+            Dim cmd_mysql As New MySqlCommand(str_cmd, MySQL_AuditTrail_Connection)
+            cmd_mysql.ExecuteNonQuery()
+
+            cmd_mysql = New MySqlCommand("use hd35ap_s;", MySQL_AuditTrail_Connection)
+            cmd_mysql.ExecuteNonQuery()
+
+        Catch ex As Exception
+            ' If the server or database cannot be reached, the entry is dropped and no refresh is
+            ' flagged.
+            Exit Sub
+        End Try
+
+        Try
+
+            str_cmd = ""
+            str_cmd = "create table if not exists " + dbase + ".audit_trail_rev2 (" + vbCrLf
+            str_cmd += "date_time datetime," + vbCrLf
+            str_cmd += "date_time_double double," + vbCrLf
+            str_cmd += "computer varchar(255)," + vbCrLf
+            str_cmd += "user varchar(255)," + vbCrLf
+            str_cmd += "access_point varchar(10)," + vbCrLf
+            str_cmd += "category varchar(255)," + vbCrLf
+            str_cmd += "remark varchar(255)," + vbCrLf
+            str_cmd += "old_data varchar(255)," + vbCrLf
+            str_cmd += "new_data varchar(255)," + vbCrLf
+            ' The key is the OLE Automation date alone, so a second entry with the same _date is
+            ' rejected, and the insert error is swallowed below.
+            str_cmd += "primary key (date_time_double)) " + vbCrLf
+            str_cmd += ";"
+            Dim cmd_mysql As New MySqlCommand(str_cmd, MySQL_AuditTrail_Connection)
+            cmd_mysql.ExecuteNonQuery()
+
+        Catch ex As Exception
+        End Try
+
+
+        dt_mysql = ""
+        idx_dta = 0
+        idx_dta_mysql = ""
+
+        Try
+
+            ' Two-digit year, then month, day, hour, minute and second: 12 digits, which MySQL
+            ' reads as YYMMDDhhmmss. The year is padded to four digits first, so Substring(2)
+            ' always keeps the last two.
+            dt_mysql = String.Format("{0:0000}", _date.Year).Substring(2) & _
+                        String.Format("{0:00}", _date.Month) & _
+                        String.Format("{0:00}", _date.Day) & _
+                        String.Format("{0:00}", _date.Hour) & _
+                        String.Format("{0:00}", _date.Minute) & _
+                        String.Format("{0:00}", _date.Second)
+
+            idx_dta = _date.ToOADate
+            idx_dta_mysql = idx_dta.ToString
+            'formattazione 
+
+            If SeparatoreDecimale <> "." Then
+                idx_dta_mysql = idx_dta_mysql.Replace(SeparatoreDecimale, ".")
+            End If
+
+            Dim str_val As String = " (date_time,date_time_double,computer,user,access_point,category,remark,old_data,new_data) values (" + _
+                    "@date_time,@date_time_double,@computer,@user,@access_point,@category,@remark,@old_data,@new_data);"
+
+            str_cmd = "insert into " + dbase + ".audit_trail_rev2" + str_val
+            Dim cmd_mysql As New MySqlCommand(str_cmd, MySQL_AuditTrail_Connection)
+            cmd_mysql.Parameters.AddWithValue("@date_time", dt_mysql)
+            cmd_mysql.Parameters.AddWithValue("@date_time_double", idx_dta_mysql)
+            cmd_mysql.Parameters.AddWithValue("@computer", _computer)
+            cmd_mysql.Parameters.AddWithValue("@user", _user)
+            cmd_mysql.Parameters.AddWithValue("@access_point", title_user)
+            cmd_mysql.Parameters.AddWithValue("@category", _category)
+            cmd_mysql.Parameters.AddWithValue("@remark", _remark)
+            cmd_mysql.Parameters.AddWithValue("@old_data", _old_data)
+            cmd_mysql.Parameters.AddWithValue("@new_data", _new_data)
+            cmd_mysql.ExecuteNonQuery()
+
+        Catch ex As Exception
+        End Try
+
+        MySQL_AuditTrail_Connection.Close()
+
+        ' Set whenever the connection opened, even if the table creation or the insert failed.
+        fg_refresh_AuditTrail = True
+
     End Sub
 
 End Module
