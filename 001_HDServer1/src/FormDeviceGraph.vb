@@ -698,8 +698,7 @@ Public Class FormDeviceGraph
         End Try
         Return valore
     End Function
-    Private Function CalcTimeScroll() As TimeSpan
-        Dim scale_refresh = 3
+    Friend Shared Function CalcTimeScroll(Optional ByVal scale_refresh As Integer = 3) As TimeSpan
         Dim pp As New TimeSpan(0, 0, 0, 0)
         Select Case scale_refresh
             Case 0
@@ -774,7 +773,7 @@ Public Class FormDeviceGraph
                 Exit For
             End If
         Next
-        Dim new_color_text As String = dc.Rows(y_color)("color").ToString.Trim
+        Dim new_color_text As String = If(dc.Rows.Count > 0, dc.Rows(y_color)("color").ToString.Trim, "0")
         Dim new_color As Integer = Convert.ToInt32(new_color_text)
         For yy = 0 To ds.Rows.Count - 1
             Dim xt As DateTime = Convert.ToDateTime(ds.Rows(yy).ItemArray(0))
@@ -889,6 +888,7 @@ Public Class FormDeviceGraph
             SplitContainer1.Panel2Collapsed = False
             ' carica dati counti energia
             BindingSource1.DataSource = ds_data
+            dataGridView_Data(0).DataSource = Nothing : dataGridView_Data(0).DataSource = BindingSource1 ' Mono's grid misses the new list otherwise
             Dim indice As Integer = 0
             For ch = 0 To ds_data.Columns.Count - 1
                 ' gestione colonne edit incorrette
@@ -956,7 +956,7 @@ Public Class FormDeviceGraph
 
         mySQLConnection.Dispose()
 
-        Return ds.Tables(0)
+        Return If(ds.Tables.Count > 0, ds.Tables(0), New DataTable) ' no yaxis_ table: no colour rows
 
     End Function
     Private Sub FormGraphLite_Load(sender As Object, e As EventArgs) Handles MyBase.Load

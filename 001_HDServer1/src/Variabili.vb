@@ -9,7 +9,7 @@ Public Module Variabili
     Public key(23) As Byte
     Public iv(7) As Byte
     Public tmpHash() As Byte = {}
-    ' activation energy (J/mol) / gas constant (J/mol/K) of the mean kinetic temperature
+    ' activation energy of the mean kinetic temperature in kJ/mol, as FormDeviceGraph's R is in kJ/mol/K (H/R = 10000 K)
     Public delta_H As Double = 83.14472
     Public Info_Activity As struct_Activity
     Public Info_USER As struct_User
@@ -198,7 +198,7 @@ Public Module Variabili
     Public form_device_dashboard As FormDeviceMonitor() = {}
     Public form_graph As FormDeviceGraph() = {}
     Public form_graph_dashboard As FormDeviceGraph() = {}
-    Public form_height As Integer
+    Public form_height As Integer = 400
     Public formdevice_height As Integer
     Public formdevice_width As Integer
     Public formdevice_x As Integer

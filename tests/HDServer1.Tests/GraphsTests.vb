@@ -1,0 +1,120 @@
+Public Class GraphsTests
+
+    ' The main window started on two devices (readings at the given times), in the Graphs view.
+    Private Function Grafici(ParamArray letture() As DateTime) As FormStartStopMonitor
+        Avvia()
+        Dim f As New FormStartStopMonitor
+        NuoviDevice(f, "11111111", "22222222")
+        Esegui("update hd35ap_s.infonet_server set color_1 = -16776961, color_2 = -16744448, type_3 = 255, type_4 = 255, type_5 = 255, type_6 = 255, type_7 = 255, type_8 = 255, type_9 = 255, type_10 = 255, type_11 = 255, type_12 = 255")
+        For Each t As DateTime In letture
+            NuovaLettura("11111111", t, 20, 50)
+            NuovaLettura("22222222", t, 21, 51)
+        Next
+        f.Show()
+        Application.DoEvents()
+        CType(f.GetType().GetField("_timer1", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), Timer).Stop()
+        f.Timer2.Stop()
+        f.ToolStripButton_graphs.PerformClick()
+        Return f
+    End Function
+
+    Private Function Dal() As DateTime
+        Return DateTime.ParseExact(From_DateMySQL, "yyMMddHHmmss", Nothing)
+    End Function
+
+    Private Function Al() As DateTime
+        Return DateTime.ParseExact(To_DateMySQL, "yyMMddHHmmss", Nothing)
+    End Function
+
+    ' From/To typed in the pickers, then the From-To button.
+    Private Sub DalAl(ByVal f As FormStartStopMonitor, ByVal da As DateTime, ByVal a As DateTime)
+        f.DateTimePicker1.Value = da
+        f.DateTimePicker2.Value = da
+        f.DateTimePicker3.Value = a
+        f.DateTimePicker4.Value = a
+        f.Bt_from_to.PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub RangeGraphsOnlyTheRowsInside()
+        Dim f = Grafici(Enumerable.Range(0, 289).Select(Function(k) Today.AddDays(-2).AddMinutes(10 * k)).ToArray)
+        Try
+            DalAl(f, Today.AddDays(-1), Today.AddSeconds(-1))
+            For Each sn As String In {"11111111", "22222222"}
+                Dim righe As DataTable = ds_data_aggregate_server.Tables(sn)
+                Assert.Equal(144, righe.Rows.Count)
+                Assert.Equal(Today.AddDays(-1), CDate(righe.Rows(0)("date_time")))
+                Assert.Equal(Today.AddMinutes(-10), CDate(righe.Rows(143)("date_time")))
+                Assert.Equal(144, ds_data.Tables(sn).Rows.Count)
+            Next
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub LastHourEndsNow()
+        Dim f = Grafici(Now.AddMinutes(-30), Now.AddHours(-2))
+        Try
+            f.ComboBox_SelectInterval.SelectedIndex = 0
+            Assert.InRange((Now - Al()).TotalSeconds, 0, 5)
+            Assert.Equal(TimeSpan.FromHours(1), Al() - Dal())
+            Assert.Equal(1, ds_data_aggregate_server.Tables("11111111").Rows.Count)
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ScrollMovesBothDatesByTheStep()
+        Dim f = Grafici()
+        Try
+            f.Bt_last.PerformClick()
+            Dim dal0 As DateTime = Dal(), al0 As DateTime = Al()
+            f.Bt_scroll_left.PerformClick()
+            Assert.Equal(dal0.AddDays(-1), Dal())
+            Assert.Equal(al0.AddDays(-1), Al())
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub NewScaleAndColourAreStored()
+        Dim f = Grafici()
+        Dim t As New Timer With {.Interval = 300}
+        AddHandler t.Tick, Sub()
+                               t.Stop()
+                               Dim d = Application.OpenForms.OfType(Of FormSet_MIN_MAX_Color).First
+                               d.dataGridView_SelectColor.Rows(0).Cells("max_y").Value = "30"
+                               d.dataGridView_SelectColor.Rows(0).Cells("bt_color").Style.BackColor = Color.Red
+                               Chiama(d, "save_infonet_server")
+                               d.Close()
+                           End Sub
+        Try
+            t.Start()
+            f.ToolStripButton_min_max.PerformClick()
+            Dim r As DataRow = Leggi("select max_y_1, color_1 from hd35ap_s.infonet_server where instrsn = @p0", "11111111").Rows(0)
+            Assert.Equal(300.0, CDbl(r("max_y_1")))
+            Assert.Equal(Color.Red.ToArgb, CInt(r("color_1")))
+            Assert.True(fg_reload_value)
+        Finally
+            fg_reset_visualizzazioni = False
+            f.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub EmptyRangeDrawsNothing()
+        Dim f = Grafici(Now.AddMinutes(-5))
+        Try
+            Esegui("drop database ap_AP22222222")
+            DalAl(f, Today.AddYears(-1), Today.AddYears(-1).AddDays(1))
+            Assert.Equal(0, ds_data_aggregate_server.Tables("11111111").Rows.Count)
+            Assert.False(ds_data_aggregate_server.Tables.Contains("22222222"))
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
+
+End Class
