@@ -6,8 +6,14 @@ dotnet build HDServer1.sln -c Release -v q -nologo
 runner=$(ls ${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
 export MONO_IOMAP=all
 set +e
-xvfb-run -a mono "$runner" tests/HDServer1.Tests/bin/Release/net48/HDServer1.Tests.dll -parallel none -xml /tmp/hdserver1-tests.xml
-rc=$?
+for attempt in 1 2; do
+  rm -f /tmp/hdserver1-tests.xml
+  timeout -k 10 600 xvfb-run -a mono "$runner" tests/HDServer1.Tests/bin/Release/net48/HDServer1.Tests.dll -parallel none -xml /tmp/hdserver1-tests.xml
+  rc=$?
+  # mono with libgdiplus now and then aborts natively (double free) and hangs: such a run leaves no results
+  [ -s /tmp/hdserver1-tests.xml ] && break
+  echo "the test run ended without results (exit $rc): running it once more"
+done
 set -e
 python3 - <<'PY'
 import xml.etree.ElementTree as E

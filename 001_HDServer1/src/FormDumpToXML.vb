@@ -6,7 +6,7 @@ Public Class FormDumpToXML
         s = String.Format("{0:0000}-{1:00}-{2:00} {3:00}:{4:00}:{5:00}", datex.Year, datex.Month, datex.Day, datex.Hour, datex.Minute, datex.Second)
         Return s
     End Function
-    Private Function CreaXML() As String
+    Friend Function CreaXML() As String
 
         'Ex. Of Excel XML https://msdn.microsoft.com/ru-ru/library/aa140066(office.10).aspx
         Dim FileXML As String = ""
@@ -244,6 +244,6 @@ Public Class FormDumpToXML
     End Sub
     Private Sub CreaPDF()
         ' This opens the PDF setup dialog modally and returns only after it is closed.
-        DocumentPdf_Setup.ShowDialog()
+        CType(Owner, FormStartStopMonitor).StampaPdf()
     End Sub
 End Class

@@ -94,6 +94,7 @@ Partial Class FormExportData
         Me.Bt_exit.Size = New System.Drawing.Size(74, 50)
         Me.Bt_exit.TabIndex = 24
         Me.Bt_exit.Text = "Exit"
+        Me.Bt_exit.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.Bt_exit.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
         Me.Bt_exit.UseVisualStyleBackColor = False
         '
@@ -109,6 +110,7 @@ Partial Class FormExportData
         Me.Bt_save.Size = New System.Drawing.Size(74, 50)
         Me.Bt_save.TabIndex = 25
         Me.Bt_save.Text = "Save"
+        Me.Bt_save.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.Bt_save.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
         Me.Bt_save.UseVisualStyleBackColor = False
         '

@@ -2,16 +2,55 @@ Imports MySql.Data.MySqlClient
 
 Partial Public Class FormStartStopMonitor
 
+    ''' <summary>
+    ''' Lists the saved configurations (name, last date) from infonet_server_list, creating the
+    ''' table on first use with the base configuration "infonet_server" as id 1.
+    ''' </summary>
     Private Sub Refresh_file_list()
-        Throw New NotImplementedException("Saved configurations: list, open, save, save as, delete")
+        If Not Variabili.fg_mysql_connected_monitor Then Exit Sub
+        Try
+            Using conn As New MySqlConnection(connStr_MySQL)
+                conn.Open()
+                Dim cmd As New MySqlCommand("create table if not exists hd35ap_s.infonet_server_list (id int not null auto_increment, name varchar(255) not null, last_date datetime null default null, primary key (id), unique key (name));" &
+                                            "insert ignore into hd35ap_s.infonet_server_list (id, name, last_date) values (1, 'infonet_server', now());", conn)
+                cmd.ExecuteNonQuery()
+                ds_infonet_server_list.Tables.Clear()
+                Dim da As New MySqlDataAdapter("select id, name, last_date from hd35ap_s.infonet_server_list order by id;", conn)
+                da.Fill(ds_infonet_server_list, "infonet_server_list")
+            End Using
+        Catch ex As Exception
+            Exit Sub
+        End Try
+        ListView_files.Items.Clear()
+        For Each r As DataRow In ds_infonet_server_list.Tables("infonet_server_list").Rows
+            ListView_files.Items.Add(New ListViewItem({r("name").ToString, r("last_date").ToString}))
+        Next
     End Sub
 
     Private Sub DeleteConfiguration()
-        Throw New NotImplementedException("Saved configurations: list, open, save, save as, delete")
+        deleteFile(ListView_files.SelectedItems(0).Text)
+        Refresh_file_list()
     End Sub
 
+    ''' <summary>
+    ''' In 21 CFR Part 11 mode asks the user's password (Form_Request_Password); otherwise passes.
+    ''' </summary>
     Private Function verificaPassword() As Boolean
-        Throw New NotImplementedException("Saved configurations: list, open, save, save as, delete")
+        If Not fg_CFR21_part11 Then Return True
+        fg_verify_Password = -2
+        Form_Request_Password.ShowDialog()
+        If fg_verify_Password = 0 Then Return True
+        If fg_verify_Password <> -2 Then MessageBox.Show(StringaTesto(2742), "HDServer1", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        Return False
     End Function
+
+    ''' <summary>
+    ''' Saves the layout into the open configuration without asking; the reserved base
+    ''' configuration goes through Save as.
+    ''' </summary>
+    Private Sub ToolStripButton_save_Click(sender As Object, e As EventArgs) Handles ToolStripButton_save.Click
+        If verificaPassword() = False Then Exit Sub
+        saveconfigAs(If(Label_device_list.Text = "infonet_server", "", Label_device_list.Text))
+    End Sub
 
 End Class

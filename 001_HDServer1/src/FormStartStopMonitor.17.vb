@@ -9,6 +9,7 @@ Partial Public Class FormStartStopMonitor
         Using f As New FormDeviceSetup
             f.ShowDialog(Me)
         End Using
+        RefreshfromDB()
     End Sub
 
 End Class

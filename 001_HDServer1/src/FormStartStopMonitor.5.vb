@@ -178,6 +178,7 @@ Partial Public Class FormStartStopMonitor
             Me.TopMost = False
 
             Refresh_dashboard_list()
+            Refresh_file_list()
             fg_load = False
             If ListView_devices.Items.Count > 0 Then
                 ListView_devices.Items(0).Selected = True

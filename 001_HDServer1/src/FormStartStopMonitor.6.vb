@@ -107,7 +107,7 @@ Partial Public Class FormStartStopMonitor
     ''' its device and graph window bounds, into a DataSet. It then stores them under that name. It
     ''' does nothing when the monitor has no MySQL connection.
     ''' </summary>
-    Private Sub saveconfigAs()
+    Private Sub saveconfigAs(Optional nome As String = "")
         Dim ds21 As New DataSet
         Dim command As MySqlCommand
         Dim query_str As String
@@ -125,10 +125,12 @@ Partial Public Class FormStartStopMonitor
         Me.Cursor = Cursors.WaitCursor
         ' FormSaveAs sets nameSaveAs. Clearing it first means a closed or cancelled dialog leaves
         ' it empty and skips the save.
-        nameSaveAs = ""
+        nameSaveAs = nome
+        If nome = "" Then
         FormSaveAs.TextBox_fileName.Text = Label_device_list.Text
         FormSaveAs.TextBox_fileName.Select()
         FormSaveAs.ShowDialog()
+        End If
         If nameSaveAs <> "" Then
             ds21.Clear()
             mysql_cn_p = New MySqlConnection(connStr_MySQL)

@@ -11,7 +11,7 @@ Imports iTextSharp.text.html
 Partial Public Class FormStartStopMonitor
     Inherits Form
 
-    Private Sub StampaPdf()
+    Friend Sub StampaPdf()
 
         ' Stays empty until the file name is built. It is only used after the PDF has been
         ' written.
@@ -310,7 +310,7 @@ Partial Public Class FormStartStopMonitor
 
                         For i As Integer = 0 To form_graph(c1).dataGridView_Data.Length - 1
 
-                            elenco_dati_(c2) = New DataGridView
+                            elenco_dati_(c2) = New DataGridView With {.AllowUserToAddRows = False}
                             elenco_dati_(c2).Name = String.Format("database-{0}-{1}", db_name_1(0).Trim, db_name_1(1).Trim)
 
                             ' Only visible columns are copied, as new columns built from the same

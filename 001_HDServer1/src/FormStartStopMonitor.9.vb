@@ -63,6 +63,7 @@ Partial Public Class FormStartStopMonitor
                     End If
                 Next
             Next
+            parentForm.Bt_dump.Enabled = Variabili.ds_data.Tables.Count > 0
         End Sub
     End Class
 End Class

@@ -327,7 +327,6 @@ Public Module Variabili
         SeparatoreDecimale = culture.NumberFormat.NumberDecimalSeparator
         SeparatoreData = culture.DateTimeFormat.DateSeparator
         SeparatoreOre = culture.DateTimeFormat.TimeSeparator
-        SeparatoreElenco = culture.TextInfo.ListSeparator
         Language = LeggiImpostazione("Language.txt", "ENG")
         CaricaLabel_Dizionario()
         Dim mysql() As String = LeggiImpostazione("MySQL.txt", "127.0.0.1;3306;hdserver;hdserver").Split(";"c)

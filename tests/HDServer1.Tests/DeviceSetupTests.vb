@@ -35,18 +35,7 @@ Public Class DeviceSetupTests
     ' The stand-in playing this device on the loopback port.
     Private Sub AvviaDevice()
         logDevice = Path.GetTempFileName()
-        Dim exe As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../../stubs/DeviceStandIn/bin/Release/net48/DeviceStandIn.exe")
-        device = Process.Start(New ProcessStartInfo("mono", String.Format("""{0}"" 127.0.0.1 {1} 120 --log ""{2}"" --ed-serial {3} --ed-mac 0000{3} --ap-mac AP{3}", exe, porta, logDevice, Sn)) With {.UseShellExecute = False})
-        Attendi(Function() File.ReadAllText(logDevice).Contains("listening"))
-    End Sub
-
-    Private Shared Sub Attendi(ByVal condizione As Func(Of Boolean), Optional ByVal secondi As Integer = 30)
-        Dim fine As DateTime = Now.AddSeconds(secondi)
-        While Not condizione() AndAlso Now < fine
-            Application.DoEvents()
-            Threading.Thread.Sleep(10)
-        End While
-        Assert.True(condizione())
+        device = StandIn("DeviceStandIn", String.Format("127.0.0.1 {0} 120 --log ""{1}"" --ed-serial {2} --ed-mac 0000{2} --ap-mac AP{2}", porta, logDevice, Sn))
     End Sub
 
     Private Shared Function C(ByVal f As Form, ByVal nome As String) As Object

@@ -2,18 +2,11 @@ Public Class GraphsTests
 
     ' The main window started on two devices (readings at the given times), in the Graphs view.
     Private Function Grafici(ParamArray letture() As DateTime) As FormStartStopMonitor
-        Avvia()
-        Dim f As New FormStartStopMonitor
-        NuoviDevice(f, "11111111", "22222222")
-        Esegui("update hd35ap_s.infonet_server set color_1 = -16776961, color_2 = -16744448, type_3 = 255, type_4 = 255, type_5 = 255, type_6 = 255, type_7 = 255, type_8 = 255, type_9 = 255, type_10 = 255, type_11 = 255, type_12 = 255")
+        Dim f As FormStartStopMonitor = Monitor("11111111", "22222222")
         For Each t As DateTime In letture
             NuovaLettura("11111111", t, 20, 50)
             NuovaLettura("22222222", t, 21, 51)
         Next
-        f.Show()
-        Application.DoEvents()
-        CType(f.GetType().GetField("_timer1", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), Timer).Stop()
-        f.Timer2.Stop()
         f.ToolStripButton_graphs.PerformClick()
         Return f
     End Function

@@ -2,21 +2,6 @@ Imports Dundas.Gauges.WinControl
 
 Public Class MonitorTests
 
-    ' The main window as the program starts it: settings loaded, MySQL connected, devices listed, gauges fed.
-    Private Function Avvia(ParamArray seriali() As String) As FormStartStopMonitor
-        TestDb.Avvia()
-        Variabili.Language = "ENG"
-        CaricaLabel_Dizionario()
-        Dim f As New FormStartStopMonitor
-        TestDb.NuoviDevice(f, seriali)
-        f.Show()
-        Application.DoEvents()
-        ' the tests run the timers' work themselves
-        CType(f.GetType().GetField("_timer1", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), Timer).Stop()
-        f.Timer2.Stop()
-        Return f
-    End Function
-
     Private Function Gauge(ByVal device As Integer, ByVal canale As Integer) As Double
         Return form_device(device).GaugeContainer(canale).NumericIndicators.Item("NumericIndicator1").Value
     End Function
@@ -28,7 +13,7 @@ Public Class MonitorTests
 
     <Fact>
     Public Sub StartShowsDevicesAndTheirLatestReadings()
-        Dim f = Avvia("11111111", "22222222")
+        Dim f = Monitor("11111111", "22222222")
         Try
             Assert.Equal(2, f.ListView_devices.Items.Count)
             Assert.Equal(Color.Green, f.MySQL_status.BackColor)
@@ -50,7 +35,7 @@ Public Class MonitorTests
 
     <Fact>
     Public Sub ArrangeTheMonitor()
-        Dim f = Avvia("11111111", "22222222")
+        Dim f = Monitor("11111111", "22222222")
         Try
             f.ListView_devices.Items(1).Checked = False
             Assert.Equal("0", ds_infonet_server.Tables("infonet_server").Rows(1)("fgViewSN").ToString)
@@ -70,7 +55,7 @@ Public Class MonitorTests
 
     <Fact>
     Public Sub LanguageSwitchRewritesTextsAndLanguageFile()
-        Dim f = Avvia("11111111")
+        Dim f = Monitor("11111111")
         Try
             f.DeutchToolStripMenuItem.PerformClick()
             Assert.Equal("TED", File.ReadAllText(DirectoryIni & "Language.txt").Trim)
@@ -85,7 +70,7 @@ Public Class MonitorTests
 
     <Fact>
     Public Sub NewConfigurationIsSeenAndAccepted()
-        Dim f = Avvia("11111111")
+        Dim f = Monitor("11111111")
         Try
             Chiama(f, "New_HASH_infonet_server")
             TestDb.Esegui("update hd35ap_s.infonet_server set usercode = 'Moved'")
@@ -102,7 +87,7 @@ Public Class MonitorTests
 
     <Fact>
     Public Sub WrongPasswordTurnsTheStatusRed()
-        Dim f = Avvia("11111111")
+        Dim f = Monitor("11111111")
         Dim password As String = Password_MySQL_Text
         Try
             Password_MySQL_Text = "wrong"

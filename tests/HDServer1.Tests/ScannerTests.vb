@@ -2,8 +2,14 @@ Imports System.Reflection
 Imports HDServer1.IpScanner
 
 Public Class ScannerTests
+    Implements IDisposable
 
     Private Const Porta As Integer = 15200
+
+    ' frmMain sets DirectoryIni in its own (Windows) form: the other tests get the start-up value back.
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Variabili.CaricaImpostazioni()
+    End Sub
 
     Private Function Campo(ByVal f As frmMain, ByVal nome As String) As Object
         Return GetType(frmMain).GetField(nome, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)
@@ -15,18 +21,9 @@ Public Class ScannerTests
 
     ' A device stand-in on a loopback address (its own program in stubs/).
     Private Function Device(ByVal ip As String, ByVal log As String, ParamArray altro() As String) As Process
-        Dim exe As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "..", "stubs", "DeviceStandIn", "bin", "Release", "net48", "DeviceStandIn.exe")
         File.Delete(log)
-        Return Process.Start(New ProcessStartInfo("mono", String.Join(" ", {exe, ip, Porta.ToString, "60", "--log", log}.Concat(altro))) With {.UseShellExecute = False})
+        Return StandIn("DeviceStandIn", String.Join(" ", {ip, Porta.ToString, "60", "--log", log}.Concat(altro)))
     End Function
-
-    Private Sub Attendi(ByVal f As frmMain, ByVal pronto As Func(Of Boolean))
-        Dim fine As DateTime = Now.AddSeconds(30)
-        Do Until pronto() OrElse Now > fine
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        Loop
-    End Sub
 
     <Fact>
     Public Sub StartShowsTheInterfacesInTheLanguage()
@@ -53,7 +50,6 @@ Public Class ScannerTests
         Dim logs = {Path.GetTempPath & "dev1.log", Path.GetTempPath & "dev2.log"}
         Dim devices = {Device("127.0.0.1", logs(0), "--serial", "11111111"), Device("127.0.0.2", logs(1), "--serial", "22222222", "--refuse-password")}
         Try
-            Threading.Thread.Sleep(1500)
             Using f As New frmMain
                 f.Show()
                 Application.DoEvents()
@@ -62,7 +58,7 @@ Public Class ScannerTests
                 CType(Campo(f, "chkMacList"), CheckBox).Checked = False
                 Premi(f, "cmdScan_Click")
                 Dim hosts = CType(Campo(f, "lvwHosts"), ListView)
-                Attendi(f, Function() CType(Campo(f, "cmdScan"), Button).Enabled)
+                Attendi(Function() CType(Campo(f, "cmdScan"), Button).Enabled)
                 Assert.Equal(2, hosts.Items.Count)
                 Assert.Equal({"11111111", "22222222"}, hosts.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(3).Text).ToArray)
                 Premi(f, "Tb_select_None_parameters_Click")
@@ -70,13 +66,13 @@ Public Class ScannerTests
                 Premi(f, "Tb_select_All_parameters_Click")
                 Assert.Equal(2, hosts.CheckedItems.Count)
                 Premi(f, "ToolStripButton_SendIP_Click")
-                Attendi(f, Function() hosts.Items(1).BackColor = Color.Orange)
+                Attendi(Function() hosts.Items(1).BackColor = Color.Orange)
                 Assert.Equal(Color.LightGreen, hosts.Items(0).BackColor)
                 Assert.Equal(Color.Orange, hosts.Items(1).BackColor)
                 Assert.Contains("DGsP;1", File.ReadAllText(logs(0)))
                 hosts.Items(1).Checked = False
                 Premi(f, "bt_IP_Disconnect_Click")
-                Attendi(f, Function() File.ReadAllText(logs(0)).Contains("DGsP;0"))
+                Attendi(Function() File.ReadAllText(logs(0)).Contains("DGsP;0"))
                 Assert.Contains("DGsP;0", File.ReadAllText(logs(0)))
             End Using
         Finally

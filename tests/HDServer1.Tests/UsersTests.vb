@@ -132,9 +132,7 @@ Public Class UsersTests
     <Fact>
     Public Sub KeyCheckRefusedByTheKeyServer()
         TestDb.Avvia()
-        Dim exe As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../../stubs/KeyServerStandIn/bin/Release/net48/KeyServerStandIn.exe"))
-        Using server = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("mono", """" & exe & """ 15151 30") With {.UseShellExecute = False})
-            Threading.Thread.Sleep(1500)
+        Using server = StandIn("KeyServerStandIn", "15151 30")
             fg_kwkey_cfr = True
             Using f As New Form_Sok
                 f.TextBox1B_1.Text = "127.0.0.1"
