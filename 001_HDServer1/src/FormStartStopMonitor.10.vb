@@ -118,24 +118,32 @@ Partial Public Class FormStartStopMonitor
     ''' Lists the dashboards of hd35ap_s.dashboard_list (name, date; Tag = id).
     ''' </summary>
     Private Sub Refresh_dashboard_list()
-        ListView_dashboards.Items.Clear()
+        Leggi_elenco(ListView_dashboards, ds_dashboard_list, "dashboard_list", "", "name")
+    End Sub
+
+    ''' <summary>
+    ''' Fills lista with name and last_date of the rows of hd35ap_s.tabella (Tag = id), creating the
+    ''' table first when it is new (extra: SQL run after the creation).
+    ''' </summary>
+    Private Sub Leggi_elenco(ByVal lista As ListView, ByVal ds As DataSet, ByVal tabella As String, ByVal extra As String, ByVal ordine As String)
+        lista.Items.Clear()
         If Not Variabili.fg_mysql_connected_monitor Then Exit Sub
         Try
             Using conn As New MySqlConnection(connStr_MySQL)
                 conn.Open()
-                Dim cmd As New MySqlCommand("create table if not exists hd35ap_s.dashboard_list (id int not null auto_increment, name varchar(255) not null, last_date datetime null default null, primary key (id), unique key (name));", conn)
+                Dim cmd As New MySqlCommand("create table if not exists hd35ap_s." & tabella & " (id int not null auto_increment, name varchar(255) not null, last_date datetime null default null, primary key (id), unique key (name));" & extra, conn)
                 cmd.ExecuteNonQuery()
-                ds_dashboard_list.Tables.Clear()
-                Dim da As New MySqlDataAdapter("select id, name, last_date from hd35ap_s.dashboard_list order by name;", conn)
-                da.Fill(ds_dashboard_list, "dashboard_list")
+                ds.Tables.Clear()
+                Dim da As New MySqlDataAdapter("select id, name, last_date from hd35ap_s." & tabella & " order by " & ordine & ";", conn)
+                da.Fill(ds, tabella)
             End Using
         Catch ex As Exception
             Exit Sub
         End Try
-        For Each r As DataRow In ds_dashboard_list.Tables("dashboard_list").Rows
+        For Each r As DataRow In ds.Tables(tabella).Rows
             Dim lvi As New ListViewItem({r("name").ToString, r("last_date").ToString}, 2)
             lvi.Tag = r("id").ToString
-            ListView_dashboards.Items.Add(lvi)
+            lista.Items.Add(lvi)
         Next
     End Sub
 

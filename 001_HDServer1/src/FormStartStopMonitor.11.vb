@@ -7,24 +7,7 @@ Partial Public Class FormStartStopMonitor
     ''' table on first use with the base configuration "infonet_server" as id 1.
     ''' </summary>
     Private Sub Refresh_file_list()
-        If Not Variabili.fg_mysql_connected_monitor Then Exit Sub
-        Try
-            Using conn As New MySqlConnection(connStr_MySQL)
-                conn.Open()
-                Dim cmd As New MySqlCommand("create table if not exists hd35ap_s.infonet_server_list (id int not null auto_increment, name varchar(255) not null, last_date datetime null default null, primary key (id), unique key (name));" &
-                                            "insert ignore into hd35ap_s.infonet_server_list (id, name, last_date) values (1, 'infonet_server', now());", conn)
-                cmd.ExecuteNonQuery()
-                ds_infonet_server_list.Tables.Clear()
-                Dim da As New MySqlDataAdapter("select id, name, last_date from hd35ap_s.infonet_server_list order by id;", conn)
-                da.Fill(ds_infonet_server_list, "infonet_server_list")
-            End Using
-        Catch ex As Exception
-            Exit Sub
-        End Try
-        ListView_files.Items.Clear()
-        For Each r As DataRow In ds_infonet_server_list.Tables("infonet_server_list").Rows
-            ListView_files.Items.Add(New ListViewItem({r("name").ToString, r("last_date").ToString}))
-        Next
+        Leggi_elenco(ListView_files, ds_infonet_server_list, "infonet_server_list", "insert ignore into hd35ap_s.infonet_server_list (id, name, last_date) values (1, 'infonet_server', now());", "id")
     End Sub
 
     Private Sub DeleteConfiguration()
