@@ -466,8 +466,8 @@ Partial Public Class FormStartStopMonitor
                 color_paramter.Width = 0
 
             Case 1
-                ViewGraph()
                 fg_View_global = 1
+                ViewGraph()
                 Label_data_view.Visible = True
                 ToolStrip_fromTo_date.Visible = True
                 ToolStripButton_min_max.Visible = True

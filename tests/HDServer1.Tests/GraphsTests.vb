@@ -46,6 +46,20 @@ Public Class GraphsTests
     End Sub
 
     <Fact>
+    Public Sub GraphsViewAfterDashboardsDrawsTheDevices()
+        Dim f = Monitor("11111111", "22222222")
+        Try
+            NuovaLettura("11111111", Now.AddMinutes(-30), 20, 50)
+            f.ToolStripButton_visualization.PerformClick()
+            ds_data = New DataSet
+            f.ToolStripButton_graphs.PerformClick()
+            Assert.Equal(1, ds_data.Tables("11111111").Rows.Count)
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub LastHourEndsNow()
         Dim f = Grafici(Now.AddMinutes(-30), Now.AddHours(-2))
         Try
