@@ -1,8 +1,6 @@
 Imports System.Text
 
 Public Class FormDeviceLayout
-    ' The address last handed to the browser.
-    Friend url As StringBuilder
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Dim street As String = TextBox_street.Text
@@ -14,7 +12,7 @@ Public Class FormDeviceLayout
 
             ' Fields go into the query in the order street, city, state, zip, each followed by
             ' ",+"; for example city Austin and zip 78701 give q=Austin,+78701,+.
-            url = New StringBuilder()
+            Dim url As New StringBuilder()
             url.Append("http://maps.google.com/maps?q=")
             If (TextBox_street.Text <> String.Empty) Then
                 url.Append(street + ",+")

@@ -367,11 +367,16 @@ Public Class FormDeviceMonitor
 #Region "PANEL TOP: MENU e FORM RESIZING"
 
     Private Sub panel_top_MouseDown(sender As Object, e As MouseEventArgs) Handles panel_top.MouseDown, Label_header_1.MouseDown, Label_header_2.MouseDown, Label_header_3.MouseDown, TableLayoutPanel2.MouseDown, TableLayoutPanel3.MouseDown, Lb_flag_1.MouseDown, Lb_flag_2.MouseDown, Panel_body.MouseDown
-        ReleaseCapture()
-        ' 0x112 is WM_SYSCOMMAND and 0xF012 is the move command that drags from the caption.
-        ' Capture is released first so the clicked control does not keep the mouse and block the
-        ' drag. This lets the borderless form be moved from its header and body.
-        SendMessage(Me.Handle, &H112, &HF012, 0)
+        Try
+            ReleaseCapture()
+            ' 0x112 is WM_SYSCOMMAND and 0xF012 is the move command that drags from the caption.
+            ' Capture is released first so the clicked control does not keep the mouse and block the
+            ' drag. This lets the borderless form be moved from its header and body.
+            SendMessage(Me.Handle, &H112, &HF012, 0)
+        Catch ex As EntryPointNotFoundException
+            ' no user32 (mono): the click still selects and opens the menu, only the drag is lost
+        Catch ex As DllNotFoundException
+        End Try
     End Sub
 
     Private Sub FormDeviceMonitor_MouseDown(sender As Object, e As MouseEventArgs) Handles Me.MouseDown

@@ -82,10 +82,15 @@ Public Class FormDeviceSizeSetup
     Private Sub Label_fileName_MouseDown(sender As Object, e As MouseEventArgs) Handles Label_fileName.MouseDown
         ' The label holds mouse capture after its MouseDown; capture must be released first or the
         ' move loop does not start.
-        ReleaseCapture()
-        ' WM_SYSCOMMAND with SC_MOVE plus the caption hit-test code starts the system move loop,
-        ' so dragging the borderless form's title label moves the window as if by a caption bar.
-        SendMessage(Handle, &H112, &HF012, 0)
+        Try
+            ReleaseCapture()
+            ' WM_SYSCOMMAND with SC_MOVE plus the caption hit-test code starts the system move loop,
+            ' so dragging the borderless form's title label moves the window as if by a caption bar.
+            SendMessage(Handle, &H112, &HF012, 0)
+        Catch ex As EntryPointNotFoundException
+            ' no user32 (mono): only the drag is lost
+        Catch ex As DllNotFoundException
+        End Try
 
     End Sub
 End Class

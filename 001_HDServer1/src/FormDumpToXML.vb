@@ -241,6 +241,14 @@ Public Class FormDumpToXML
         CreaPDF()
     End Sub
     Private Sub CreaTXT()
+        ' One tab-separated file per table, named as CreaXML names its files: column names, then one line per row.
+        For Each dt As DataTable In dtset.Tables
+            Dim righe As New List(Of String) From {String.Join(vbTab, dt.Columns.Cast(Of DataColumn).Select(Function(c) c.ColumnName))}
+            For Each r As DataRow In dt.Rows
+                righe.Add(String.Join(vbTab, r.ItemArray))
+            Next
+            File.WriteAllLines(DirectoryDati + $"HD-{dt.TableName}-{From_DateMySQL}-{To_DateMySQL}.txt", righe, System.Text.Encoding.UTF8)
+        Next
     End Sub
     Private Sub CreaPDF()
         ' This opens the PDF setup dialog modally and returns only after it is closed.

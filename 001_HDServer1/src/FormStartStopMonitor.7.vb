@@ -101,9 +101,10 @@ Partial Public Class FormStartStopMonitor
         Dim adapter_user = New MySqlDataAdapter(strUser, myConnS)
         Dim commandBuilder_user = New MySqlCommandBuilder(adapter_user)
         adapter_user.Fill(dt_user)
-        ' A role with no saved row yet gets every privilege, as User_management's own fallback gives.
+        ' A role with no saved row yet gets the privileges from index 5 on, as User_management's own
+        ' fallback gives; n01 to n03 are 0, not null, for its "= 1" checks.
         For Each dt As DataTable In {dt_admin, dt_superuser, dt_user}
-            If dt.Rows.Count = 0 Then dt.Rows.Add(dt.Columns.Cast(Of DataColumn).Select(Function(c) If(c.Ordinal < 2, Nothing, CObj(1UL))).ToArray())
+            If dt.Rows.Count = 0 Then dt.Rows.Add(dt.Columns.Cast(Of DataColumn).Select(Function(c) If(c.Ordinal < 2, Nothing, CObj(If(c.Ordinal < 5, 0UL, 1UL)))).ToArray())
         Next
 
         myConnS.Dispose()

@@ -398,28 +398,28 @@ Partial Public Class FormStartStopMonitor
         If fg_view_usercode = True Then
             UserCode.Width = UserCode_Width
         Else
-            ' Hiding keeps the current width before zeroing it, so turning the column back on
-            ' restores its previous size rather than a default.
-            UserCode_Width = UserCode.Width
+            ' Hiding keeps the current width, while the column shows, before zeroing it, so turning
+            ' the column back on restores its previous size rather than a default.
+            If UserCode.Width > 0 Then UserCode_Width = UserCode.Width
             UserCode.Width = 0
         End If
         If fg_view_groupname = True Then
             GroupName.Width = GroupName_Width
         Else
-            GroupName_Width = GroupName.Width
+            If GroupName.Width > 0 Then GroupName_Width = GroupName.Width
             GroupName.Width = 0
         End If
 
         If fg_view_serialnumber = True Then
             InstrSN.Width = Serialnumber_Width
         Else
-            Serialnumber_Width = InstrSN.Width
+            If InstrSN.Width > 0 Then Serialnumber_Width = InstrSN.Width
             InstrSN.Width = 0
         End If
         If fg_view_model = True Then
             InstrModel.Width = Model_Width
         Else
-            Model_Width = InstrModel.Width
+            If InstrModel.Width > 0 Then Model_Width = InstrModel.Width
             InstrModel.Width = 0
         End If
 

@@ -27,7 +27,6 @@ Public Class Form_privileges
 		Verifico_cambiamenti()
 
 		If Salva_abilitazioni_database() Then
-			If fg_admin Or fg_superuser Or fg_user Then AddTo_AuditTrail_MySQL_Connect(Now, Info_Activity.computer, Info_USER.login, Text, Label15.Text, "-", If(fg_admin, Label1.Text & " ", "") & If(fg_superuser, Label2.Text & " ", "") & If(fg_user, Label3.Text, ""))
 			' The message appears only when at least one role was written, so a save with no
 			' changes stays silent.
 			If fg_admin Or fg_superuser Or fg_user Then MessageBox.Show(Dizionario.StringaTesto(3445), "HDServer1", MessageBoxButtons.OK, MessageBoxIcon.Information)

@@ -251,7 +251,7 @@ Public Class TreeNodeTest
 
     ''' <summary>
     ''' Double-click and the Add menu share this handler. Level 0 opens the dialog with 2 and level
-    ''' 1 with 3; level 2 renames the parameter with FormNewName.
+    ''' 1 with 3; deeper nodes do nothing.
     ''' </summary>
     Private Sub Tb_new_Click(sender As System.Object, e As System.EventArgs) Handles treeView_dashboard.DoubleClick, AddToolStripMenuItem.Click
         Select Case treeView_dashboard.SelectedNode.Level
@@ -346,14 +346,6 @@ Public Class TreeNodeTest
                 Catch
                 End Try
 
-            Case 2
-                ' The parameter keeps what identifies it (Tag) and shows the new name.
-                newNameGraphMonitor = ""
-                Dim f As New FormNewName(0)
-                f.ShowDialog()
-                If newNameGraphMonitor = "" Then Exit Select
-                If treeView_dashboard.SelectedNode.Tag Is Nothing Then treeView_dashboard.SelectedNode.Tag = treeView_dashboard.SelectedNode.Text
-                treeView_dashboard.SelectedNode.Text = newNameGraphMonitor
         End Select
     End Sub
 

@@ -34,7 +34,6 @@ Public Module Variabili
     Public data_query As String()
     Public DirectoryDati As String
     Public DirectoryIni As String
-    Public ds_bravinex_server As DataSet = New DataSet
     Public ds_dashboard_list As DataSet = New DataSet
     Public ds_data As DataSet = New DataSet
     Public ds_data_aggregate_server As DataSet = New DataSet

@@ -1,6 +1,6 @@
 ''' <summary>
-''' Communication setup: the TCP port of this server (tcpclientport.txt, which the IP scanner hands to
-''' the devices) and the addresses of the devices of the open configuration.
+''' Communication setup: the devices' TCP port (tcpclientport.txt, which device setup and the IP scanner
+''' use to reach the devices) and the addresses of the devices of the open configuration.
 ''' </summary>
 Public Class frmServer
     Inherits Form

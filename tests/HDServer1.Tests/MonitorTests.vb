@@ -40,14 +40,40 @@ Public Class MonitorTests
             f.ListView_devices.Items(1).Checked = False
             Assert.Equal("0", ds_infonet_server.Tables("infonet_server").Rows(1)("fgViewSN").ToString)
             Assert.False(form_device(1).Visible)
+            ' a hidden column comes back with its width after another one is toggled
+            Dim larghezza As Integer = f.GroupName.Width
+            f.GroupnameToolStripMenuItem.PerformClick()
             f.UsercodeToolStripMenuItem.PerformClick()
             Assert.StartsWith("0;", File.ReadAllText(DirectoryIni & "View.txt"))
             f.UsercodeToolStripMenuItem.PerformClick()
             Assert.StartsWith("1;", File.ReadAllText(DirectoryIni & "View.txt"))
+            f.GroupnameToolStripMenuItem.PerformClick()
+            Assert.Equal(larghezza, f.GroupName.Width)
             SelectedGraph_index = 0
             Dim x As Integer = form_device(0).Left
             Chiama(f, "FormStartStopMonitor_KeyDown", f, New KeyEventArgs(Keys.Control Or Keys.Right))
             Assert.Equal(x + 1, form_device(0).Left)
+            ' a press on the header (select, menu) and on the Layout dialog's title: the drag is Windows' only
+            Dim d As FormDeviceMonitor = form_device(0)
+            Chiama(d, "panel_top_MouseDown", d.panel_top, New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0))
+            Dim errore As Exception = Nothing, titolo As String = Nothing
+            Using t As New Timer With {.Interval = 200}
+                AddHandler t.Tick, Sub()
+                                       Dim s = Application.OpenForms.OfType(Of FormDeviceSizeSetup).FirstOrDefault
+                                       If s Is Nothing Then Return
+                                       Try
+                                           Chiama(s, "Label_fileName_MouseDown", s.Label_fileName, New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+                                       Catch ex As Exception
+                                           errore = ex
+                                       End Try
+                                       titolo = s.Text
+                                       s.Close()
+                                   End Sub
+                t.Start()
+                d.Ts_LayoutSetup.PerformClick()
+            End Using
+            Assert.Null(errore)
+            Assert.Equal(d.Label_header_1.Text, titolo)
         Finally
             f.Dispose()
         End Try

@@ -80,9 +80,9 @@ Public Class ReportsTests
         End Try
     End Sub
 
-    ' The XML file of each graphed device, removed before the export.
-    Private Function FileXml() As String()
-        Dim files = {"11111111", "22222222"}.Select(Function(sn) String.Format("{0}HD-{1}-{2}-{3}.xml", DirectoryDati, sn, From_DateMySQL, To_DateMySQL)).ToArray()
+    ' The XML (or TXT) file of each graphed device, removed before the export.
+    Private Function FileXml(Optional ByVal estensione As String = "xml") As String()
+        Dim files = {"11111111", "22222222"}.Select(Function(sn) String.Format("{0}HD-{1}-{2}-{3}.{4}", DirectoryDati, sn, From_DateMySQL, To_DateMySQL, estensione)).ToArray()
         Array.ForEach(files, AddressOf File.Delete)
         Return files
     End Function
@@ -94,13 +94,22 @@ Public Class ReportsTests
     End Sub
 
     <Fact>
-    Public Sub DumpWritesOneXmlFilePerTable()
+    Public Sub DumpWritesOneXmlAndOneTxtFilePerTable()
         Dim f = Grafico()
         Try
             Assert.True(f.Bt_dump.Enabled)
-            Dim files = FileXml()
-            ConDialoghi(Sub() f.Bt_dump.PerformClick(), Sub(d) Premi(CType(d, FormDumpToXML).bt_xml, True))
+            Dim files = FileXml(), testi = FileXml("txt")
+            ConDialoghi(Sub() f.Bt_dump.PerformClick(),
+                        Sub(d)
+                            Premi(CType(d, FormDumpToXML).bt_xml)
+                            Premi(CType(d, FormDumpToXML).bt_txt, True)
+                        End Sub)
             VerificaXml(files)
+            For Each atteso In {"24.5", "21.5", "14.5", "11.5"}
+                Dim righe = File.ReadAllLines(testi(If(atteso.StartsWith("2"), 0, 1)))
+                Assert.Contains("date_time", righe(0).Split(vbTab))
+                Assert.Equal(1, righe.Skip(1).Count(Function(r) r.Split(vbTab).Contains(atteso)))
+            Next
         Finally
             f.Dispose()
         End Try

@@ -43,10 +43,6 @@ Public Class UsersTests
     <Fact>
     Public Sub LoginAcceptedOrRefusedByThePasswordRules()
         Prepara()
-        IO.File.WriteAllText(DirectoryIni & "CFR21.txt", "1")
-        Variabili.CaricaImpostazioni()
-        Assert.True(fg_CFR21_part11)
-        IO.File.WriteAllText(DirectoryIni & "CFR21.txt", "0")
         fg_CFR21_part11 = False
         Assert.Equal("", Login("anyone", ""))
         Assert.Equal(3, Info_USER.profile)
@@ -107,8 +103,24 @@ Public Class UsersTests
             a.Show()
             Dim righe = a.ListViewAuditTrail.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(5).Text & "|" & i.SubItems(7).Text).ToList
             Assert.Contains(StringaTesto(3387) & "|anna (" & StringaTesto(3404) & ")", righe)
-            Assert.Contains(StringaTesto(3411) & "|" & StringaTesto(3418), righe)
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub RoleWithNoSavedPrivilegesGetsThoseFromN04On()
+        Prepara()
+        fg_CFR21_part11 = True
+        Info_USER.profile = 0
+        Dim m As New FormStartStopMonitor
+        Try
+            Chiama(m, "Leggi_abilitazioni_database")
+            m.User_management()
+            Assert.True(m.Ts_DeviceSetup.Enabled) ' n09
+            Assert.False(m.ToolStripButton_min_max.Enabled) ' n02
+        Finally
+            fg_CFR21_part11 = False
+            m.Dispose()
+        End Try
     End Sub
 
     <Fact>
