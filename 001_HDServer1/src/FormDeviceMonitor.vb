@@ -374,7 +374,7 @@ Public Class FormDeviceMonitor
             ' drag. This lets the borderless form be moved from its header and body.
             SendMessage(Me.Handle, &H112, &HF012, 0)
         Catch ex As EntryPointNotFoundException
-            ' no user32 (mono): the click still selects and opens the menu, only the drag is lost
+            ' no user32 (mono): the press goes on (a right click opens the menu), only the drag is lost
         Catch ex As DllNotFoundException
         End Try
     End Sub

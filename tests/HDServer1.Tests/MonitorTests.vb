@@ -53,7 +53,7 @@ Public Class MonitorTests
             Dim x As Integer = form_device(0).Left
             Chiama(f, "FormStartStopMonitor_KeyDown", f, New KeyEventArgs(Keys.Control Or Keys.Right))
             Assert.Equal(x + 1, form_device(0).Left)
-            ' a press on the header (select, menu) and on the Layout dialog's title: the drag is Windows' only
+            ' a press on the header (its menu) and on the Layout dialog's title: the drag is Windows' only
             Dim d As FormDeviceMonitor = form_device(0)
             Chiama(d, "panel_top_MouseDown", d.panel_top, New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0))
             Dim errore As Exception = Nothing, titolo As String = Nothing
