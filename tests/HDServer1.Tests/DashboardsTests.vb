@@ -1,12 +1,19 @@
 Public Class DashboardsTests
+    Implements IDisposable
 
-    ' A monitor window on a database with no dashboards.
+    Private m As FormStartStopMonitor
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If m IsNot Nothing Then Chiudi(m)
+    End Sub
+
+    ' A monitor window (not shown) on a database with no dashboards.
     Private Function Monitor() As FormStartStopMonitor
         Avvia()
         For Each r As DataRow In Leggi("select table_name from information_schema.tables where table_schema='hd35ap_s' and table_name like 'dashboard%'").Rows
             Esegui("drop table hd35ap_s." & r(0).ToString)
         Next
-        Dim m As New FormStartStopMonitor
+        m = New FormStartStopMonitor
         Chiama(m, "Refresh_dashboard_list")
         Return m
     End Function
@@ -56,19 +63,14 @@ Public Class DashboardsTests
     Public Sub EmptyNameIsRefusedWithTheFormMessage()
         Dim m As FormStartStopMonitor = Monitor()
         Dim testo As String = ""
-        ' closes the message box (mono's MessageBoxForm) that the form opens, keeping its text
-        Dim timer As New Timer With {.Interval = 200, .Enabled = True}
-        AddHandler timer.Tick, Sub()
-                                   For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
-                                       Dim campo = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                                       If campo IsNot Nothing Then testo &= campo.GetValue(f) : f.Close()
-                                   Next
-                               End Sub
         Using f As New FormNewDashboard(1)
             f.TextBox_dashboard_fileName.Text = ""
-            Chiama(f, "saveNewDashboard")
+            ConDialoghi(Sub() Chiama(f, "saveNewDashboard"),
+                        Messaggio(Sub(d)
+                                      testo = d.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(d)
+                                      d.Close()
+                                  End Sub))
         End Using
-        timer.Dispose()
         Assert.Contains(StringaTesto(3861), testo)
         Assert.Equal(0, Leggi("select * from hd35ap_s.dashboard_list").Rows.Count)
     End Sub

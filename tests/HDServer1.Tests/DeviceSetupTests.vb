@@ -7,9 +7,10 @@ Public Class DeviceSetupTests
     Implements IDisposable
 
     Const Sn As String = "33333333"
-    Private porta As Integer, logDevice As String, device As Process
+    Private porta As Integer, logDevice As String, device As Process, m As FormStartStopMonitor
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        If m IsNot Nothing Then Chiudi(m)
         If device IsNot Nothing AndAlso Not device.HasExited Then device.Kill()
     End Sub
 
@@ -22,12 +23,12 @@ Public Class DeviceSetupTests
         porta = CType(l.LocalEndpoint, IPEndPoint).Port
         l.Stop()
         File.WriteAllText(DirectoryIni & "tcpclientport.txt", porta.ToString)
-        Dim m As New FormStartStopMonitor
+        m = New FormStartStopMonitor
         NuoviDevice(m, Sn)
         Esegui("update hd35ap_s.infonet_server set al_low_1=-100, al_high_1=500, al_low_2=100, al_high_2=900, rf_log_time='3', meas_time='1', fg_presenza_isteresi='True', " &
                "ch0_fgchpresent='True', ch1_fgchpresent='True', ch0_maxth='100', ch1_maxth='100', ch0_minth='-40', ch1_minth='0', ch0_increment='0.1', ch1_increment='0.1', " &
                "ch0_isteresi_soglia='5', ch1_isteresi_soglia='5', ch0_isteresi_temporale='2', ch1_isteresi_temporale='2', ch0_fgmeasname_config='True', ch1_fgmeasname_config='True', text_1='Temp', text_2='RH'")
-        m.Show()
+        Mostra(m)
         Attendi(Function() m.ListView_devices.SelectedItems.Count > 0)
         Return m
     End Function
@@ -44,40 +45,21 @@ Public Class DeviceSetupTests
 
     ' Ts_DeviceSetup.Click on the selected device; azione runs on the open setup form, which is then closed.
     Private Shared Sub Setup(ByVal m As FormStartStopMonitor, ByVal azione As Action(Of Form))
-        Dim errore As Exception = New Exception("no setup form")
-        Dim t As New Timer With {.Interval = 100}
-        AddHandler t.Tick, Sub()
-                               Dim f As Form = Application.OpenForms.OfType(Of FormDeviceSetup)().FirstOrDefault()
-                               If f Is Nothing Then Return
-                               t.Stop()
-                               errore = Nothing
-                               Try
-                                   azione(f)
-                               Catch ex As Exception
-                                   errore = ex
-                               End Try
-                               fg_modifyvalue_ED = False
-                               f.Close()
-                           End Sub
-        t.Start()
-        Chiama(m, "Ts_DeviceSetup_Click", Nothing, EventArgs.Empty)
-        t.Dispose()
-        m.Close()
-        If errore IsNot Nothing Then Throw errore
+        ConDialoghi(Sub() Chiama(m, "Ts_DeviceSetup_Click", Nothing, EventArgs.Empty),
+                    Su(Of FormDeviceSetup)(Sub(f)
+                                               Try
+                                                   azione(f)
+                                               Finally
+                                                   fg_modifyvalue_ED = False
+                                                   f.Close()
+                                               End Try
+                                           End Sub))
     End Sub
 
-    ' Answers the next message box with risposta; returns how many were answered.
-    Private Shared Function Rispondi(ByVal risposta As DialogResult) As Func(Of Integer)
-        Dim n As Integer = 0
-        Dim t As New Timer With {.Interval = 100}
-        AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                   If f.GetType().Name = "MessageBoxForm" Then f.DialogResult = risposta : n += 1 : t.Stop()
-                               Next
-                           End Sub
-        t.Start()
-        Return Function() n
-    End Function
+    ' Closes the setup form, answering the question that it asks with risposta.
+    Private Shared Sub ChiudiCon(ByVal f As Form, ByVal risposta As DialogResult)
+        ConDialoghi(AddressOf f.Close, Messaggio(Sub(d) d.DialogResult = risposta))
+    End Sub
 
     <Fact>
     Public Sub OpenSetupShowsTheRowInEverySection()
@@ -133,13 +115,9 @@ Public Class DeviceSetupTests
         AvviaDevice()
         Setup(m, Sub(f)
                      C(f, "TextBox2B_2").Text = "Lab"
-                     Dim risposte = Rispondi(DialogResult.Cancel)
-                     f.Close()
-                     Assert.Equal(1, risposte())
+                     ChiudiCon(f, DialogResult.Cancel)
                      Assert.True(f.Visible)
-                     risposte = Rispondi(DialogResult.Yes)
-                     f.Close()
-                     Assert.Equal(1, risposte())
+                     ChiudiCon(f, DialogResult.Yes)
                      Attendi(Function() SetED_state = -1)
                      Assert.Contains("<001>D6;Lab ->", File.ReadAllText(logDevice))
                      Assert.Equal("Lab", Leggi("select groupname from hd35ap_s.infonet_server where instrsn = @p0", Sn).Rows(0)(0))

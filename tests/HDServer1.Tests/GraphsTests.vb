@@ -3,11 +3,16 @@ Public Class GraphsTests
     ' The main window started on two devices (readings at the given times), in the Graphs view.
     Private Function Grafici(ParamArray letture() As DateTime) As FormStartStopMonitor
         Dim f As FormStartStopMonitor = Monitor("11111111", "22222222")
-        For Each t As DateTime In letture
-            NuovaLettura("11111111", t, 20, 50)
-            NuovaLettura("22222222", t, 21, 51)
-        Next
-        f.ToolStripButton_graphs.PerformClick()
+        Try
+            For Each t As DateTime In letture
+                NuovaLettura("11111111", t, 20, 50)
+                NuovaLettura("22222222", t, 21, 51)
+            Next
+            f.ToolStripButton_graphs.PerformClick()
+        Catch
+            Chiudi(f)
+            Throw
+        End Try
         Return f
     End Function
 
@@ -41,7 +46,7 @@ Public Class GraphsTests
                 Assert.Equal(144, ds_data.Tables(sn).Rows.Count)
             Next
         Finally
-            f.Dispose()
+            Chiudi(f)
         End Try
     End Sub
 
@@ -55,7 +60,7 @@ Public Class GraphsTests
             f.ToolStripButton_graphs.PerformClick()
             Assert.Equal(1, ds_data.Tables("11111111").Rows.Count)
         Finally
-            f.Dispose()
+            Chiudi(f)
         End Try
     End Sub
 
@@ -68,7 +73,7 @@ Public Class GraphsTests
             Assert.Equal(TimeSpan.FromHours(1), Al() - Dal())
             Assert.Equal(1, ds_data_aggregate_server.Tables("11111111").Rows.Count)
         Finally
-            f.Dispose()
+            Chiudi(f)
         End Try
     End Sub
 
@@ -82,32 +87,27 @@ Public Class GraphsTests
             Assert.Equal(dal0.AddDays(-1), Dal())
             Assert.Equal(al0.AddDays(-1), Al())
         Finally
-            f.Dispose()
+            Chiudi(f)
         End Try
     End Sub
 
     <Fact>
     Public Sub NewScaleAndColourAreStored()
         Dim f = Grafici()
-        Dim t As New Timer With {.Interval = 300}
-        AddHandler t.Tick, Sub()
-                               t.Stop()
-                               Dim d = Application.OpenForms.OfType(Of FormSet_MIN_MAX_Color).First
-                               d.dataGridView_SelectColor.Rows(0).Cells("max_y").Value = "30"
-                               d.dataGridView_SelectColor.Rows(0).Cells("bt_color").Style.BackColor = Color.Red
-                               Chiama(d, "save_infonet_server")
-                               d.Close()
-                           End Sub
         Try
-            t.Start()
-            f.ToolStripButton_min_max.PerformClick()
+            ConDialoghi(AddressOf f.ToolStripButton_min_max.PerformClick,
+                        Su(Of FormSet_MIN_MAX_Color)(Sub(d)
+                                                         d.dataGridView_SelectColor.Rows(0).Cells("max_y").Value = "30"
+                                                         d.dataGridView_SelectColor.Rows(0).Cells("bt_color").Style.BackColor = Color.Red
+                                                         Chiama(d, "save_infonet_server")
+                                                         d.Close()
+                                                     End Sub))
             Dim r As DataRow = Leggi("select max_y_1, color_1 from hd35ap_s.infonet_server where instrsn = @p0", "11111111").Rows(0)
             Assert.Equal(300.0, CDbl(r("max_y_1")))
             Assert.Equal(Color.Red.ToArgb, CInt(r("color_1")))
             Assert.True(fg_reload_value)
         Finally
-            fg_reset_visualizzazioni = False
-            f.Dispose()
+            Chiudi(f)
         End Try
     End Sub
 
@@ -120,7 +120,7 @@ Public Class GraphsTests
             Assert.Equal(0, ds_data_aggregate_server.Tables("11111111").Rows.Count)
             Assert.False(ds_data_aggregate_server.Tables.Contains("22222222"))
         Finally
-            f.Dispose()
+            Chiudi(f)
         End Try
     End Sub
 

@@ -7,38 +7,12 @@ Public Class HelpMenuTests
     Public Sub New()
         TestDb.Avvia()
         m = New FormStartStopMonitor()
-        m.Show()
-        Application.DoEvents()
+        Mostra(m)
     End Sub
 
-    ' The monitor's worker is let finish first: it writes the shared monitor state.
     Public Sub Dispose() Implements IDisposable.Dispose
-        While m.BackgroundWorker_monitor.IsBusy
-            Application.DoEvents()
-        End While
-        m.Close()
-        m.Dispose()
+        Chiudi(m)
     End Sub
-
-    ' Clicks the item; a timer reads the modal window it opens, then closes it (or, with attendi,
-    ' waits up to 5 s for it to close by itself: else the result is Nothing).
-    Private Function Modale(ByVal voce As ToolStripItem, ByVal leggi As Func(Of Form, String), Optional ByVal attendi As Boolean = False) As String
-        Dim letto As String = Nothing, n As Integer = 0
-        Using t As New Timer With {.Interval = 250}
-            AddHandler t.Tick, Sub()
-                                   Dim f = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(x) x.Modal AndAlso x.Visible)
-                                   n += 1
-                                   If f Is Nothing Then Return
-                                   If letto Is Nothing Then letto = leggi(f)
-                                   If attendi AndAlso n < 20 Then Return
-                                   If attendi Then letto = Nothing
-                                   f.Close()
-                               End Sub
-            t.Start()
-            voce.PerformClick()
-        End Using
-        Return letto
-    End Function
 
     Private Function Aperta(Of T As Form)() As T
         Return Application.OpenForms.OfType(Of T)().Single()
@@ -48,33 +22,50 @@ Public Class HelpMenuTests
     Public Sub ManualShowsTheHomePage()
         m.ToolStripMenuItem1.PerformClick()
         Dim f = Aperta(Of FormHelpView)()
-        Assert.Equal("HDServer1 - Manual", f.Text)
-        Assert.Contains("Check for updates shows the installed version", f.TextBox_pagina.Text)
-        Assert.DoesNotContain("<", f.TextBox_pagina.Text)
-        f.Close()
+        Try
+            Assert.Equal("HDServer1 - Manual", f.Text)
+            Assert.Contains("Check for updates shows the installed version", f.TextBox_pagina.Text)
+            Assert.DoesNotContain("<", f.TextBox_pagina.Text)
+        Finally
+            f.Close()
+        End Try
     End Sub
 
     <Fact>
     Public Sub AboutShowsNameAndVersionAndCloses()
-        Dim testo = Modale(m.AboutToolStripMenuItem, Function(f) CType(f, FormSplashScreen).Label_versione.Text, True)
+        Dim testo As String = Nothing
+        ' the about box closes by itself (else ConDialoghi closes it after 30 s and the test fails)
+        ConDialoghi(AddressOf m.AboutToolStripMenuItem.PerformClick, Su(Of FormSplashScreen)(Sub(f) testo = f.Label_versione.Text))
         Assert.Equal("HDServer1 " & GetType(FormStartStopMonitor).Assembly.GetName().Version.ToString(3), testo)
     End Sub
 
     <Fact>
     Public Sub LicenceFollowsTheLanguage()
-        Dim leggi As Func(Of Form, String) = Function(f) CType(f, FormLicenza).RichTextBox1.Text
+        Dim testo As String = Nothing
+        Dim leggi = Su(Of FormLicenza)(Sub(f)
+                                           testo = f.RichTextBox1.Text
+                                           f.Close()
+                                       End Sub)
         Try
             Variabili.Language = "ITA"
-            Assert.Contains("Regolamento di licenza con l'utente finale", Modale(m.LicenseToolStripMenuItem, leggi))
+            ConDialoghi(AddressOf m.LicenseToolStripMenuItem.PerformClick, leggi)
+            Assert.Contains("Regolamento di licenza con l'utente finale", testo)
         Finally
             Variabili.Language = "ENG"
         End Try
-        Assert.Contains("End User Licence Agreement", Modale(m.LicenseToolStripMenuItem, leggi))
+        ConDialoghi(AddressOf m.LicenseToolStripMenuItem.PerformClick, leggi)
+        Assert.Contains("End User Licence Agreement", testo)
     End Sub
 
     <Fact>
     Public Sub CheckUpdatesShowsAMessage()
-        Assert.Equal(StringaTesto(3946), Modale(m.CheckUpdatesToolStripMenuItem, Function(f) f.Text))
+        Dim testo As String = Nothing
+        ConDialoghi(AddressOf m.CheckUpdatesToolStripMenuItem.PerformClick,
+                    Messaggio(Sub(f)
+                                  testo = f.Text
+                                  f.Close()
+                              End Sub))
+        Assert.Equal(StringaTesto(3946), testo)
     End Sub
 
     <Fact>

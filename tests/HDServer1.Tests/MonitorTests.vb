@@ -29,7 +29,7 @@ Public Class MonitorTests
             Aggiorna(f)
             Assert.Equal(22.7, Gauge(0, 0))
         Finally
-            f.Dispose()
+            Chiudi(f)
         End Try
     End Sub
 
@@ -56,26 +56,16 @@ Public Class MonitorTests
             ' a press on the header (its menu) and on the Layout dialog's title: the drag is Windows' only
             Dim d As FormDeviceMonitor = form_device(0)
             Chiama(d, "panel_top_MouseDown", d.panel_top, New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0))
-            Dim errore As Exception = Nothing, titolo As String = Nothing
-            Using t As New Timer With {.Interval = 200}
-                AddHandler t.Tick, Sub()
-                                       Dim s = Application.OpenForms.OfType(Of FormDeviceSizeSetup).FirstOrDefault
-                                       If s Is Nothing Then Return
-                                       Try
-                                           Chiama(s, "Label_fileName_MouseDown", s.Label_fileName, New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
-                                       Catch ex As Exception
-                                           errore = ex
-                                       End Try
-                                       titolo = s.Text
-                                       s.Close()
-                                   End Sub
-                t.Start()
-                d.Ts_LayoutSetup.PerformClick()
-            End Using
-            Assert.Null(errore)
+            Dim titolo As String = Nothing
+            ConDialoghi(AddressOf d.Ts_LayoutSetup.PerformClick,
+                        Su(Of FormDeviceSizeSetup)(Sub(s)
+                                                       Chiama(s, "Label_fileName_MouseDown", s.Label_fileName, New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+                                                       titolo = s.Text
+                                                       s.Close()
+                                                   End Sub))
             Assert.Equal(d.Label_header_1.Text, titolo)
         Finally
-            f.Dispose()
+            Chiudi(f)
         End Try
     End Sub
 
@@ -89,8 +79,7 @@ Public Class MonitorTests
             Assert.Equal("Über", f.AboutToolStripMenuItem.Text)
             f.EnglishToolStripMenuItem.PerformClick()
         Finally
-            Variabili.fg_reset_visualizzazioni = False
-            f.Dispose()
+            Chiudi(f)
         End Try
     End Sub
 
@@ -106,8 +95,7 @@ Public Class MonitorTests
             Assert.False(Variabili.fg_new_configuration_arrived)
             Assert.True(Variabili.fg_reset_visualizzazioni)
         Finally
-            Variabili.fg_reset_visualizzazioni = False
-            f.Dispose()
+            Chiudi(f)
         End Try
     End Sub
 
@@ -122,7 +110,7 @@ Public Class MonitorTests
         Finally
             Password_MySQL_Text = password
             Chiama(f, "Start_MySQL_Connection")
-            f.Dispose()
+            Chiudi(f)
         End Try
     End Sub
 

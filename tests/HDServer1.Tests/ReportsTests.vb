@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports iTextSharp.text.pdf
 
 Public Class ReportsTests
@@ -6,47 +5,22 @@ Public Class ReportsTests
     ' The main window with two devices graphed over the last day (data and statistics shown).
     Private Function Grafico() As FormStartStopMonitor
         Dim f As FormStartStopMonitor = Monitor("11111111", "22222222")
-        For h As Integer = 1 To 4
-            TestDb.NuovaLettura("11111111", Now.AddHours(-h), 20.5 + h, 40 + h)
-            TestDb.NuovaLettura("22222222", Now.AddHours(-h), 10.5 + h, 50 + h)
-        Next
-        f.ToolStripButton_graphs.PerformClick()
-        f.CheckBox_viewData.Checked = True
-        f.DateTimePicker1.Value = Now.AddDays(-1) : f.DateTimePicker2.Value = f.DateTimePicker1.Value
-        f.DateTimePicker3.Value = Now.AddMinutes(1) : f.DateTimePicker4.Value = f.DateTimePicker3.Value
-        f.Bt_from_to.PerformClick()
+        Try
+            For h As Integer = 1 To 4
+                TestDb.NuovaLettura("11111111", Now.AddHours(-h), 20.5 + h, 40 + h)
+                TestDb.NuovaLettura("22222222", Now.AddHours(-h), 10.5 + h, 50 + h)
+            Next
+            f.ToolStripButton_graphs.PerformClick()
+            f.CheckBox_viewData.Checked = True
+            f.DateTimePicker1.Value = Now.AddDays(-1) : f.DateTimePicker2.Value = f.DateTimePicker1.Value
+            f.DateTimePicker3.Value = Now.AddMinutes(1) : f.DateTimePicker4.Value = f.DateTimePicker3.Value
+            f.Bt_from_to.PerformClick()
+        Catch
+            Chiudi(f)
+            Throw
+        End Try
         Return f
     End Function
-
-    ' Runs azione and answers, in order, each dialog that comes on top while it runs.
-    Private Sub ConDialoghi(ByVal azione As Action, ParamArray risposte() As Action(Of Form))
-        Dim coda As New Queue(Of Action(Of Form))(risposte)
-        Dim ultimo As Form = Nothing
-        Dim t As New Timer With {.Interval = 300}
-        AddHandler t.Tick, Sub()
-                               Dim sopra As Form = Application.OpenForms(Application.OpenForms.Count - 1)
-                               If coda.Count > 0 AndAlso sopra.Modal AndAlso sopra IsNot ultimo Then
-                                   ultimo = sopra
-                                   coda.Dequeue()(sopra)
-                               End If
-                           End Sub
-        t.Start()
-        Try
-            azione()
-        Finally
-            t.Dispose()
-        End Try
-        Assert.Empty(coda)
-    End Sub
-
-    Private Sub Premi(ByVal b As Button, Optional ByVal poiChiudi As Boolean = False)
-        b.FindForm().BeginInvoke(New MethodInvoker(AddressOf b.PerformClick))
-        If poiChiudi Then Chiudi(b.FindForm())
-    End Sub
-
-    Private Sub Chiudi(ByVal f As Form)
-        f.BeginInvoke(New MethodInvoker(AddressOf f.Close))
-    End Sub
 
     Private Function TestoPdf(ByVal file As String) As String
         Dim r As New PdfReader(file)
@@ -58,17 +32,16 @@ Public Class ReportsTests
         Dim f = Grafico()
         Try
             Dim prima = Directory.GetFiles(DirectoryDati & "PDFs")
-            ConDialoghi(Sub() f.Bt_dump.PerformClick(),
-                        Sub(d) Premi(CType(d, FormDumpToXML).bt_pdf),
-                        Sub(d)
-                            With CType(d, DocumentPdf_Setup)
-                                .CheckBox_titolo.Checked = True : .TextBox_titolo.Text = "Cold room report"
-                                .CheckBox_redatto.Checked = True : .TextBox_redatto.Text = "Ada Rossi"
-                                .TextBox_header_2.Text = "Plant 7"
-                                Premi(.Bt_ok)
-                            End With
-                        End Sub,
-                        AddressOf Chiudi, AddressOf Chiudi)
+            ConDialoghi(AddressOf f.Bt_dump.PerformClick,
+                        Su(Of FormDumpToXML)(Sub(d) Clic(d.bt_pdf)),
+                        Su(Of DocumentPdf_Setup)(Sub(d)
+                                                     d.CheckBox_titolo.Checked = True : d.TextBox_titolo.Text = "Cold room report"
+                                                     d.CheckBox_redatto.Checked = True : d.TextBox_redatto.Text = "Ada Rossi"
+                                                     d.TextBox_header_2.Text = "Plant 7"
+                                                     Clic(d.Bt_ok)
+                                                 End Sub),
+                        Messaggio(Sub(d) d.Close()),
+                        Su(Of FormDumpToXML)(Sub(d) d.Close()))
             Dim pdf = Directory.GetFiles(DirectoryDati & "PDFs").Except(prima).Single()
             Dim testo As String = TestoPdf(pdf)
             For Each atteso In {"(Cold room report)", "Ada Rossi", "(Plant 7)", "(Statistics)", "(MAX)", "(24.5)", "(14.5)", "(44)"}
@@ -76,7 +49,7 @@ Public Class ReportsTests
             Next
             Assert.True(Text.RegularExpressions.Regex.Matches(testo, "/img\d+ Do").Count >= 2)
         Finally
-            f.Dispose()
+            Chiudi(f)
         End Try
     End Sub
 
@@ -99,11 +72,12 @@ Public Class ReportsTests
         Try
             Assert.True(f.Bt_dump.Enabled)
             Dim files = FileXml(), testi = FileXml("txt")
-            ConDialoghi(Sub() f.Bt_dump.PerformClick(),
-                        Sub(d)
-                            Premi(CType(d, FormDumpToXML).bt_xml)
-                            Premi(CType(d, FormDumpToXML).bt_txt, True)
-                        End Sub)
+            ConDialoghi(AddressOf f.Bt_dump.PerformClick,
+                        Su(Of FormDumpToXML)(Sub(d)
+                                                 Clic(d.bt_xml)
+                                                 Clic(d.bt_txt)
+                                                 d.BeginInvoke(New MethodInvoker(AddressOf d.Close))
+                                             End Sub))
             VerificaXml(files)
             For Each atteso In {"24.5", "21.5", "14.5", "11.5"}
                 Dim righe = File.ReadAllLines(testi(If(atteso.StartsWith("2"), 0, 1)))
@@ -111,7 +85,7 @@ Public Class ReportsTests
                 Assert.Equal(1, righe.Skip(1).Count(Function(r) r.Split(vbTab).Contains(atteso)))
             Next
         Finally
-            f.Dispose()
+            Chiudi(f)
         End Try
     End Sub
 
@@ -120,14 +94,14 @@ Public Class ReportsTests
         Dim f = Grafico()
         Try
             Dim files = FileXml()
-            ConDialoghi(Sub() f.ToolStripButton2.PerformClick(),
-                        Sub(d)
-                            CType(d, FormExportData).RB_XML.Checked = True
-                            Premi(CType(d, FormExportData).Bt_save)
-                        End Sub)
+            ConDialoghi(AddressOf f.ToolStripButton2.PerformClick,
+                        Su(Of FormExportData)(Sub(d)
+                                                  d.RB_XML.Checked = True
+                                                  Clic(d.Bt_save)
+                                              End Sub))
             VerificaXml(files)
         Finally
-            f.Dispose()
+            Chiudi(f)
         End Try
     End Sub
 
@@ -136,16 +110,16 @@ Public Class ReportsTests
         Dim f = Grafico()
         Try
             Dim prima = Directory.GetFiles(DirectoryDati & "PDFs").Length
-            ConDialoghi(Sub() f.ToolStripButton2.PerformClick(),
-                        Sub(d)
-                            CType(d, FormExportData).RB_PDF.Checked = True
-                            Premi(CType(d, FormExportData).Bt_save)
-                        End Sub,
-                        Sub(d) Premi(CType(d, DocumentPdf_Setup).Bt_cancel))
+            ConDialoghi(AddressOf f.ToolStripButton2.PerformClick,
+                        Su(Of FormExportData)(Sub(d)
+                                                  d.RB_PDF.Checked = True
+                                                  Clic(d.Bt_save)
+                                              End Sub),
+                        Su(Of DocumentPdf_Setup)(Sub(d) Clic(d.Bt_cancel)))
             Assert.Equal(-1, fg_stampa_report)
             Assert.Equal(prima, Directory.GetFiles(DirectoryDati & "PDFs").Length)
         Finally
-            f.Dispose()
+            Chiudi(f)
         End Try
     End Sub
 

@@ -73,12 +73,97 @@ Public Module TestDb
         CaricaLabel_Dizionario()
         Dim f As New FormStartStopMonitor
         NuoviDevice(f, seriali)
-        f.Show()
-        Application.DoEvents()
-        CType(f.GetType().GetField("_timer1", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), Timer).Stop()
-        f.Timer2.Stop()
+        Mostra(f)
         Return f
     End Function
+
+    ' Shows the main window and waits for its Shown handler to start the timers, then stops them.
+    Public Sub Mostra(ByVal f As FormStartStopMonitor)
+        f.Show()
+        Try
+            Attendi(Function() f.Timer2.Enabled)
+            Ferma(f)
+        Catch
+            Chiudi(f)
+            Throw
+        End Try
+    End Sub
+
+    ' Stops the main window's timers and lets its worker finish: it writes the shared monitor state.
+    Private Sub Ferma(ByVal f As FormStartStopMonitor)
+        CType(f.GetType().GetField("_timer1", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), Timer).Stop()
+        f.Timer2.Stop()
+        Attendi(Function() Not f.BackgroundWorker_monitor.IsBusy)
+    End Sub
+
+    ' Closes the main window as a test ends. Disposing it does not stop its timers (its components are not
+    ' disposed with it), so they are stopped first; the reloads that it asked for are dropped.
+    Public Sub Chiudi(ByVal f As FormStartStopMonitor)
+        Try
+            Ferma(f)
+        Finally
+            If Not f.IsDisposed Then f.Close()
+            f.Dispose()
+            Variabili.fg_reset_visualizzazioni = False
+            Variabili.fg_new_configuration_arrived = False
+        End Try
+    End Sub
+
+    ' An answer for a dialog: it takes only the dialogs that Prende accepts.
+    Public Class Risposta
+        Public Prende As Func(Of Form, Boolean), Esegui As Action(Of Form)
+    End Class
+
+    ' An answer for a dialog of type T.
+    Public Function Su(Of T As Form)(ByVal risposta As Action(Of T)) As Risposta
+        Return New Risposta With {.Prende = Function(f) TypeOf f Is T, .Esegui = Sub(f) risposta(CType(f, T))}
+    End Function
+
+    ' An answer for a message box (mono's MessageBoxForm).
+    Public Function Messaggio(ByVal risposta As Action(Of Form)) As Risposta
+        Return New Risposta With {.Prende = Function(f) f.GetType().Name = "MessageBoxForm", .Esegui = risposta}
+    End Function
+
+    ' Presses a button of a dialog once the answer has returned, so that what the press opens is answered too.
+    Public Sub Clic(ByVal b As Button)
+        b.FindForm().BeginInvoke(New MethodInvoker(AddressOf b.PerformClick))
+    End Sub
+
+    ' Runs azione and gives the modal dialog on top, while it runs, to the next answer that takes it, in order.
+    ' A dialog left on top for 30 s with no answer, and every dialog still open after an answer failed, is closed
+    ' and the test fails.
+    Public Sub ConDialoghi(ByVal azione As Action, ParamArray risposte() As Risposta)
+        Dim coda As New Queue(Of Risposta)(risposte)
+        Dim visto As Form = Nothing, ultimo As Form = Nothing, dal As DateTime, occupato As Boolean, errore As Exception = Nothing
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               Dim sopra As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(x) x.Modal AndAlso x.Visible)
+                               If sopra Is Nothing OrElse occupato Then Return
+                               If sopra IsNot visto Then visto = sopra : dal = Now
+                               If errore Is Nothing AndAlso sopra IsNot ultimo AndAlso coda.Count > 0 AndAlso coda.Peek().Prende(sopra) Then
+                                   occupato = True
+                                   ultimo = sopra
+                                   Try
+                                       coda.Dequeue().Esegui(sopra)
+                                   Catch ex As Exception
+                                       errore = ex
+                                   End Try
+                                   occupato = False
+                                   dal = Now
+                               ElseIf errore IsNot Nothing OrElse Now > dal.AddSeconds(30) Then
+                                   If errore Is Nothing Then errore = New Exception(sopra.GetType().Name & " left open with no answer")
+                                   sopra.Close()
+                               End If
+                           End Sub
+        t.Start()
+        Try
+            azione()
+        Finally
+            t.Dispose()
+        End Try
+        If errore IsNot Nothing Then Throw errore
+        Assert.Empty(coda)
+    End Sub
 
     ' A stand-in program of stubs/ under mono, once it has written its first line (it listens then).
     Public Function StandIn(ByVal nome As String, ByVal argomenti As String) As Process

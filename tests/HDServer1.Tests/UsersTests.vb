@@ -32,14 +32,6 @@ Public Class UsersTests
         End Using
     End Function
 
-    ' Closes the message boxes the program shows while a test drives it.
-    Private Function ChiudiMessaggi() As Timer
-        Dim t As New Timer With {.Interval = 300}
-        AddHandler t.Tick, Sub() Application.OpenForms.Cast(Of Form).Where(Function(f) f.GetType.Name.Contains("MessageBox")).ToList.ForEach(Sub(f) f.Close())
-        t.Start()
-        Return t
-    End Function
-
     <Fact>
     Public Sub LoginAcceptedOrRefusedByThePasswordRules()
         Prepara()
@@ -73,14 +65,12 @@ Public Class UsersTests
         Prepara()
         NuovoUtente("anna", "Anna1234", 0)
         NuovoUtente("admin", "Secret123", 2)
-        Dim t = ChiudiMessaggi()
         Using p As New Form_privileges
-            p.Show()
+            ConDialoghi(AddressOf p.Show, Messaggio(Sub(d) d.Close())) ' its Load saves the roles that have no row
             p.dataGridView1.Rows(14).Cells(4).Value = True
             Threading.Thread.Sleep(1100) ' the newest row by date_reg (seconds) is the one in force
-            Chiama(p, "Aggiorna_privilegi_utenti")
+            ConDialoghi(Sub() Chiama(p, "Aggiorna_privilegi_utenti"), Messaggio(Sub(d) d.Close()))
         End Using
-        t.Dispose()
         Assert.Equal("0 1", Leggi("select concat(n09 + 0, ' ', n15 + 0) from hd35ap_s.cfr21_en_user order by id desc limit 1").Rows(0)(0))
         fg_CFR21_part11 = True
         Dim m As New FormStartStopMonitor
@@ -153,6 +143,7 @@ Public Class UsersTests
             End Using
             Assert.False(fg_kwkey_cfr)
             Assert.Equal(Color.Red, HDServer1.My.MyProject.Forms.FormStartStopMonitor.ToolStripMenuItem_logo_cfr21.BackColor)
+            HDServer1.My.MyProject.Forms.FormStartStopMonitor = Nothing
             If Not server.HasExited Then server.Kill()
         End Using
     End Sub
