@@ -8,15 +8,14 @@ Public Class DashboardsTests
     End Sub
 
     ' A monitor window (not shown) on a database with no dashboards.
-    Private Function Monitor() As FormStartStopMonitor
+    Private Sub Monitor()
         Avvia()
         For Each r As DataRow In Leggi("select table_name from information_schema.tables where table_schema='hd35ap_s' and table_name like 'dashboard%'").Rows
             Esegui("drop table hd35ap_s." & r(0).ToString)
         Next
         m = New FormStartStopMonitor
         Chiama(m, "Refresh_dashboard_list")
-        Return m
-    End Function
+    End Sub
 
     ' Creates a dashboard as FormNewDashboard(1) does and selects it; returns its id.
     Private Function NuovaDashboard(ByVal m As FormStartStopMonitor, ByVal nome As String) As String
@@ -53,7 +52,7 @@ Public Class DashboardsTests
 
     <Fact>
     Public Sub CreateAddsRowTableAndListItem()
-        Dim m As FormStartStopMonitor = Monitor()
+        Monitor()
         Dim id As String = NuovaDashboard(m, "Hall A")
         Assert.True(Esiste("dashboard_" & id))
         Assert.Equal(1, m.ListView_dashboards.Items.Count)
@@ -61,7 +60,7 @@ Public Class DashboardsTests
 
     <Fact>
     Public Sub EmptyNameIsRefusedWithTheFormMessage()
-        Dim m As FormStartStopMonitor = Monitor()
+        Monitor()
         Dim testo As String = ""
         Using f As New FormNewDashboard(1)
             f.TextBox_dashboard_fileName.Text = ""
@@ -77,7 +76,7 @@ Public Class DashboardsTests
 
     <Fact>
     Public Sub RenameChangesTheName()
-        Dim m As FormStartStopMonitor = Monitor()
+        Monitor()
         Dim id As String = NuovaDashboard(m, "Hall A")
         Using f As New FormModifyName_Dashboard
             f.TextBox_dasboard.Text = "Hall B"
@@ -90,7 +89,7 @@ Public Class DashboardsTests
 
     <Fact>
     Public Sub DeleteDropsRowAndTable()
-        Dim m As FormStartStopMonitor = Monitor()
+        Monitor()
         Dim id As String = NuovaDashboard(m, "Hall A")
         NuovaDashboard(m, "Hall C")
         Chiama(m, "Cancella_dashboard", id)
@@ -100,7 +99,7 @@ Public Class DashboardsTests
 
     <Fact>
     Public Sub EditorStoresContentAndSelectionShowsIt()
-        Dim m As FormStartStopMonitor = Monitor()
+        Monitor()
         Dim id As String = Definita(m)
         Dim t As DataTable = Leggi("select serialnum, meas_name, meas_text, edaddress from hd35ap_s.dashboard_" & id & " order by id")
         Assert.Equal({"11111111", "meas_1", StringaMisura(0), "000011111111"}, t.Rows(0).ItemArray.Select(Function(v) v.ToString).ToArray())
@@ -113,7 +112,7 @@ Public Class DashboardsTests
 
     <Fact>
     Public Sub GraphsAreBuiltForTheDay()
-        Dim m As FormStartStopMonitor = Monitor()
+        Monitor()
         Definita(m)
         For h As Integer = 1 To 3
             NuovaLettura("11111111", Today.AddHours(h), 20 + h, 50)
@@ -130,7 +129,7 @@ Public Class DashboardsTests
 
     <Fact>
     Public Sub GridColourIsSavedAndLockTogglesEditing()
-        Dim m As FormStartStopMonitor = Monitor()
+        Monitor()
         Dim id As String = Definita(m)
         Variabili.fg_View_global = 2
         Chiama(m, "View_setup_dashboard", selectedDashboard)
