@@ -8,7 +8,8 @@ export MONO_IOMAP=all
 set +e
 for attempt in 1 2; do
   rm -f /tmp/hdserver1-tests.xml
-  timeout -k 10 180 xvfb-run -a mono "$runner" tests/HDServer1.Tests/bin/Release/net48/HDServer1.Tests.dll -parallel none -xml /tmp/hdserver1-tests.xml
+  # -noreset: mono opens the display, closes it and opens it again; a server resetting in between refuses it
+  timeout -k 10 180 xvfb-run -a -s "-screen 0 1280x1024x24 -noreset" mono "$runner" tests/HDServer1.Tests/bin/Release/net48/HDServer1.Tests.dll -parallel none -xml /tmp/hdserver1-tests.xml
   rc=$?
   # mono with libgdiplus now and then aborts natively (double free) and hangs: such a run leaves no results
   [ -s /tmp/hdserver1-tests.xml ] && break

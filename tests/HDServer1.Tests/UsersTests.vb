@@ -135,16 +135,19 @@ Public Class UsersTests
     Public Sub KeyCheckRefusedByTheKeyServer()
         TestDb.Avvia()
         Using server = StandIn("KeyServerStandIn", "15151 30")
-            fg_kwkey_cfr = True
-            Using f As New Form_Sok
-                f.TextBox1B_1.Text = "127.0.0.1"
-                Chiama(f, "Button_Connect_Click", Nothing, EventArgs.Empty)
-                Assert.Equal("ERROR!!!", f.ToolStripStatusLabel1.Text)
-            End Using
-            Assert.False(fg_kwkey_cfr)
-            Assert.Equal(Color.Red, HDServer1.My.MyProject.Forms.FormStartStopMonitor.ToolStripMenuItem_logo_cfr21.BackColor)
-            HDServer1.My.MyProject.Forms.FormStartStopMonitor = Nothing
-            If Not server.HasExited Then server.Kill()
+            Try
+                fg_kwkey_cfr = True
+                Using f As New Form_Sok
+                    f.TextBox1B_1.Text = "127.0.0.1"
+                    Chiama(f, "Button_Connect_Click", Nothing, EventArgs.Empty)
+                    Assert.Equal("ERROR!!!", f.ToolStripStatusLabel1.Text)
+                End Using
+                Assert.False(fg_kwkey_cfr)
+                Assert.Equal(Color.Red, HDServer1.My.MyProject.Forms.FormStartStopMonitor.ToolStripMenuItem_logo_cfr21.BackColor)
+            Finally
+                HDServer1.My.MyProject.Forms.FormStartStopMonitor = Nothing
+                If Not server.HasExited Then server.Kill()
+            End Try
         End Using
     End Sub
 
