@@ -13,6 +13,7 @@ for attempt in 1 2; do
   rc=$?
   # mono with libgdiplus now and then aborts natively (double free) and hangs: such a run leaves no results
   [ -s /tmp/hdserver1-tests.xml ] && break
+  pkill -KILL -f "mono $runner" # hung in mono's crash report, it ignores the timeout's TERM
   echo "the test run ended without results (exit $rc): running it once more"
 done
 set -e
