@@ -255,6 +255,7 @@ Public Class FormAlarmTrail
         Catch ex As Exception
             ' If the connection or the table creation fails, the list is left unfilled and no
             ' error is shown.
+            If MySQL_AlarmTrail_Connection IsNot Nothing Then MySQL_AlarmTrail_Connection.Close()
             Exit Sub
         End Try
         '
@@ -330,6 +331,7 @@ Public Class FormAlarmTrail
                 '
             End If
         Catch ex As Exception
+            MySQL_AlarmTrail_Connection.Close()
             Exit Sub
         End Try
 
@@ -350,8 +352,8 @@ Public Class FormAlarmTrail
             If ListView_alarms.Items(i).Checked = True Then
                 Dim al_marker As String = "1"
                 ' The grid row at index i supplies the key for list item i, so the two must stay
-                ' index-aligned: viewAlarmTrail adds both in the same loop and nothing reorders or
-                ' removes them afterwards.
+                ' index-aligned: viewAlarmTrail adds both in the same loop, nothing reorders them,
+                ' and deleteAlarmTrail removes a grid row and its list item together.
                 Dim date_time_double As String = Me.dataGridView_AlarmList.Rows(i).Cells("date_time_double").Value.ToString()
                 ' The key is the double rendered by ToString in the current culture. MySQL reads
                 ' only "." as the decimal mark, so a comma culture gives "45123,5", which is sent
@@ -392,6 +394,7 @@ Public Class FormAlarmTrail
         '
         Dim sqlq As String = ""
         Dim date_time_double As String = ""
+        Dim deleted As New List(Of Integer)
         For i = 0 To Me.ListView_alarms.Items.Count - 1
             If ListView_alarms.Items(i).Checked = True Then
                 date_time_double = Me.dataGridView_AlarmList.Rows(i).Cells("date_time_double").Value.ToString()
@@ -405,16 +408,20 @@ Public Class FormAlarmTrail
                     cmd = New MySqlCommand(sqlq, MySQL_AlarmTrail_Connection)
                     cmd.Parameters.AddWithValue("@date_time_double", date_time_double)
                     cmd.ExecuteNonQuery()
-                    ' Checked items are not removed from the list or grid, so the indices of later
+                    ' Checked items are not removed inside the loop, so the indices of later
                     ' items still match their grid rows for the rest of the loop.
-                    Me.ListView_alarms.Items(i).SubItems(1).Text = "1"
+                    deleted.Add(i)
                 Catch ex As Exception
-
+                    MessageBox.Show(ex.Message, "HDServer1", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
 
             End If
         Next
         MySQL_AlarmTrail_Connection.Dispose()
+        For k = deleted.Count - 1 To 0 Step -1
+            Me.ListView_alarms.Items.RemoveAt(deleted(k))
+            Me.dataGridView_AlarmList.Rows.RemoveAt(deleted(k))
+        Next
 
     End Sub
     '
