@@ -194,6 +194,7 @@ Public Class FormAuditTrail
             command2.ExecuteNonQuery()
 
         Catch ep As Exception
+            If MySQL_AuditTrail_Connection IsNot Nothing Then MySQL_AuditTrail_Connection.Close()
             ' Any failure to connect or select the schema leaves the list as it was, with no
             ' message.
             Exit Sub
@@ -224,6 +225,7 @@ Public Class FormAuditTrail
             command2.ExecuteNonQuery()
 
         Catch eq As Exception
+            MySQL_AuditTrail_Connection.Close()
             Exit Sub
         End Try
 
@@ -295,8 +297,9 @@ Public Class FormAuditTrail
         Variabili.cb = New MySqlCommandBuilder(Variabili.da)
 
         Try
-            ds = New DataSet
-            da_audit.Fill(ds)
+            Dim ds_new As New DataSet
+            da_audit.Fill(ds_new)
+            ds = ds_new
             ' Clearing happens only after Fill succeeds, so a failed query keeps the previous rows
             ' on screen.
             ListViewAuditTrail.Items.Clear()
@@ -338,6 +341,7 @@ Public Class FormAuditTrail
             End If
 
         Catch ey As Exception
+            MySQL_AuditTrail_Connection.Close()
             Exit Sub
         End Try
 
@@ -476,6 +480,9 @@ Public Class FormAuditTrail
             Variabili.fg_refresh_AuditTrail = False
 
             selectAuditTrail()
+            If CheckBox1.Checked = True Then
+                viewdatifiltrati(ComboBox3.Text)
+            End If
 
 
             Cursor = Cursors.Default
@@ -567,7 +574,7 @@ Public Class FormAuditTrail
         ListViewAuditTrail.Items.Clear()
 
 
-        If ds.Tables(0).Rows.Count > 0 Then
+        If ds.Tables.Count > 0 AndAlso ds.Tables(0).Rows.Count > 0 Then
             For count As Integer = 0 To ds.Tables(0).Rows.Count - 1
                 Dim dataRow As DataRow = ds.Tables(0).Rows(count)
                 If dataRow.RowState = DataRowState.Deleted Then
