@@ -177,7 +177,7 @@ Public Class FormDeviceGraph
         Dim dh As New List(Of Integer)
 
         dh.Add(0)
-        For r0 As Integer = 1 To dt_val.Rows.Count - 1
+        For r0 As Integer = 0 To dt_val.Rows.Count - 1
             tt1.Add(dt_val.Rows(r0).Item(0))
             ts.Add(dt_val.Rows(r0).Item(1))
         Next
@@ -202,7 +202,11 @@ Public Class FormDeviceGraph
                     dh.Add(DateDiff(DateInterval.Second, x, y))
                 End If
             Next
-            dh(0) = dh(1)
+            If dh.Count > 1 Then
+                dh(0) = dh(1)
+            Else
+                dh(0) = 1
+            End If
 
             Dim dsx As Double = 0
             Dim Obsum As Double = 0
@@ -260,6 +264,9 @@ Public Class FormDeviceGraph
                     cmdMySQL.Fill(dst, table_measName)
 
                 Catch exc As Exception
+                    If Not dst.Tables.Contains(table_measName) Then
+                        dst.Tables.Add(table_measName)
+                    End If
                 End Try
                 ' carica valori singoli
                 query_text = String.Format("select date_time, {0} from {1}.{2} where date_time between {3} and {4} order by date_time;", vv(2).Trim, vv(0).Trim, vv(1).Trim, from_x, to_x)
@@ -272,6 +279,9 @@ Public Class FormDeviceGraph
                     cmdMySQL.Fill(dstx, ldevice)
 
                 Catch exc As Exception
+                    If Not dstx.Tables.Contains(ldevice) Then
+                        dstx.Tables.Add(ldevice)
+                    End If
                 End Try
 
             Next
@@ -498,6 +508,7 @@ Public Class FormDeviceGraph
                     myPane(ch).XAxis.Title.FontSpec.Size = 12
                     myPane(ch).XAxis.Title.IsVisible = False
                     Dim gx As Graphics = Me.CreateGraphics()
+                    gx.Dispose()
                     myPane(ch).XAxis.Type = AxisType.Date
                     myPane(ch).XAxis.Scale.Format = "yyyy" + Variabili.SeparatoreData + "MM" +
                         Variabili.SeparatoreData + "dd" + vbCrLf + "HH" +
@@ -572,9 +583,13 @@ Public Class FormDeviceGraph
                 ReDim miny(cnt_curve - 1)
                 ReDim maxy(cnt_curve - 1)
                 ReDim colr(cnt_curve - 1)
+                Dim desc_usercode(cnt_curve - 1) As String
+                Dim desc_serialnum(cnt_curve - 1) As String
                 cnt_disponibili = 0
                 For nc = 0 To cnt_curve - 1
                     If field_fgType(nc) = "1" Then
+                        desc_usercode(cnt_disponibili) = field_usercode(nc)
+                        desc_serialnum(cnt_disponibili) = field_serialnum(nc)
                         If field_Text(nc) = "" Then
                             desc_curva(cnt_disponibili) = StringaMisura(field_Type(nc))
                         Else
@@ -622,6 +637,7 @@ Public Class FormDeviceGraph
                     myPane(ch).XAxis.Title.FontSpec.Size = 12
                     myPane(ch).XAxis.Title.IsVisible = False
                     Dim gx As Graphics = Me.CreateGraphics()
+                    gx.Dispose()
                     myPane(ch).XAxis.Type = AxisType.Date
                     myPane(ch).XAxis.Scale.Format = "yyyy" + Variabili.SeparatoreData + "MM" +
                         Variabili.SeparatoreData + "dd" + vbCrLf + "HH" +
@@ -661,7 +677,7 @@ Public Class FormDeviceGraph
                     For miax = 0 To cnt_curve - 1
                         Dim myPointList As New DataSourcePointList
                         myCurve(ch) = myPane(ch).AddCurve("", myPointList, Color.FromArgb(colr(miax)), SymbolType.None)
-                        Dim groupName As String = String.Format("{0} - {1} ({2})", field_Text(miax).ToString, field_usercode(miax).ToString, field_serialnum(miax).ToString)
+                        Dim groupName As String = String.Format("{0} - {1} ({2})", desc_curva(miax), desc_usercode(miax), desc_serialnum(miax))
                         myPane(ch).YAxisList.Add(groupName)
                         myPane(ch).YAxisList(miax).Scale.FontSpec.Size = 10
                         myPane(ch).YAxisList(miax).Title.FontSpec.Size = 12
