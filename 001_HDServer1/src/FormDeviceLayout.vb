@@ -15,16 +15,16 @@ Public Class FormDeviceLayout
             Dim url As New StringBuilder()
             url.Append("http://maps.google.com/maps?q=")
             If (TextBox_street.Text <> String.Empty) Then
-                url.Append(street + ",+")
+                url.Append(Uri.EscapeDataString(street) + ",+")
             End If
             If (TextBox_city.Text <> String.Empty) Then
-                url.Append(city + ",+")
+                url.Append(Uri.EscapeDataString(city) + ",+")
             End If
             If (TextBox_state.Text <> String.Empty) Then
-                url.Append(state + ",+")
+                url.Append(Uri.EscapeDataString(state) + ",+")
             End If
             If (TextBox_zip.Text <> String.Empty) Then
-                url.Append(zip + ",+")
+                url.Append(Uri.EscapeDataString(zip) + ",+")
             End If
 
             ' Navigate only starts loading, so the message below covers exceptions from building
