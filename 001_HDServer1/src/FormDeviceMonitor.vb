@@ -426,6 +426,7 @@ Public Class FormDeviceMonitor
         form.Text = Me.Label_header_1.Text
         form.Label_fileName.Text = Me.Label_header_1.Text
         form.ShowDialog()
+        form.Dispose()
         Me.Width = formdevice_width
         Me.Height = formdevice_height
         Me.Location = New Point(formdevice_x, formdevice_y)
