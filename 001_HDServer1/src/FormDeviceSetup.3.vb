@@ -223,7 +223,7 @@ Partial Public Class FormDeviceSetup
             End If
 
         Catch ex As Exception
-
+            System.Windows.Forms.MessageBox.Show("Error loading channel measurement values: " & ex.Message)
         End Try
 
         ' The hysteresis rows are hidden for the same reason. Enabled and Visible are set in
@@ -445,7 +445,7 @@ Partial Public Class FormDeviceSetup
                 loadIsteresi(itm, 11)
             End If
         Catch ex As Exception
-
+            System.Windows.Forms.MessageBox.Show("Error loading channel hysteresis values: " & ex.Message)
         End Try
 
         ' These run only when every read above either succeeded or was caught by its Try.
