@@ -162,8 +162,8 @@ Partial Public Class FormDeviceSetup
         ' Every command is terminated with CR before sending.
         txt = send_text + Chr(13)
         Dim c() As Char = txt.ToCharArray
-        ' The array gets txt.Length+1 elements, so the last byte stays 0 and is sent after the CR.
-        ReDim bytes(txt.Length)
+        ' The array gets txt.Length elements, one per character, ending with the CR.
+        ReDim bytes(txt.Length - 1)
 
         For result = 0 To c.Length - 1
             ' Convert.ToByte throws for characters above 255. This runs outside the Try, so such a
