@@ -30,7 +30,13 @@ Partial Public Class FormDeviceSetup
         ' The colour list is split only on commas, so any spaces or line breaks stay part of the
         ' entries. Each device reads entries 0 to 11, so the file needs at least twelve entries,
         ' or indexing throws.
-        Dim text_file As String = File.ReadAllText(DirectoryIni & "ColorList.txt", System.Text.Encoding.ASCII)
+        Dim text_file As String
+        Try
+            text_file = File.ReadAllText(DirectoryIni & "ColorList.txt", System.Text.Encoding.ASCII)
+        Catch
+            ms_conn.Dispose()
+            Throw
+        End Try
         Dim arr_string() As String = text_file.Split(","c)
         Dim n As Integer = 0
         creaTabella_infonet_server()
@@ -180,11 +186,16 @@ Partial Public Class FormDeviceSetup
         strCreate2 &= ");"
 
         queryString2 = "replace into " & QuoteIdentifier("ap_" & temp_ap.MacAddress) & ".infonet" & strCreate2
-        Dim cmd2 As New MySqlCommand(queryString2, ms_conn)
-        For p As Integer = 0 To values_ap.Length - 1
-            cmd2.Parameters.AddWithValue("@p" & p.ToString(), If(values_ap(p), ""))
-        Next
-        cmd2.ExecuteNonQuery()
+        Try
+            Dim cmd2 As New MySqlCommand(queryString2, ms_conn)
+            For p As Integer = 0 To values_ap.Length - 1
+                cmd2.Parameters.AddWithValue("@p" & p.ToString(), If(values_ap(p), ""))
+            Next
+            cmd2.ExecuteNonQuery()
+        Catch ex As Exception
+            ms_conn.Dispose()
+            Return False
+        End Try
         'Scrivo le informazioni sulle ED
         For i As Integer = 0 To num - 1
             ' Each end device takes the twelve channel types fgTipoMeas from ch0 to ch11 as type_1
