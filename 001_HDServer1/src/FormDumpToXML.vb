@@ -27,6 +27,7 @@ Public Class FormDumpToXML
             ' Each table is written to the same temp file in append mode. The Finally block copies
             ' and deletes it, so the next table starts from an empty file.
             Dim fileWriter As New StreamWriter(DirectoryIni + "datafile.xml", True, System.Text.Encoding.UTF8)
+            Dim written As Boolean = False
 
 
             Try
@@ -194,17 +195,20 @@ Public Class FormDumpToXML
 
                 fileWriter.Write(ss)
                 ss = ""
+                written = True
 
             Catch ex As Exception
                 ' Errors are shown to the user and the loop moves on to the next table.
                 MessageBox.Show(ex.Message)
             Finally
-                ' The copy to DirectoryDati and the temp-file delete run whether or not writing
-                ' succeeded.
+                ' The copy to DirectoryDati runs only when writing succeeded; the temp-file delete
+                ' runs either way.
                 If Not fileWriter Is Nothing Then
                     fileWriter.Close()
-                    Dim str As String = File.ReadAllText(DirectoryIni + "datafile.xml")
-                    File.WriteAllText(DirectoryDati + FileXML, str, System.Text.Encoding.UTF8)
+                    If written Then
+                        Dim str As String = File.ReadAllText(DirectoryIni + "datafile.xml")
+                        File.WriteAllText(DirectoryDati + FileXML, str, System.Text.Encoding.UTF8)
+                    End If
                     File.Delete(DirectoryIni + "datafile.xml")
                 End If
             End Try
