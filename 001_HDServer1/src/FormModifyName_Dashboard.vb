@@ -56,9 +56,9 @@ Public Class FormModifyName_Dashboard
         Dim connectionString As String = String.Format("server={0};port={1};user id={2}; password={3};Allow User Variables=True", Server_MySQL_Text, Port_MySQL_Text, UserId_MySQL_Text, Password_MySQL_Text)
         Dim connessione As New MySqlConnection(connectionString)
         Dim command As MySqlCommand
-        connessione.Open()
 
         Try
+            connessione.Open()
             command = New MySqlCommand(comando, connessione)
             command.Parameters.AddWithValue("@name", newDasboardName)
             command.Parameters.AddWithValue("@id", id)
@@ -68,6 +68,7 @@ Public Class FormModifyName_Dashboard
 
         Catch ex As Exception
             connessione.Dispose()
+            MessageBox.Show(ex.Message, "HDServer1", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
             Exit Sub
         End Try
         ' Runs only after the update succeeded, so a failed update leaves selectedDashboard
