@@ -27,7 +27,7 @@ Public Class FormSaveAs
         Select Case verificaEsistenzaFile(TextBox_fileName.Text)
             Case -1 '   errore mysql
             Case 0  '   non esiste
-                nameSaveAs = TextBox_fileName.Text
+                nameSaveAs = TextBox_fileName.Text.Trim
                 Me.Close()
             Case 1  '   il file esiste
                 ' The default button is Cancel. No and Cancel both keep the dialog open with the
@@ -36,17 +36,23 @@ Public Class FormSaveAs
                 If dlg = DialogResult.Yes Then
                     Dim connStr As String = String.Format("server={0};port={1};user id={2}; password={3};Allow User Variables=True", Server_MySQL_Text, Port_MySQL_Text, UserId_MySQL_Text, Password_MySQL_Text)
                     Dim conn As New MySqlConnection(connStr)
-                    conn.Open()
+                    Try
+                        conn.Open()
+                    Catch ex As Exception
+                        conn.Dispose()
+                        Exit Sub
+                    End Try
                     Dim dt As New DataTable
                     Dim sql As String
                     Try
                         sql = "select id from hd35ap_s.infonet_server_list where name=@name;"
                         Dim da As New MySqlDataAdapter(sql, conn)
-                        da.SelectCommand.Parameters.AddWithValue("@name", TextBox_fileName.Text)
+                        da.SelectCommand.Parameters.AddWithValue("@name", TextBox_fileName.Text.Trim)
                         Dim cb As New MySqlCommandBuilder(da)
                         da.Fill(dt)
                     Catch ex As Exception
                         conn.Dispose()
+                        Exit Sub
                     End Try
                     Try
                         If dt.Rows.Count > 0 Then
@@ -61,11 +67,13 @@ Public Class FormSaveAs
                             command.ExecuteNonQuery()
                         End If
                     Catch ex As Exception
+                        conn.Dispose()
+                        Exit Sub
                     End Try
-                    ' Errors from the lookup and the truncate are swallowed, so the name is
-                    ' returned even when the old data was not emptied.
+                    ' If the lookup or the truncate fails, the dialog stays open and no name is
+                    ' returned.
                     conn.Dispose()
-                    nameSaveAs = TextBox_fileName.Text
+                    nameSaveAs = TextBox_fileName.Text.Trim
                     Me.Close()
                 Else
                     TextBox_fileName.SelectAll()
@@ -115,7 +123,12 @@ Public Class FormSaveAs
         Dim ds = New DataSet
         Dim connStr As String = String.Format("server={0};port={1};user id={2}; password={3};Allow User Variables=True", Server_MySQL_Text, Port_MySQL_Text, UserId_MySQL_Text, Password_MySQL_Text)
         Dim conn As New MySqlConnection(connStr)
-        conn.Open()
+        Try
+            conn.Open()
+        Catch ex As Exception
+            conn.Dispose()
+            Return -1
+        End Try
         Dim sql As String
         sql = String.Format("select * from hd35ap_s.infonet_server_list;")
         Dim da As New MySqlDataAdapter(sql, conn)
