@@ -228,8 +228,8 @@ Public Class FormSet_MIN_MAX_Color
         dataGridView_SelectColor.CurrentCell = Nothing
         Dim command As MySqlCommand
         Dim conn As New MySqlConnection(connStr_MySQL)
-        conn.Open()
         Try
+            conn.Open()
             If ds_infonet_server.Tables.Count > 0 Then
                 Dim num_el As Integer = 0
                 For ind = 0 To 12 - 1
@@ -239,8 +239,8 @@ Public Class FormSet_MIN_MAX_Color
                     End If
                 Next
 
-                ReDim colr(num_el - 1)
-                ReDim colorName(num_el - 1)
+                ReDim Preserve colr(num_el - 1)
+                ReDim Preserve colorName(num_el - 1)
                 Dim k_norm As Double = 1
                 num_el = 0
                 ' Grid row num_el is the num_el-th channel whose code is not 255. This loop must
@@ -261,13 +261,13 @@ Public Class FormSet_MIN_MAX_Color
                         End Try
                         ' This reverses the load scaling. For example, 25.5 with exponent 2 is
                         ' stored as "2550".
-                        Dim s_min_y As String = (min_y * k_norm).ToString
+                        Dim s_min_y As String = Math.Round(min_y * k_norm).ToString("0", System.Globalization.CultureInfo.InvariantCulture)
                         Try
                             max_y = Convert.ToDouble(dataGridView_SelectColor.Rows(num_el).Cells(6).Value)
                         Catch ex As Exception
                             max_y = (100)
                         End Try
-                        Dim s_max_y As String = (max_y * k_norm).ToString
+                        Dim s_max_y As String = Math.Round(max_y * k_norm).ToString("0", System.Globalization.CultureInfo.InvariantCulture)
                         Dim col32_0 As Integer
                         Try
                             ' The colour is read back from the cell style, which the colour picker
@@ -313,7 +313,9 @@ Public Class FormSet_MIN_MAX_Color
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "HDServer1", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            conn.Dispose()
+            Exit Sub
         End Try
         conn.Dispose()
         Bt_save.Enabled = False
@@ -366,5 +368,12 @@ Public Class FormSet_MIN_MAX_Color
         End Try
 
 
+    End Sub
+
+    Private Sub dataGridView_SelectColor_CellValueChanged(sender As Object, e As DataGridViewCellEventArgs) Handles dataGridView_SelectColor.CellValueChanged
+        If fg_load Then Return
+        If e.RowIndex >= 0 AndAlso e.ColumnIndex >= 4 AndAlso e.ColumnIndex <= 6 Then
+            Bt_save.Enabled = True
+        End If
     End Sub
 End Class
