@@ -315,7 +315,7 @@ Partial Public Class FormStartStopMonitor
                     Dim tmpQueryData As String = String.Format("select type_{0}, um_{0}, res_{0}, max(meas_{0}) as 'max {1}', " + _
                                                 "min(meas_{0}) as 'min {1}', round(avg(meas_{0}),2) as 'avg {1}', " + _
                                                 "round(stddev(meas_{0}),4) as 'std {1}' from {2}.{3} where date_time between ", _
-                                                stringa_meas, itemStatistics(3).Trim, itemStatistics(0).Trim, itemStatistics(1).Trim)
+                                                stringa_meas, itemStatistics(3).Trim.Replace("\", "\\").Replace("'", "''"), itemStatistics(0).Trim, itemStatistics(1).Trim)
                     Variabili.listStatistics_Query.Add(tmpQueryData)
                 Next
             End If
