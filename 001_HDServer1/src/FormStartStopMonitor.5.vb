@@ -381,7 +381,12 @@ Partial Public Class FormStartStopMonitor
         End If
 
         Dim SQLc As MySql.Data.MySqlClient.MySqlConnection = New MySql.Data.MySqlClient.MySqlConnection(connStr_MySQL)
-        SQLc.Open()
+        Try
+            SQLc.Open()
+        Catch ex As Exception
+            SQLc.Dispose()
+            Return False
+        End Try
 
         Dim dt_tmp As DataTable = New DataTable()
 
@@ -689,7 +694,12 @@ Partial Public Class FormStartStopMonitor
         Count_table = 0
         Dim Mydataset As New DataSet()
         Dim SQLc As MySql.Data.MySqlClient.MySqlConnection = New MySql.Data.MySqlClient.MySqlConnection(connStr_MySQL)
-        SQLc.Open()
+        Try
+            SQLc.Open()
+        Catch ex As Exception
+            SQLc.Dispose()
+            Return 0
+        End Try
 
         ' The bounds are fixed-width yyMMddHHmmss strings, so their text order matches time order
         ' within one century.
