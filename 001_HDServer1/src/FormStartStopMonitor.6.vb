@@ -145,6 +145,9 @@ Partial Public Class FormStartStopMonitor
                 adp.Fill(ds21, "temp")
             Catch ex As Exception
                 mysql_cn_p.Dispose()
+                Me.Cursor = Cursors.Default
+                fg_load = False
+                MessageBox.Show(ex.Message)
                 Exit Sub
             End Try
             mysql_cn_p.Dispose()
@@ -284,9 +287,13 @@ Partial Public Class FormStartStopMonitor
                     ' column 3 gives "@p1_3". Three devices produce 693 parameters in one command.
                     param_name = "@p" & j.ToString & "_" & k.ToString
                     str_app = str_app & param_name
-                    ' Every value is sent as its string form, and MySQL converts it to the column
-                    ' type on insert. A DBNull becomes an empty string here, not NULL.
-                    mySqlCommand.Parameters.AddWithValue(param_name, ds.Tables("temp").Rows(j)(k).ToString)
+                    ' Every non-null value is sent as its string form, and MySQL converts it to the column
+                    ' type on insert. A DBNull is sent as NULL.
+                    If IsDBNull(ds.Tables("temp").Rows(j)(k)) Then
+                        mySqlCommand.Parameters.AddWithValue(param_name, DBNull.Value)
+                    Else
+                        mySqlCommand.Parameters.AddWithValue(param_name, ds.Tables("temp").Rows(j)(k).ToString)
+                    End If
                     If k <> ds.Tables("temp").Columns.Count - 1 Then
                         str_app = str_app & ","
                     End If
@@ -310,6 +317,7 @@ Partial Public Class FormStartStopMonitor
                 mySqlCommand.ExecuteNonQuery()
             Catch ex As Exception
                 mysqlconnection.Dispose()
+                MessageBox.Show(ex.Message)
                 Exit Sub
             End Try
 
