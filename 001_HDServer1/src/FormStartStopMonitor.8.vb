@@ -199,6 +199,7 @@ Partial Public Class FormStartStopMonitor
 
                                                     For i As Integer = 0 To form_graph(c).zg.Length - 1
 
+                                                        form_graph(c).myCurve(k).Line.IsVisible = True
                                                         form_graph(c).zg(i).GraphPane.YAxisList(k).IsVisible = False
                                                         form_graph(c).zg(i).GraphPane.Border.IsVisible = False
 
@@ -236,7 +237,9 @@ Partial Public Class FormStartStopMonitor
                                                         ' in one run a distinct file. Example: chart 0,
                                                         ' curve 2, pane 1 gives file_0_2_1.png.
                                                         Dim file_name_img As String = String.Format("{0}resources/img/file_{1}_{2}_{3}.png", DirectoryIni, c.ToString, k.ToString, i.ToString)
-                                                        form_graph(c).zg(i).GraphPane.GetImage(larghezza_immagine_grafico, altezza_immagine_grafico, risoluzione_immagine_grafico).Save(file_name_img)
+                                                        Using bmp_img As System.Drawing.Bitmap = form_graph(c).zg(i).GraphPane.GetImage(larghezza_immagine_grafico, altezza_immagine_grafico, risoluzione_immagine_grafico)
+                                                            bmp_img.Save(file_name_img)
+                                                        End Using
 
                                                         form_graph(c).myCurve(k).Line.IsVisible = False
                                                         form_graph(c).zg(i).Refresh()
@@ -273,8 +276,8 @@ Partial Public Class FormStartStopMonitor
                 '*** Legge le tabelle del database ***
                 '*******************************************************************************
 
-                Dim elenco_dati_ As DataGridView() = New DataGridView(0) {}
-                Dim tbl_ As PdfPTable() = New PdfPTable(0) {}
+                Dim elenco_dati_ As DataGridView() = New DataGridView(-1) {}
+                Dim tbl_ As PdfPTable() = New PdfPTable(-1) {}
                 Dim h_column_new As DataGridViewColumn = Nothing
                 Dim count_table_HD_Server4 As Integer = 0
 
@@ -283,20 +286,20 @@ Partial Public Class FormStartStopMonitor
 
                     For c1 As Integer = 0 To form_graph.Length - 1
 
-                        count_table_HD_Server4 += 1
+                        count_table_HD_Server4 += form_graph(c1).dataGridView_Data.Length
                     Next
 
                     If count_table_HD_Server4 > 0 Then
 
-                        ' One slot per chart window. c2 below advances once for each data grid
-                        ' copied.
+                        ' One slot per data grid across all chart windows. c2 below advances once
+                        ' for each data grid copied.
                         ReDim elenco_dati_(count_table_HD_Server4 - 1)
                         ReDim tbl_(count_table_HD_Server4 - 1)
 
                     Else
 
-                        ReDim elenco_dati_(0)
-                        ReDim tbl_(0)
+                        ReDim elenco_dati_(-1)
+                        ReDim tbl_(-1)
 
                     End If
 
@@ -382,10 +385,10 @@ Partial Public Class FormStartStopMonitor
                             For Each cell_row As DataGridViewCell In row.Cells
                                 Dim cell As PdfPCell
                                 If cell_row.ColumnIndex = 0 Then
-                                    Dim item_dt As String = cell_row.Value.ToString
+                                    Dim item_dt As String = Convert.ToString(cell_row.Value)
                                     cell = New PdfPCell(New Phrase(item_dt, font_tabella))
                                 Else
-                                    cell = New PdfPCell(New Phrase(cell_row.Value.ToString, font_tabella))
+                                    cell = New PdfPCell(New Phrase(Convert.ToString(cell_row.Value), font_tabella))
                                 End If
 
                                 tbl_(j).AddCell(cell)
@@ -636,10 +639,10 @@ Partial Public Class FormStartStopMonitor
                             h_column_new.Name = form_graph(c).dataGridView_Statistics.Columns(7).Name
                             dgv_tmp.Columns.Add(h_column_new)
 
-                            h_column_tmp = form_graph(c).dataGridView_Statistics.Columns(7)
+                            h_column_tmp = form_graph(c).dataGridView_Statistics.Columns(8)
                             h_column_new = New DataGridViewColumn(h_column_tmp.CellTemplate)
                             h_column_new.HeaderText = form_graph(c).dataGridView_Statistics.Columns(8).HeaderText
-                            h_column_new.Name = form_graph(c).dataGridView_Statistics.Columns(7).Name
+                            h_column_new.Name = form_graph(c).dataGridView_Statistics.Columns(8).Name
                             dgv_tmp.Columns.Add(h_column_new)
 
 
@@ -740,8 +743,10 @@ Partial Public Class FormStartStopMonitor
             End If
 
         Catch ex As Exception
-            ' Any error while building the report also ends the sub without a message. The file
-            ' may already exist, partly written.
+            ' Any error while building the report restores the charts, shows the error and ends
+            ' the sub. The file may already exist, partly written.
+            Call Exec_graph()
+            System.Windows.Forms.MessageBox.Show(ex.Message)
             Exit Sub
 
         End Try
