@@ -59,6 +59,8 @@ Partial Public Class FormStartStopMonitor
                                 End If
                             End If
                         Catch ex As Exception
+                            System.Diagnostics.Trace.WriteLine(ex.ToString())
+                            System.Windows.Forms.MessageBox.Show(ex.Message, parentForm.intestazione_riga_0(graphIndex), System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error)
                         End Try
                     End If
                 Next
