@@ -491,8 +491,8 @@ Public Class FormUserManagement
             new_user.TextBox_Email = dataGridView1.SelectedRows(0).Cells("Col_Email").Value
             new_user.TextBox_profile = dataGridView1.SelectedRows(0).Cells("Col_Profile").Value
 
-            old_user.TextBox_Password = old_user.TextBox_Password.Replace(Chr(0), "")
-            new_user.TextBox_Password = new_user.TextBox_Password.Replace(Chr(0), "")
+            old_user.TextBox_Password = If(old_user.TextBox_Password, "").Replace(Chr(0), "")
+            new_user.TextBox_Password = If(new_user.TextBox_Password, "").Replace(Chr(0), "")
 
 
             Form_User.Button_clock_update.Enabled = True
@@ -537,7 +537,7 @@ Public Class FormUserManagement
                     Dim index As Integer = 0
 
                     For index = 0 To dt_InfoUSER.Rows.Count - 1
-                        If dt_InfoUSER.Rows(index)(1) = dataGridView1.SelectedRows(0).Cells(1).Value Then
+                        If dt_InfoUSER.Rows(index)(0).ToString = dataGridView1.SelectedRows(0).Cells(0).Value.ToString Then
                             ID_RECORD = dt_InfoUSER.Rows(index)(0)
 
                             'scrive nel audittrail la cancellazione dell'utente
@@ -642,7 +642,6 @@ Public Class FormUserManagement
 
 
         Scrivi_database_parametri_cfr21()
-        Button_apply.Enabled = False
 
     End Sub
 
@@ -739,10 +738,12 @@ Public Class FormUserManagement
 
         Catch ex As Exception
             conn.Dispose()
+            MessageBox.Show(ex.Message, "HDServer1", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End Try
 
         conn.Dispose()
+        Button_apply.Enabled = False
 
         If fg_CFR21_part11 = True Then
 
@@ -859,6 +860,13 @@ Public Class FormUserManagement
 
         End If
 
+        Info_CFR21.check_cfr_raccomandazioni = check_cfr_raccomandazioni.Checked
+        Info_CFR21.check_psw_scadenza = check_psw_scadenza.Checked
+        Info_CFR21.value_psw_scadenza = CInt(NumericUpDown_value_psw_scadenza.Value)
+        Info_CFR21.check_psw_corretta_tentativi = check_psw_corretta_tentativi.Checked
+        Info_CFR21.value_psw_corretta_tentativi = CInt(NumericUpDown_value_psw_corretta_tentativi.Value)
+        Info_CFR21.check_psw_lunghezza_minima = check_psw_lunghezza_minima.Checked
+        Info_CFR21.value_psw_lunghezza_minima = CInt(NumericUpDown_value_psw_lunghezza_minima.Value)
 
     End Sub
 
