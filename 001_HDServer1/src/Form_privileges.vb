@@ -113,7 +113,8 @@ Public Class Form_privileges
 
 	''' <summary>
 	''' Creates the tables if needed and reads the newest row per role into dt_admin, dt_superuser
-	''' and dt_user. Returns False only when MySQL is not connected or the schema step fails.
+	''' and dt_user. Returns False when MySQL is not connected, the schema step fails or a role
+	''' still has no saved row after its defaults were saved.
 	''' </summary>
 	Private Function Leggi_abilitazioni_database() As Boolean
 		If fg_mysql_connected = False Then Return False
@@ -179,47 +180,59 @@ Public Class Form_privileges
 			cmd3.ExecuteNonQuery()
 
 		Catch ex As Exception
+			conn.Dispose()
+			Throw
 		End Try
 
-		Dim fg_set_default As Boolean = False
-		Dim dataA1 As MySql.Data.MySqlClient.MySqlDataAdapter
-		Dim commandBuilderA1 As MySql.Data.MySqlClient.MySqlCommandBuilder
-		' Only the newest row by date_reg counts. Saves only ever append rows, so older rows
-		' remain in the table.
-		dataA1 = New MySql.Data.MySqlClient.MySqlDataAdapter("select * from hd35ap_s.cfr21_en_admin order by date_reg desc limit 1", conn)
-		commandBuilderA1 = New MySql.Data.MySqlClient.MySqlCommandBuilder(dataA1)
-		dataA1.Fill(dt_admin)
-		If dt_admin.Rows.Count = 0 Then
-			Set_default_opzioni(2)
-			fg_set_default = True
-		End If
+		Try
+			Dim fg_set_default As Boolean = False
+			Dim dataA1 As MySql.Data.MySqlClient.MySqlDataAdapter
+			Dim commandBuilderA1 As MySql.Data.MySqlClient.MySqlCommandBuilder
+			' Only the newest row by date_reg counts, with id deciding between rows of the same
+			' second. Saves only ever append rows, so older rows remain in the table.
+			dataA1 = New MySql.Data.MySqlClient.MySqlDataAdapter("select * from hd35ap_s.cfr21_en_admin order by date_reg desc, id desc limit 1", conn)
+			commandBuilderA1 = New MySql.Data.MySqlClient.MySqlCommandBuilder(dataA1)
+			dataA1.Fill(dt_admin)
+			If dt_admin.Rows.Count = 0 Then
+				Set_default_opzioni(2)
+				fg_set_default = True
+			Else
+				Carica_colonna(dt_admin, 2)
+			End If
 
-		Dim dataA2 As MySql.Data.MySqlClient.MySqlDataAdapter
-		Dim commandBuilderA2 As MySql.Data.MySqlClient.MySqlCommandBuilder
-		dataA2 = New MySql.Data.MySqlClient.MySqlDataAdapter("select * from hd35ap_s.cfr21_en_superuser order by date_reg desc limit 1", conn)
-		commandBuilderA2 = New MySql.Data.MySqlClient.MySqlCommandBuilder(dataA2)
-		dataA2.Fill(dt_superuser)
-		If dt_superuser.Rows.Count = 0 Then
-			Set_default_opzioni(1)
-			fg_set_default = True
-		End If
+			Dim dataA2 As MySql.Data.MySqlClient.MySqlDataAdapter
+			Dim commandBuilderA2 As MySql.Data.MySqlClient.MySqlCommandBuilder
+			dataA2 = New MySql.Data.MySqlClient.MySqlDataAdapter("select * from hd35ap_s.cfr21_en_superuser order by date_reg desc, id desc limit 1", conn)
+			commandBuilderA2 = New MySql.Data.MySqlClient.MySqlCommandBuilder(dataA2)
+			dataA2.Fill(dt_superuser)
+			If dt_superuser.Rows.Count = 0 Then
+				Set_default_opzioni(1)
+				fg_set_default = True
+			Else
+				Carica_colonna(dt_superuser, 3)
+			End If
 
-		Dim dataU As MySql.Data.MySqlClient.MySqlDataAdapter
-		Dim commandBuilderU As MySql.Data.MySqlClient.MySqlCommandBuilder
-		dataU = New MySql.Data.MySqlClient.MySqlDataAdapter("select * from hd35ap_s.cfr21_en_user order by date_reg desc limit 1", conn)
-		commandBuilderU = New MySql.Data.MySqlClient.MySqlCommandBuilder(dataU)
-		dataU.Fill(dt_user)
-		If dt_user.Rows.Count = 0 Then
-			Set_default_opzioni(0)
-			fg_set_default = True
-		End If
+			Dim dataU As MySql.Data.MySqlClient.MySqlDataAdapter
+			Dim commandBuilderU As MySql.Data.MySqlClient.MySqlCommandBuilder
+			dataU = New MySql.Data.MySqlClient.MySqlDataAdapter("select * from hd35ap_s.cfr21_en_user order by date_reg desc, id desc limit 1", conn)
+			commandBuilderU = New MySql.Data.MySqlClient.MySqlCommandBuilder(dataU)
+			dataU.Fill(dt_user)
+			If dt_user.Rows.Count = 0 Then
+				Set_default_opzioni(0)
+				fg_set_default = True
+			Else
+				Carica_colonna(dt_user, 4)
+			End If
 
-		' When any role had no saved row, this saves the defaults just placed in the grid, and
-		' that save calls this method again. The inner call finds a row in every table, so once
-		' the inserts succeed the recursion stops after one level.
-		If fg_set_default Then Aggiorna_privilegi_utenti()
+			' When any role had no saved row, this saves the defaults just placed in the grid, and
+			' that save calls this method again. The inner call finds a row in every table, so once
+			' the inserts succeed the recursion stops after one level.
+			If fg_set_default Then Aggiorna_privilegi_utenti()
+			If dt_admin.Rows.Count = 0 OrElse dt_superuser.Rows.Count = 0 OrElse dt_user.Rows.Count = 0 Then Return False
 
-		conn.Dispose()
+		Finally
+			conn.Dispose()
+		End Try
 		Return True
 
 	End Function
@@ -244,6 +257,17 @@ Public Class Form_privileges
 			End If
 		Next
 
+	End Sub
+
+	Private Sub Carica_colonna(dt As DataTable, i_col As Integer)
+		' Copies the newest saved row of one role into its grid column.
+		For ind As Integer = 0 To 20
+			If dt.Rows(0)(ind + 2) = 1 Then
+				dataGridView1.Rows(ind).Cells(i_col).Value = True
+			Else
+				dataGridView1.Rows(ind).Cells(i_col).Value = False
+			End If
+		Next
 	End Sub
 
 	''' <summary>
