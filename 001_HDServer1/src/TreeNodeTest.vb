@@ -151,6 +151,7 @@ Public Class TreeNodeTest
         End Try
 
         conn_Conn.Dispose()
+        Return True
 
     End Function
 
@@ -339,9 +340,10 @@ Public Class TreeNodeTest
                     tvNewTreeNode.Text = txtNewNodeText.Text
                     tvNewTreeNode.Tag = txtNewNodeTag.Text
                     ' This overload takes key, text and image indexes, so the node shows image 3
-                    ' whether selected or not, and the tag typed in the dialog is not stored on
-                    ' it.
-                    treeView_dashboard.SelectedNode.Nodes.Add(tvNewTreeNode.Name, tvNewTreeNode.Text, 3, 3)
+                    ' whether selected or not; the tag typed in the dialog is set on the returned
+                    ' node.
+                    Dim addedNode As TreeNode = treeView_dashboard.SelectedNode.Nodes.Add(tvNewTreeNode.Name, tvNewTreeNode.Text, 3, 3)
+                    addedNode.Tag = tvNewTreeNode.Tag
                     treeView_dashboard.SelectedNode.ExpandAll()
                 Catch
                 End Try
