@@ -352,6 +352,7 @@ Public Class FormNewDashboard
             Return False
         End Try
         conn.Dispose()
+        Return True
     End Function
     Private Function CreoListaDevices(ByVal ds As DataSet) As Boolean 'devono già essere andato a ricercare info su ds e riempito ds
         Dim infonet_server As DataTable = ds.Tables("infonet_server")
@@ -503,12 +504,12 @@ Public Class FormNewDashboard
         If e.KeyCode = Keys.Enter Then
 
             saveNewDashboard()
-            Me.Close()
+            If nameSaveAs <> "" Then Me.Close()
         End If
     End Sub
 
     Private Sub Bt_next1_Click(sender As System.Object, e As System.EventArgs) Handles Bt_save.Click
         saveNewDashboard()
-        Me.Close()
+        If nameSaveAs <> "" Then Me.Close()
     End Sub
 End Class
