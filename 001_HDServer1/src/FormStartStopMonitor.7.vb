@@ -83,20 +83,20 @@ Partial Public Class FormStartStopMonitor
         dt_superuser.Clear()
         dt_user.Clear()
         ' Each role table is read newest first with LIMIT 1, so only the most recent registration
-        ' by date_reg is in effect. Older rows stay in the table and are ignored here.
-        Dim strUser = "select * from hd35ap_s.cfr21_en_admin order by date_reg desc limit 1"
+        ' by date_reg, then by id, is in effect. Older rows stay in the table and are ignored here.
+        Dim strUser = "select * from hd35ap_s.cfr21_en_admin order by date_reg desc, id desc limit 1"
 
         Dim adapter_admin = New MySqlDataAdapter(strUser, myConnS)
         Dim commandBuilder_admin = New MySqlCommandBuilder(adapter_admin)
         adapter_admin.Fill(dt_admin)
 
-        strUser = "select * from hd35ap_s.cfr21_en_superuser order by date_reg desc limit 1"
+        strUser = "select * from hd35ap_s.cfr21_en_superuser order by date_reg desc, id desc limit 1"
 
         Dim adapter_superuser = New MySqlDataAdapter(strUser, myConnS)
         Dim commandBuilder_superuser = New MySqlCommandBuilder(adapter_superuser)
         adapter_superuser.Fill(dt_superuser)
 
-        strUser = "select * from hd35ap_s.cfr21_en_user order by date_reg desc limit 1"
+        strUser = "select * from hd35ap_s.cfr21_en_user order by date_reg desc, id desc limit 1"
 
         Dim adapter_user = New MySqlDataAdapter(strUser, myConnS)
         Dim commandBuilder_user = New MySqlCommandBuilder(adapter_user)
