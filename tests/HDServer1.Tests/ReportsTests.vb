@@ -31,6 +31,8 @@ Public Class ReportsTests
     Public Sub PdfReportFromTheDumpDialog()
         Dim f = Grafico()
         Try
+            Dim temperatura = form_graph(0).dataGridView_Statistics.Rows(0) ' the MKT of readings is never below their mean
+            Assert.True(CDbl(temperatura.Cells("mkt").Value) >= CDbl(temperatura.Cells("avg").Value))
             Dim prima = Directory.GetFiles(DirectoryDati & "PDFs")
             ConDialoghi(AddressOf f.Bt_dump.PerformClick,
                         Su(Of FormDumpToXML)(Sub(d) Clic(d.bt_pdf)),

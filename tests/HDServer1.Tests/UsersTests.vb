@@ -71,6 +71,10 @@ Public Class UsersTests
             Threading.Thread.Sleep(1100) ' the newest row by date_reg (seconds) is the one in force
             ConDialoghi(Sub() Chiama(p, "Aggiorna_privilegi_utenti"), Messaggio(Sub(d) d.Close()))
         End Using
+        Esegui("delete from hd35ap_s.cfr21_en_superuser") ' one role with no saved row: only its defaults are saved
+        Using p As New Form_privileges
+            ConDialoghi(AddressOf p.Show, Messaggio(Sub(d) d.Close()))
+        End Using
         Assert.Equal("0 1", Leggi("select concat(n09 + 0, ' ', n15 + 0) from hd35ap_s.cfr21_en_user order by id desc limit 1").Rows(0)(0))
         fg_CFR21_part11 = True
         Dim m As New FormStartStopMonitor
@@ -94,6 +98,13 @@ Public Class UsersTests
             Dim righe = a.ListViewAuditTrail.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(5).Text & "|" & i.SubItems(7).Text).ToList
             Assert.Contains(StringaTesto(3387) & "|anna (" & StringaTesto(3404) & ")", righe)
         End Using
+        Esegui("update hd35ap_s.members_rev1 set date_reg = '2026-01-01 08:00:00'") ' both registered in the same second
+        Using um As New FormUserManagement
+            um.Show()
+            um.dataGridView1.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("Col_Login").Value = "admin").Selected = True
+            ConDialoghi(Sub() Chiama(um, "Button3_Click", Nothing, EventArgs.Empty), Messaggio(Sub(d) d.DialogResult = DialogResult.Yes))
+        End Using
+        Assert.Equal("anna", Leggi("select login from hd35ap_s.members_rev1").Rows.Cast(Of DataRow).Single()(0))
     End Sub
 
     <Fact>
@@ -128,6 +139,7 @@ Public Class UsersTests
             Assert.Equal("1", Leggi("select al_marker from hd35ap_s.alarms_trail").Rows(0)(0))
             Chiama(f, "deleteAlarmTrail")
             Assert.Equal(0, Leggi("select * from hd35ap_s.alarms_trail").Rows.Count)
+            Assert.Equal(0, f.ListView_alarms.Items.Count)
         End Using
     End Sub
 
