@@ -5,11 +5,11 @@ Imports DocumentFormat.OpenXml.Spreadsheet
 Partial Public Class FormStartStopMonitor
     Inherits System.Windows.Forms.Form
 
-    Partial Friend NotInheritable Class l
-        Public ck As Action
+    Partial Friend NotInheritable Class ActionRunner
+        Public callback As Action
 
         Friend Sub RunAction()
-            ck.Invoke()
+            callback.Invoke()
         End Sub
 
     End Class
