@@ -65,11 +65,11 @@ namespace HDServer1.IpScanner
         #region var connessione
 
         /// <summary>
-        /// fg_new_command allows the next queued command to be sent. m_hexEditReceive collects
+        /// fg_new_command allows the next queued command to be sent. m_receiveBuffer collects
         /// reply text until a line feed arrives.
         /// </summary>
         bool fg_new_command = false;
-        string m_hexEditReceive = "";
+        string m_receiveBuffer = "";
 
         /// <summary>
         /// Per-command state: -1 finished, 0 to be queued, 1 waiting for a reply, 2 acknowledged, 3
@@ -483,15 +483,12 @@ namespace HDServer1.IpScanner
 
                 fg_load = true;
 
-                // Captures the current culture's separators into Globals once, at start-up.
+                // Captures the current culture's separators into Variabili once, at start-up.
                 Variabili.SeparatoreDecimale = System.Globalization.NumberFormatInfo.CurrentInfo.NumberDecimalSeparator;
                 Variabili.SeparatoreOre = System.Globalization.DateTimeFormatInfo.CurrentInfo.TimeSeparator;
                 Variabili.SeparatoreData = System.Globalization.DateTimeFormatInfo.CurrentInfo.DateSeparator;
                 Variabili.SeparatoreElenco = System.Globalization.CultureInfo.CurrentCulture.TextInfo.ListSeparator;
 
-
-                DirectoryInfo currentDirectory = new DirectoryInfo(GetAppDir());
-                string RootDrive = currentDirectory.Root.ToString();
 
                 // The settings folder is Documents\<NOME_DELTALOG>\; listmac.txt and
                 // tcpclientport.txt live there.
@@ -649,9 +646,7 @@ namespace HDServer1.IpScanner
         {
             if (File.Exists(Variabili.DirectoryIni + "tcpclientport.txt"))
             {
-                string allporttcpclient = File.ReadAllText(Variabili.DirectoryIni + "tcpclientport.txt");
-
-                tcpclientport = allporttcpclient.Trim();
+                tcpclientport = File.ReadAllText(Variabili.DirectoryIni + "tcpclientport.txt").Trim();
 
             }
             else
@@ -804,10 +799,7 @@ namespace HDServer1.IpScanner
 
             if (_NetWork.Ip == null) return;
 
-            IPAddress ip = IPAddress.Parse(_NetWork.Ip.ToString());
-            string mask = _NetWork.Mask;
-
-            IPNetwork ipNetwork = IPNetwork.Parse(ip.ToString(), mask);
+            IPNetwork ipNetwork = IPNetwork.Parse(_NetWork.Ip.ToString(), _NetWork.Mask);
 
             txtIpFrom.Text = ipNetwork.FirstUsable.ToString();
             txtIpTo.Text = ipNetwork.LastUsable.ToString();
@@ -893,22 +885,22 @@ namespace HDServer1.IpScanner
                 Int32[] fromArray = new Int32[4];
                 Int32[] toArray = new Int32[4];
 
-                fromArray[0] = Convert.ToInt32(ipFrom.GetAddressBytes()[0]);
-                fromArray[1] = Convert.ToInt32(ipFrom.GetAddressBytes()[1]);
-                fromArray[2] = Convert.ToInt32(ipFrom.GetAddressBytes()[2]);
-                fromArray[3] = Convert.ToInt32(ipFrom.GetAddressBytes()[3]);
+                fromArray[0] = ipFrom.GetAddressBytes()[0];
+                fromArray[1] = ipFrom.GetAddressBytes()[1];
+                fromArray[2] = ipFrom.GetAddressBytes()[2];
+                fromArray[3] = ipFrom.GetAddressBytes()[3];
 
-                toArray[0] = Convert.ToInt32(ipTo.GetAddressBytes()[0]);
-                toArray[1] = Convert.ToInt32(ipTo.GetAddressBytes()[1]);
-                toArray[2] = Convert.ToInt32(ipTo.GetAddressBytes()[2]);
-                toArray[3] = Convert.ToInt32(ipTo.GetAddressBytes()[3]);
+                toArray[0] = ipTo.GetAddressBytes()[0];
+                toArray[1] = ipTo.GetAddressBytes()[1];
+                toArray[2] = ipTo.GetAddressBytes()[2];
+                toArray[3] = ipTo.GetAddressBytes()[3];
 
-                long min = 16777216L;
-                long mid = 65536L;
-                long mic = 256L;
+                long mult24 = 16777216L;
+                long mult16 = 65536L;
+                long mult8 = 256L;
 
-                long ipMax = ((toArray[0]) * min) + ((toArray[1]) * mid) + ((toArray[2]) * (mic)) + (toArray[3]);
-                long ipMin = ((fromArray[0]) * min) + ((fromArray[1]) * mid) + ((fromArray[2]) * (mic)) + (fromArray[3]);
+                long ipMax = ((toArray[0]) * mult24) + ((toArray[1]) * mult16) + ((toArray[2]) * (mult8)) + (toArray[3]);
+                long ipMin = ((fromArray[0]) * mult24) + ((fromArray[1]) * mult16) + ((fromArray[2]) * (mult8)) + (fromArray[3]);
 
                 UI(() =>
                 {
@@ -922,8 +914,7 @@ namespace HDServer1.IpScanner
 
                 for (long i = ipMin; i <= ipMax; i++)
                 {
-                    string ip = i.ToString();
-                    ipScan = IPAddress.Parse(ip);
+                    ipScan = IPAddress.Parse(i.ToString());
 
                     // UI() uses Invoke, which waits for the UI thread, so the closure reads ipScan
                     // before the next address replaces it.
@@ -1042,7 +1033,7 @@ namespace HDServer1.IpScanner
         {
             try
             {
-                string hostAddress = lvwHosts.SelectedItems[0].SubItems[0].Text.ToString().Trim();
+                string hostAddress = lvwHosts.SelectedItems[0].SubItems[0].Text.Trim();
                 Process.Start("http://" + hostAddress);
             }
             catch
@@ -1061,7 +1052,7 @@ namespace HDServer1.IpScanner
             bt_IP_Connect.Enabled = false;
 
 
-            // Copied to Globals now because setCMD_DGSWSERVER builds its command from Variabili.
+            // Copied to Variabili now because setCMD_DGSWSERVER builds its command from Variabili.
             Variabili.IP_server_address = tB_ipaddr_server.Text; ;
             Variabili.IP_server_port = Nm_ipport_server.Value.ToString();
 
@@ -1290,8 +1281,6 @@ namespace HDServer1.IpScanner
                 if (ListBox_SerCmd.Items.Count > 0)
                 {
                     string cmd = ListBox_SerCmd.Items[0].ToString();
-                    string[] tmp_1 = ListBox_SerCmd.Items[0].ToString().Split(Convert.ToChar(";"));
-                    string[] tmp_3 = tmp_1[0].Trim().Split(Convert.ToChar(">"));
                     if (InviaDato(_ip, cmd))
                     {
                         if (ListBox_SerCmd.Items.Count > 0)
@@ -1309,19 +1298,14 @@ namespace HDServer1.IpScanner
         /// the caller's catch and the row turns orange. Send errors are swallowed and the method
         /// returns true in every case, so the caller always dequeues the command.
         /// </summary>
-        private bool InviaDato(string _ip, string TextBox)
+        private bool InviaDato(string _ip, string commandotx)
         {
-            string commandotx = TextBox;
-
             // ListBoxTx is hidden and only records each command sent.
             ListBoxTx.Items.Add(commandotx);
 
-            TextBox = "";
-
             string strTx = commandotx + "\r";
             char[] chars = strTx.ToCharArray();
-            int lngTx = strTx.Length;
-            byte[] mTx = new byte[lngTx];
+            byte[] mTx = new byte[strTx.Length];
             for (int i = 0; i < chars.Length; i++)
             {
                 mTx[i] = Convert.ToByte(chars[i]);
@@ -1428,10 +1412,9 @@ namespace HDServer1.IpScanner
             if (sender_Sock.Available > 0)
             {
                 byte[] buffer = new byte[8192];
-                int size = sender_Sock.Receive(buffer);
-                string TcpAscii7aux = Encoding.ASCII.GetString(buffer, 0, size);
+                sender_Sock.Receive(buffer);
 
-                m_hexEditReceive = "";
+                m_receiveBuffer = "";
             }
 
             #endregion
@@ -1484,7 +1467,7 @@ namespace HDServer1.IpScanner
 
                     // Password command. Only an ACK with "2" in the fourth field counts as
                     // success.
-                    string cmdtx = addr_ap + @"PW" + ";" + @"9876";
+                    string cmdtx = addr_ap + CMD_PW + ";" + @"9876";
                     //<000>PW;9876
                     ListBox_SerCmd.Items.Add(cmdtx);
 
@@ -1962,7 +1945,7 @@ namespace HDServer1.IpScanner
         /// <summary>
         /// Polls instead of blocking: Receive is called only when bytes are already waiting, so
         /// each loop pass returns at once when nothing has arrived. Chunks are appended to
-        /// m_hexEditReceive and parsed only once the text ends with a line feed. For example
+        /// m_receiveBuffer and parsed only once the text ends with a line feed. For example
         /// "&lt;000&gt;0;GGsP;&amp;;" followed later by "1\r\n" is parsed as one line with buf[3] =
         /// "1".
         /// </summary>
@@ -1982,12 +1965,12 @@ namespace HDServer1.IpScanner
                         // ASCII decoding turns every byte above 127 into "?".
                         String TcpAscii = Encoding.ASCII.GetString(buffer, 0, size);
 
-                        m_hexEditReceive += TcpAscii;
+                        m_receiveBuffer += TcpAscii;
 
                         // Parsing waits for the line feed because one reply can arrive over
                         // several TCP reads. ElaboraDato clears the buffer afterwards, whether or
                         // not parsing succeeded.
-                        if (m_hexEditReceive.EndsWith("\n")) ElaboraDato();
+                        if (m_receiveBuffer.EndsWith("\n")) ElaboraDato();
                     }
 
                 }
@@ -2004,11 +1987,11 @@ namespace HDServer1.IpScanner
         {
             try
             {
-                ParseData(m_hexEditReceive);
+                ParseData(m_receiveBuffer);
             }
             catch { }
 
-            m_hexEditReceive = "";
+            m_receiveBuffer = "";
 
         }
 
@@ -2027,17 +2010,17 @@ namespace HDServer1.IpScanner
 
             if (dato == "") return;
             string[] buf;
-            string[] sTmpLin = dato.Split(Convert.ToChar("\r"));
+            string[] sTmpLin = dato.Split('\r');
 
             for (int l = 0; l < sTmpLin.Length; l++)
             {
                 sTmpLin[l] = sTmpLin[l].Trim();
-                strNoConv = sTmpLin[l].ToString();
+                strNoConv = sTmpLin[l];
                 if (strNoConv.Length < 5) continue;
 
                 string sAddr;
 
-                int s16;
+                int nAddr;
 
                 //Il primo carattere deve essere < e il quinto >
                 if (strNoConv.Substring(0, 1) != "<") continue;
@@ -2048,9 +2031,9 @@ namespace HDServer1.IpScanner
                 {
                     sAddr = strNoConv.Substring(1, 3);
                     // Convert.ToInt16 throws on non-digits; the catch skips the line.
-                    s16 = Convert.ToInt16(sAddr);
+                    nAddr = Convert.ToInt16(sAddr);
                     //Verifica che l,indirizzo compreso tra 0-255 decimale
-                    if (s16 < 0 || s16 > 255) continue;
+                    if (nAddr < 0 || nAddr > 255) continue;
                 }
                 catch
                 {
@@ -2058,14 +2041,13 @@ namespace HDServer1.IpScanner
                 }
 
 
-                buf = strNoConv.Split(Convert.ToChar(";"));
+                buf = strNoConv.Split(';');
 
-                string buf1 = buf[0].Split(Convert.ToChar(">"))[0];
-                string buf2 = buf[0].Split(Convert.ToChar(">"))[1];
+                string ans_sinc = buf[0].Split('>')[1];
 
                 // Only frames whose field after ">" equals ANS_SINC_0 are acted on; any other
                 // value is ignored.
-                switch (buf2.Trim())
+                switch (ans_sinc.Trim())
                 {
                     case ANS_SINC_0:
 
