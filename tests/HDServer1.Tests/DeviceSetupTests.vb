@@ -39,7 +39,7 @@ Public Class DeviceSetupTests
         device = StandIn("DeviceStandIn", String.Format("127.0.0.1 {0} 120 --log ""{1}"" --ed-serial {2} --ed-mac 0000{2} --ap-mac AP{2}", porta, logDevice, Sn))
     End Sub
 
-    Private Shared Function C(ByVal f As Form, ByVal nome As String) As Object
+    Private Shared Function Controllo(ByVal f As Form, ByVal nome As String) As Object
         Return f.Controls.Find(nome, True)(0)
     End Function
 
@@ -64,16 +64,16 @@ Public Class DeviceSetupTests
     <Fact>
     Public Sub OpenSetupShowsTheRowInEverySection()
         Setup(Monitor(), Sub(f)
-                             Assert.Equal("Dev" & Sn, C(f, "TextBox2B_1").Text)
-                             Assert.Equal("Hall", C(f, "TextBox2B_2").Text)
-                             Assert.Equal(table_RFTime(3), C(f, "ComboBox3B_1").Text)
-                             Assert.Equal(table_Logging(1), C(f, "ComboBox3B_2").Text)
-                             Assert.Equal(-10D, C(f, "NumericUpDown4B_1A").Value)
-                             Assert.Equal(90D, C(f, "NumericUpDown4B_2B").Value)
-                             Assert.Equal("RH", C(f, "TextBox8B_02").Text)
-                             Assert.Equal(5D, C(f, "NumericUpDown_9B_S1").Value)
-                             Assert.Equal(alarm_delay(2), C(f, "ComboBox_9B_I2").Text)
-                             Assert.False(C(f, "Button_Apply").Enabled)
+                             Assert.Equal("Dev" & Sn, Controllo(f, "TextBox2B_1").Text)
+                             Assert.Equal("Hall", Controllo(f, "TextBox2B_2").Text)
+                             Assert.Equal(table_RFTime(3), Controllo(f, "ComboBox3B_1").Text)
+                             Assert.Equal(table_Logging(1), Controllo(f, "ComboBox3B_2").Text)
+                             Assert.Equal(-10D, Controllo(f, "NumericUpDown4B_1A").Value)
+                             Assert.Equal(90D, Controllo(f, "NumericUpDown4B_2B").Value)
+                             Assert.Equal("RH", Controllo(f, "TextBox8B_02").Text)
+                             Assert.Equal(5D, Controllo(f, "NumericUpDown_9B_S1").Value)
+                             Assert.Equal(alarm_delay(2), Controllo(f, "ComboBox_9B_I2").Text)
+                             Assert.False(Controllo(f, "Button_Apply").Enabled)
                          End Sub)
     End Sub
 
@@ -82,14 +82,14 @@ Public Class DeviceSetupTests
         Dim m As FormStartStopMonitor = Monitor()
         AvviaDevice()
         Setup(m, Sub(f)
-                     C(f, "TextBox2B_1").Text = "Cella 7"
-                     C(f, "ComboBox3B_1").SelectedIndex = 6
+                     Controllo(f, "TextBox2B_1").Text = "Cella 7"
+                     Controllo(f, "ComboBox3B_1").SelectedIndex = 6
                      Chiama(f, "Panel4A_Click", Nothing, EventArgs.Empty)
-                     C(f, "NumericUpDown4B_1B").Value = 55.5D
-                     Assert.True(C(f, "PictureBox4B_1U").Visible AndAlso C(f, "Button_Apply").Enabled)
+                     Controllo(f, "NumericUpDown4B_1B").Value = 55.5D
+                     Assert.True(Controllo(f, "PictureBox4B_1U").Visible AndAlso Controllo(f, "Button_Apply").Enabled)
                      Chiama(f, "Panel2A_Click", Nothing, EventArgs.Empty)
-                     Assert.True(C(f, "PictureBox2B_2").Visible AndAlso C(f, "PictureBox3B_1").Visible)
-                     C(f, "Button_Apply").PerformClick()
+                     Assert.True(Controllo(f, "PictureBox2B_2").Visible AndAlso Controllo(f, "PictureBox3B_1").Visible)
+                     Controllo(f, "Button_Apply").PerformClick()
                      Attendi(Function() SetED_state = -1)
                      Dim log As String = File.ReadAllText(logDevice)
                      Assert.Contains("<001>D3;Cella 7 ->", log)
@@ -100,12 +100,12 @@ Public Class DeviceSetupTests
                      Assert.Equal(555.0, r("al_high_1"))
                      Assert.Equal("6", r("rf_log_time"))
                      Assert.Equal("Cella 7", Leggi("select usercode from ap_AP" & Sn & ".infonet where instrsn = @p0", Sn).Rows(0)(0))
-                     Assert.Equal(55.5D, C(f, "NumericUpDown4B_1B").Value)
-                     Assert.Equal(table_RFTime(6), C(f, "ComboBox3B_1").Text)
-                     Assert.False(C(f, "PictureBox2B_2").Visible OrElse C(f, "Button_Apply").Enabled)
-                     C(f, "TextBox2B_1").Text = "Other"
-                     C(f, "Button_Reload").PerformClick()
-                     Assert.Equal("Cella 7", C(f, "TextBox2B_1").Text)
+                     Assert.Equal(55.5D, Controllo(f, "NumericUpDown4B_1B").Value)
+                     Assert.Equal(table_RFTime(6), Controllo(f, "ComboBox3B_1").Text)
+                     Assert.False(Controllo(f, "PictureBox2B_2").Visible OrElse Controllo(f, "Button_Apply").Enabled)
+                     Controllo(f, "TextBox2B_1").Text = "Other"
+                     Controllo(f, "Button_Reload").PerformClick()
+                     Assert.Equal("Cella 7", Controllo(f, "TextBox2B_1").Text)
                  End Sub)
     End Sub
 
@@ -114,7 +114,7 @@ Public Class DeviceSetupTests
         Dim m As FormStartStopMonitor = Monitor()
         AvviaDevice()
         Setup(m, Sub(f)
-                     C(f, "TextBox2B_2").Text = "Lab"
+                     Controllo(f, "TextBox2B_2").Text = "Lab"
                      ChiudiCon(f, DialogResult.Cancel)
                      Assert.True(f.Visible)
                      ChiudiCon(f, DialogResult.Yes)
@@ -127,10 +127,10 @@ Public Class DeviceSetupTests
     <Fact>
     Public Sub UnreachableDeviceWritesNothing()
         Setup(Monitor(), Sub(f)
-                             C(f, "TextBox2B_1").Text = "Cella 9"
-                             C(f, "Button_Apply").PerformClick()
+                             Controllo(f, "TextBox2B_1").Text = "Cella 9"
+                             Controllo(f, "Button_Apply").PerformClick()
                              Attendi(Function() SetED_state = -1)
-                             Assert.True(C(f, "PictureBox_OFF_line").Visible)
+                             Assert.True(Controllo(f, "PictureBox_OFF_line").Visible)
                              Assert.Equal("Dev" & Sn, Leggi("select usercode from hd35ap_s.infonet_server where instrsn = @p0", Sn).Rows(0)(0))
                          End Sub)
     End Sub
