@@ -488,7 +488,7 @@ Public Class FormAlarmTrail
     ''' Marks checked alarms as viewed. With nothing checked it only shows a notice and never opens
     ''' a connection.
     ''' </summary>
-    Private Sub ToolStripButton1_Click(sender As Object, e As EventArgs) Handles ToolStripButton_Viewed.Click
+    Private Sub ToolStripButton_Viewed_Click(sender As Object, e As EventArgs) Handles ToolStripButton_Viewed.Click
         Dim selected As Boolean = False
         If Me.ListView_alarms.Items.Count > 0 Then
             For i = 0 To Me.ListView_alarms.Items.Count - 1
@@ -509,7 +509,7 @@ Public Class FormAlarmTrail
     ''' Deletes only after at least one item is checked and the user confirms; otherwise it shows
     ''' the same notice as the Ok button.
     ''' </summary>
-    Private Sub ToolStripButton_graphs_Click(sender As Object, e As EventArgs) Handles ToolStripButton_Delete.Click
+    Private Sub ToolStripButton_Delete_Click(sender As Object, e As EventArgs) Handles ToolStripButton_Delete.Click
         Dim selected As Boolean = False
         If Me.ListView_alarms.Items.Count > 0 Then
             For i = 0 To Me.ListView_alarms.Items.Count - 1

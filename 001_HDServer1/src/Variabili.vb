@@ -369,8 +369,8 @@ Public Module Variabili
         Return IO.File.ReadAllText(DirectoryIni & file).Trim()
     End Function
 
-    ' Writes one audit_trail_rev2 row (title_user = the access point), creating the database and table first if they are missing.
-    Public Sub AddTo_AuditTrail_MySQL_Connect(ByVal _date As DateTime, ByVal _computer As String, ByVal _user As String, ByVal _category As String, ByVal _remark As String, ByVal _old_data As String, ByVal _new_data As String, Optional ByVal title_user As String = "-")
+    ' Writes one audit_trail_rev2 row (_access_point = the access point), creating the database and table first if they are missing.
+    Public Sub AddTo_AuditTrail_MySQL_Connect(ByVal _date As DateTime, ByVal _computer As String, ByVal _user As String, ByVal _category As String, ByVal _remark As String, ByVal _old_data As String, ByVal _new_data As String, Optional ByVal _access_point As String = "-")
         Dim MySQL_AuditTrail_Connection As MySqlConnection
 
         If Not fg_MySQL_Connect Then Exit Sub
@@ -457,7 +457,7 @@ Public Module Variabili
             cmd_mysql.Parameters.AddWithValue("@date_time_double", idx_dta_mysql)
             cmd_mysql.Parameters.AddWithValue("@computer", _computer)
             cmd_mysql.Parameters.AddWithValue("@user", _user)
-            cmd_mysql.Parameters.AddWithValue("@access_point", title_user)
+            cmd_mysql.Parameters.AddWithValue("@access_point", _access_point)
             cmd_mysql.Parameters.AddWithValue("@category", _category)
             cmd_mysql.Parameters.AddWithValue("@remark", _remark)
             cmd_mysql.Parameters.AddWithValue("@old_data", _old_data)
