@@ -2,9 +2,7 @@ Imports System.IO
 Public Class FormDumpToXML
     Dim dtset As DataSet
     Private Function FormatTimeStamp(datex As Date) As String
-        Dim s As String
-        s = String.Format("{0:0000}-{1:00}-{2:00} {3:00}:{4:00}:{5:00}", datex.Year, datex.Month, datex.Day, datex.Hour, datex.Minute, datex.Second)
-        Return s
+        Return String.Format("{0:0000}-{1:00}-{2:00} {3:00}:{4:00}:{5:00}", datex.Year, datex.Month, datex.Day, datex.Hour, datex.Minute, datex.Second)
     End Function
     Friend Function CreaXML() As String
 

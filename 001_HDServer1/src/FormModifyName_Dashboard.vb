@@ -35,7 +35,7 @@ Public Class FormModifyName_Dashboard
         If str.Contains("/") Then Return False
         If str.Contains("+") Then Return False
         If str.Contains("|") Then Return False
-        If str.Contains(CChar(ChrW(34))) Then Return False
+        If str.Contains(ChrW(34)) Then Return False
 
         Return True
     End Function

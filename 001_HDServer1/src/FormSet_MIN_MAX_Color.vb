@@ -268,15 +268,14 @@ Public Class FormSet_MIN_MAX_Color
                             max_y = (100)
                         End Try
                         Dim s_max_y As String = Math.Round(max_y * k_norm).ToString("0", System.Globalization.CultureInfo.InvariantCulture)
-                        Dim col32_0 As Integer
+                        Dim col32 As Integer
                         Try
                             ' The colour is read back from the cell style, which the colour picker
                             ' updates.
-                            col32_0 = dataGridView_SelectColor.Rows(num_el).Cells(7).Style.BackColor.ToArgb
+                            col32 = dataGridView_SelectColor.Rows(num_el).Cells(7).Style.BackColor.ToArgb
                         Catch ex As Exception
-                            col32_0 = Color.Black.ToArgb
+                            col32 = Color.Black.ToArgb
                         End Try
-                        Dim col32 As Integer = col32_0
 
                         ds_infonet_server.Tables(0).Rows(index).Item(18 + (10 * ind)) = s_min_y
                         ds_infonet_server.Tables(0).Rows(index).Item(19 + (10 * ind)) = s_max_y

@@ -225,10 +225,9 @@ Partial Public Class FormDeviceSetup
                 ' The command looks like "<addrid>TD;0;1234;3;500", with thresholds in ascending
                 ' index order.
                 Addr_Device = "<" & ds_infonet_server.Tables(0).Rows(itm).Item("addrid").ToString & ">" & "TD" & soglia
-                Dim item_cmd As String = Addr_Device
                 ' The command is only queued in ListBox_SerCmd here and is not sent from this
                 ' method.
-                ListBox_SerCmd.Items.Add(item_cmd)
+                ListBox_SerCmd.Items.Add(Addr_Device)
 
                 Info_Activity.dateActivity = Now()
                 Info_Activity.category = Me.Text & "/" & Label4B.Text & "/" & Label4B_2T.Text
