@@ -490,7 +490,7 @@ Public Class FormDeviceGraph
                     zg(nc) = New ZedGraphControl
                     TableLayoutPanel1.RowStyles.Add(New RowStyle(SizeType.Absolute, form_height))
                 Next
-                TableLayoutPanel1.Height = cnt_graph * 400
+                TableLayoutPanel1.Height = cnt_graph * form_height
 
                 For ch = 0 To cnt_graph - 1
                     ' crea grafici aggiunti con select graph
@@ -618,7 +618,7 @@ Public Class FormDeviceGraph
                     zg(nc) = New ZedGraphControl
                     TableLayoutPanel1.RowStyles.Add(New RowStyle(SizeType.Absolute, form_height))
                 Next
-                TableLayoutPanel1.Height = cnt_graph * 400
+                TableLayoutPanel1.Height = cnt_graph * form_height
 
                 For ch = 0 To cnt_graph - 1
                     ' crea grafici aggiunti con select graph
