@@ -444,7 +444,7 @@ Partial Public Class FormDeviceSetup
         Me.Close()
     End Sub
 
-    Private Sub FormModify_user_group_device_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub FormDeviceSetup_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
 
         ' SetED_state other than -1 means a write sequence is still running. Answering No keeps
         ' the form open, and Yes carries on to the unsaved-changes check and then closes.

@@ -14,7 +14,7 @@ Partial Public Class FormDeviceSetup
         Dim Database As String = "hd35ap_s"
         Dim table_name As String = "infonet_server"
         Dim cmd As String
-        Dim ip_ap_address As String = ""
+        Dim id_configurazione As String = ""
         Dim dtconfig As New DataTable
         Dim dt_server_list As New DataTable
         Dim dt_viw_conf As New DataTable
@@ -38,7 +38,7 @@ Partial Public Class FormDeviceSetup
         End Try
         If dtconfig.Rows.Count > 0 Then
             escape_table_strings(dtconfig)
-            cmd = String.Format("select id from hd35ap_s.infonet_server_list")
+            cmd = "select id from hd35ap_s.infonet_server_list"
             dataAdp1 = New MySqlDataAdapter(cmd, conn_to)
             comm1 = New MySqlCommandBuilder(dataAdp1)
             Try
@@ -49,14 +49,14 @@ Partial Public Class FormDeviceSetup
             End Try
             If dt_server_list.Rows.Count > 0 Then
                 Dim rectoreplace As String = " (macaddress,apmacaddress,fgviewsn,instrsn,addrid,instrtype,instrmodel,groupname,usercode,instrfirmver,instrfirmdate,recstruct,fgtype_1,type_1,text_1,um_1,al_low_1,al_high_1,min_y_1,max_y_1,color_1,res_1,fgtype_2,type_2,text_2,um_2,al_low_2,al_high_2,min_y_2,max_y_2,color_2,res_2,fgtype_3,type_3,text_3,um_3,al_low_3,al_high_3,min_y_3,max_y_3,color_3,res_3,fgtype_4,type_4,text_4,um_4,al_low_4,al_high_4,min_y_4,max_y_4,color_4,res_4,fgtype_5,type_5,text_5,um_5,al_low_5,al_high_5,min_y_5,max_y_5,color_5,res_5,fgtype_6,type_6,text_6,um_6,al_low_6,al_high_6,min_y_6,max_y_6,color_6,res_6,fgtype_7,type_7,text_7,um_7,al_low_7,al_high_7,min_y_7,max_y_7,color_7,res_7,fgtype_8,type_8,text_8,um_8,al_low_8,al_high_8,min_y_8,max_y_8,color_8,res_8,fgtype_9,type_9,text_9,um_9,al_low_9,al_high_9,min_y_9,max_y_9,color_9,res_9,fgtype_10,type_10,text_10,um_10,al_low_10,al_high_10,min_y_10,max_y_10,color_10,res_10,fgtype_11,type_11,text_11,um_11,al_low_11,al_high_11,min_y_11,max_y_11,color_11,res_11,fgtype_12,type_12,text_12,um_12,al_low_12,al_high_12,min_y_12,max_y_12,color_12,res_12,x_form,y_form,w_form,h_form,ipaddress,x_graph,y_graph,w_graph,h_graph,ch0_fgchpresent,ch1_fgchpresent,ch2_fgchpresent,ch3_fgchpresent,ch4_fgchpresent,ch5_fgchpresent,ch6_fgchpresent,ch7_fgchpresent,ch8_fgchpresent,ch9_fgchpresent,ch10_fgchpresent,ch11_fgchpresent,ch0_maxth,ch1_maxth,ch2_maxth,ch3_maxth,ch4_maxth,ch5_maxth,ch6_maxth,ch7_maxth,ch8_maxth,ch9_maxth,ch10_maxth,ch11_maxth,ch0_minth,ch1_minth,ch2_minth,ch3_minth,ch4_minth,ch5_minth,ch6_minth,ch7_minth,ch8_minth,ch9_minth,ch10_minth,ch11_minth,ch0_increment,ch1_increment,ch2_increment,ch3_increment,ch4_increment,ch5_increment,ch6_increment,ch7_increment,ch8_increment,ch9_increment,ch10_increment,ch11_increment,ch0_isteresi_soglia,ch1_isteresi_soglia,ch2_isteresi_soglia,ch3_isteresi_soglia,ch4_isteresi_soglia,ch5_isteresi_soglia,ch6_isteresi_soglia,ch7_isteresi_soglia,ch8_isteresi_soglia,ch9_isteresi_soglia,ch10_isteresi_soglia,ch11_isteresi_soglia,ch0_isteresi_temporale,ch1_isteresi_temporale,ch2_isteresi_temporale,ch3_isteresi_temporale,ch4_isteresi_temporale,ch5_isteresi_temporale,ch6_isteresi_temporale,ch7_isteresi_temporale,ch8_isteresi_temporale,ch9_isteresi_temporale,ch10_isteresi_temporale,ch11_isteresi_temporale,rf_log_time,meas_time,logmode,logstatus,nlog_page,fg_presenza_isteresi,ch0_fgmeasname_config,ch1_fgmeasname_config,ch2_fgmeasname_config,ch3_fgmeasname_config,ch4_fgmeasname_config,ch5_fgmeasname_config,ch6_fgmeasname_config,ch7_fgmeasname_config,ch8_fgmeasname_config,ch9_fgmeasname_config,ch10_fgmeasname_config,ch11_fgmeasname_config) values ("
-                For Rafter = 0 To dt_server_list.Rows.Count - 1
-                    If dt_server_list.Rows(Rafter).Item(0).ToString.Trim <> "1" Then
-                        ip_ap_address = dt_server_list.Rows(Rafter).Item(0).ToString.Trim
+                For r = 0 To dt_server_list.Rows.Count - 1
+                    If dt_server_list.Rows(r).Item(0).ToString.Trim <> "1" Then
+                        id_configurazione = dt_server_list.Rows(r).Item(0).ToString.Trim
                     Else
                         Continue For
                     End If
 
-                    cmd = String.Format("select * from hd35ap_s.infonet_server_{0} where instrsn = @sn;", ip_ap_address)
+                    cmd = String.Format("select * from hd35ap_s.infonet_server_{0} where instrsn = @sn;", id_configurazione)
                     dataAdp1 = New MySqlDataAdapter(cmd, conn_to)
                     dataAdp1.SelectCommand.Parameters.AddWithValue("@sn", sn)
                     comm1 = New MySqlCommandBuilder(dataAdp1)
@@ -68,7 +68,6 @@ Partial Public Class FormDeviceSetup
                     If dt_viw_conf.Rows.Count > 0 Then
                         escape_table_strings(dt_viw_conf)
                         Dim rec As String = rectoreplace
-                        Dim rec_head As String = ""
                         rec = rec & "'" & dtconfig.Rows(0)("macaddress").ToString & "',"
                         rec = rec & "'" & dtconfig.Rows(0)("apmacaddress").ToString & "',"
                         rec = rec & "'" & dt_viw_conf.Rows(0)("fgviewsn").ToString & "',"
@@ -302,7 +301,7 @@ Partial Public Class FormDeviceSetup
                         rec = rec & dtconfig.Rows(0)("ch11_fgmeasname_config").ToString & "'"
                         rec = rec & ");"
 
-                        Dim cmdreplace As String = "replace into hd35ap_s.infonet_server_" & ip_ap_address & " " & rec
+                        Dim cmdreplace As String = "replace into hd35ap_s.infonet_server_" & id_configurazione & " " & rec
 
                         Try
                             Dim mycmd_to = New MySqlCommand(cmdreplace, conn_to)

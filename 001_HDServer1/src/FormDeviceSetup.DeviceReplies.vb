@@ -36,7 +36,6 @@ Partial Public Class FormDeviceSetup
         For w = 0 To 22
             itm(w) = 0
         Next
-        Dim itmcnt As Integer = 0
 
         ' The raw buffer is appended before any filtering, including an empty one, and only while
         ' _Debug is set and FlagTerminatoAggiornamento is -1. DirectoryIni is concatenated
@@ -345,23 +344,18 @@ Partial Public Class FormDeviceSetup
                                     Info_AP.InstrType = field(4).Trim
                                     Info_AP.InstrSN = field(5).Trim
                                     Info_AP.UserCode = field(6).Trim
-                                    Dim FirmVer As String
                                     ' A version without a dot gets one after its first character,
                                     ' so "123" becomes "1.23". An empty field throws on Insert.
                                     If Not field(7).Contains(".") Then
-                                        FirmVer = field(7)
-                                        FirmVer = FirmVer.Insert(1, ".")
-                                        Info_AP.InstrFirmVer = FirmVer
+                                        Info_AP.InstrFirmVer = field(7).Insert(1, ".")
                                     Else
                                         Info_AP.InstrFirmVer = field(7)
                                     End If
 
-                                    Dim FirmDate As String
                                     ' The first six characters are cut into three pairs behind
                                     ' "20", with no check that they form a date: "123456" becomes
                                     ' "2012/34/56". Fewer than six characters throw.
-                                    FirmDate = "20" & field(8).Substring(0, 2) & "/" & field(8).Substring(2, 2) & "/" & field(8).Substring(4, 2)
-                                    Info_AP.InstrFirmDate = FirmDate
+                                    Info_AP.InstrFirmDate = "20" & field(8).Substring(0, 2) & "/" & field(8).Substring(2, 2) & "/" & field(8).Substring(4, 2)
                                     Info_AP.Environment = field(9).Trim
                                     Info_AP.GroupName = field(10).Trim
                                     Info_AP.Level = field(11).Trim
@@ -598,7 +592,6 @@ Partial Public Class FormDeviceSetup
 
 
                     Dim inx As Integer = 0
-                    Dim item As Integer
 
                     ' Field 4 is read with no length test, so an "x" reply needs at least five
                     ' fields.
@@ -613,19 +606,13 @@ Partial Public Class FormDeviceSetup
                                 Info_AP.InstrType = field(6).Trim
                                 Info_AP.InstrSN = field(7).Trim
                                 Info_AP.UserCode = field(8).Trim
-                                Dim FirmVer As String
                                 If Not field(9).Contains(".") Then
-                                    FirmVer = field(9)
-                                    FirmVer = FirmVer.Insert(1, ".")
-                                    Info_AP.InstrFirmVer = FirmVer
+                                    Info_AP.InstrFirmVer = field(9).Insert(1, ".")
                                 Else
                                     Info_AP.InstrFirmVer = field(9)
                                 End If
 
-                                Dim FirmDate As String
-
-                                FirmDate = "20" & field(10).Substring(0, 2) & "/" & field(10).Substring(2, 2) & "/" & field(10).Substring(4, 2)
-                                Info_AP.InstrFirmDate = FirmDate
+                                Info_AP.InstrFirmDate = "20" & field(10).Substring(0, 2) & "/" & field(10).Substring(2, 2) & "/" & field(10).Substring(4, 2)
                                 Info_AP.Environment = field(11).Trim
                                 Info_AP.GroupName = field(12).Trim
                                 Info_AP.Level = field(13).Trim
@@ -687,10 +674,7 @@ Partial Public Class FormDeviceSetup
 
                                 inx = 6 '6
                                 If Not field(5).Contains(".") Then
-                                    Dim FirmVer As String
-                                    FirmVer = field(5)
-                                    FirmVer = FirmVer.Insert(1, ".")
-                                    Info_NET(itm(inx)).InstrFirmVer = FirmVer
+                                    Info_NET(itm(inx)).InstrFirmVer = field(5).Insert(1, ".")
                                 Else
                                     Info_NET(itm(inx)).InstrFirmVer = field(5)
                                 End If
@@ -2282,10 +2266,7 @@ Partial Public Class FormDeviceSetup
                                 ' with an even count, the last channel has no value, and if that
                                 ' channel is recognised, reading field w+1 throws.
                                 For w = 5 To field.Length - 1 Step 2
-                                    Dim HH_S0 As String
-
-                                    HH_S0 = field(w).Trim
-                                    Select Case HH_S0
+                                    Select Case field(w).Trim
                                         Case "0"
                                             Info_NET(itm(inx)).ch0.isteresi_soglia = field(w + 1).Trim
                                         Case "1"
@@ -2323,9 +2304,7 @@ Partial Public Class FormDeviceSetup
                                 ' As with HH, a recognised channel in the last field of an
                                 ' even-length record throws when its value is read.
                                 For w = 5 To field.Length - 1 Step 2
-                                    Dim HD_S0 As String
-                                    HD_S0 = field(w).Trim
-                                    Select Case HD_S0
+                                    Select Case field(w).Trim
                                         Case "0"
 
                                             Info_NET(itm(inx)).ch0.isteresi_temporale = field(w + 1).Trim

@@ -15,8 +15,7 @@ Partial Public Class FormDeviceSetup
     ''' them.
     ''' </summary>
     Private Sub SetED_MeasThu()
-        Dim sSQL As String
-        Dim smTime As String
+        Dim soglia_precedente As String
 
         Dim thu_01 As String
         Dim thu_02 As String
@@ -32,8 +31,6 @@ Partial Public Class FormDeviceSetup
         Dim thu_12 As String
 
         Dim thu_send As String
-
-        smTime = ""
 
         Select Case Variabili.fg_req_ED_thu
             Case -1
@@ -72,10 +69,10 @@ Partial Public Class FormDeviceSetup
                     ' The audit keeps the value as shown in the control, in user units and current
                     ' culture formatting, not the scaled integer that is sent.
                     Variabili.Info_Activity.new_data += Label4B_1.Text & "=" & NumericUpDown4B_1B.Value.ToString
-                    ' sSQL only carries the old threshold text here, produced by Conver from the
+                    ' soglia_precedente holds the old threshold text, produced by Conver from the
                     ' stored al_high_1 and res_1.
-                    sSQL = Conver(CDbl(Variabili.ds_infonet_server.Tables(0).Rows(itm).Item("al_high_1").ToString), Variabili.ds_infonet_server.Tables(0).Rows(itm).Item("res_1").ToString)
-                    Variabili.Info_Activity.old_data += Label4B_1.Text & "=" & sSQL
+                    soglia_precedente = Conver(CDbl(Variabili.ds_infonet_server.Tables(0).Rows(itm).Item("al_high_1").ToString), Variabili.ds_infonet_server.Tables(0).Rows(itm).Item("res_1").ToString)
+                    Variabili.Info_Activity.old_data += Label4B_1.Text & "=" & soglia_precedente
                 End If
 
                 If Variabili.fg_req_ED_thu_2 = True Then
@@ -90,8 +87,8 @@ Partial Public Class FormDeviceSetup
                     End If
 
                     Variabili.Info_Activity.new_data += Label4B_2.Text & "=" & NumericUpDown4B_2B.Value.ToString
-                    sSQL = Conver(CDbl(Variabili.ds_infonet_server.Tables(0).Rows(itm).Item("al_high_2").ToString), Variabili.ds_infonet_server.Tables(0).Rows(itm).Item("res_2").ToString)
-                    Variabili.Info_Activity.old_data += Label4B_2.Text & "=" & sSQL
+                    soglia_precedente = Conver(CDbl(Variabili.ds_infonet_server.Tables(0).Rows(itm).Item("al_high_2").ToString), Variabili.ds_infonet_server.Tables(0).Rows(itm).Item("res_2").ToString)
+                    Variabili.Info_Activity.old_data += Label4B_2.Text & "=" & soglia_precedente
                 End If
 
                 If Variabili.fg_req_ED_thu_3 = True Then
@@ -106,8 +103,8 @@ Partial Public Class FormDeviceSetup
                     End If
 
                     Variabili.Info_Activity.new_data += Label4B_3.Text & "=" & NumericUpDown4B_3B.Value.ToString
-                    sSQL = Conver(CDbl(Variabili.ds_infonet_server.Tables(0).Rows(itm).Item("al_high_3").ToString), Variabili.ds_infonet_server.Tables(0).Rows(itm).Item("res_3").ToString)
-                    Variabili.Info_Activity.old_data += Label4B_3.Text & "=" & sSQL
+                    soglia_precedente = Conver(CDbl(Variabili.ds_infonet_server.Tables(0).Rows(itm).Item("al_high_3").ToString), Variabili.ds_infonet_server.Tables(0).Rows(itm).Item("res_3").ToString)
+                    Variabili.Info_Activity.old_data += Label4B_3.Text & "=" & soglia_precedente
                 End If
 
                 If Variabili.fg_req_ED_thu_4 = True Then
@@ -122,8 +119,8 @@ Partial Public Class FormDeviceSetup
                     End If
 
                     Variabili.Info_Activity.new_data += Label4B_4.Text & "=" & NumericUpDown4B_4B.Value.ToString
-                    sSQL = Conver(CDbl(Variabili.ds_infonet_server.Tables(0).Rows(itm).Item("al_high_4").ToString), Variabili.ds_infonet_server.Tables(0).Rows(itm).Item("res_4").ToString)
-                    Variabili.Info_Activity.old_data += Label4B_4.Text & "=" & sSQL
+                    soglia_precedente = Conver(CDbl(Variabili.ds_infonet_server.Tables(0).Rows(itm).Item("al_high_4").ToString), Variabili.ds_infonet_server.Tables(0).Rows(itm).Item("res_4").ToString)
+                    Variabili.Info_Activity.old_data += Label4B_4.Text & "=" & soglia_precedente
                 End If
 
                 If Variabili.fg_req_ED_thu_5 = True Then
@@ -138,8 +135,8 @@ Partial Public Class FormDeviceSetup
                     End If
 
                     Variabili.Info_Activity.new_data += Label4B_5.Text & "=" & NumericUpDown4B_5B.Value.ToString
-                    sSQL = Conver(CDbl(Variabili.ds_infonet_server.Tables(0).Rows(itm).Item("al_high_5").ToString), Variabili.ds_infonet_server.Tables(0).Rows(itm).Item("res_5").ToString)
-                    Variabili.Info_Activity.old_data += Label4B_5.Text & "=" & sSQL
+                    soglia_precedente = Conver(CDbl(Variabili.ds_infonet_server.Tables(0).Rows(itm).Item("al_high_5").ToString), Variabili.ds_infonet_server.Tables(0).Rows(itm).Item("res_5").ToString)
+                    Variabili.Info_Activity.old_data += Label4B_5.Text & "=" & soglia_precedente
                 End If
 
                 If Variabili.fg_req_ED_thu_6 = True Then
@@ -154,8 +151,8 @@ Partial Public Class FormDeviceSetup
                     End If
 
                     Variabili.Info_Activity.new_data += Label4B_6.Text & "=" & NumericUpDown4B_6B.Value.ToString
-                    sSQL = Conver(CDbl(Variabili.ds_infonet_server.Tables(0).Rows(itm).Item("al_high_6").ToString), Variabili.ds_infonet_server.Tables(0).Rows(itm).Item("res_6").ToString)
-                    Variabili.Info_Activity.old_data += Label4B_6.Text & "=" & sSQL
+                    soglia_precedente = Conver(CDbl(Variabili.ds_infonet_server.Tables(0).Rows(itm).Item("al_high_6").ToString), Variabili.ds_infonet_server.Tables(0).Rows(itm).Item("res_6").ToString)
+                    Variabili.Info_Activity.old_data += Label4B_6.Text & "=" & soglia_precedente
                 End If
 
                 If Variabili.fg_req_ED_thu_7 = True Then
@@ -170,8 +167,8 @@ Partial Public Class FormDeviceSetup
                     End If
 
                     Variabili.Info_Activity.new_data += Label4B_7.Text & "=" & NumericUpDown4B_7B.Value.ToString
-                    sSQL = Conver(CDbl(Variabili.ds_infonet_server.Tables(0).Rows(itm).Item("al_high_7").ToString), Variabili.ds_infonet_server.Tables(0).Rows(itm).Item("res_7").ToString)
-                    Variabili.Info_Activity.old_data += Label4B_7.Text & "=" & sSQL
+                    soglia_precedente = Conver(CDbl(Variabili.ds_infonet_server.Tables(0).Rows(itm).Item("al_high_7").ToString), Variabili.ds_infonet_server.Tables(0).Rows(itm).Item("res_7").ToString)
+                    Variabili.Info_Activity.old_data += Label4B_7.Text & "=" & soglia_precedente
                 End If
 
                 If Variabili.fg_req_ED_thu_8 = True Then
@@ -186,8 +183,8 @@ Partial Public Class FormDeviceSetup
                     End If
 
                     Variabili.Info_Activity.new_data += Label4B_8.Text & "=" & NumericUpDown4B_8B.Value.ToString
-                    sSQL = Conver(CDbl(Variabili.ds_infonet_server.Tables(0).Rows(itm).Item("al_high_8").ToString), Variabili.ds_infonet_server.Tables(0).Rows(itm).Item("res_8").ToString)
-                    Variabili.Info_Activity.old_data += Label4B_8.Text & "=" & sSQL
+                    soglia_precedente = Conver(CDbl(Variabili.ds_infonet_server.Tables(0).Rows(itm).Item("al_high_8").ToString), Variabili.ds_infonet_server.Tables(0).Rows(itm).Item("res_8").ToString)
+                    Variabili.Info_Activity.old_data += Label4B_8.Text & "=" & soglia_precedente
                 End If
 
                 If Variabili.fg_req_ED_thu_9 = True Then
@@ -202,8 +199,8 @@ Partial Public Class FormDeviceSetup
                     End If
 
                     Variabili.Info_Activity.new_data += Label4B_9.Text & "=" & NumericUpDown4B_9B.Value.ToString
-                    sSQL = Conver(CDbl(Variabili.ds_infonet_server.Tables(0).Rows(itm).Item("al_high_9").ToString), Variabili.ds_infonet_server.Tables(0).Rows(itm).Item("res_9").ToString)
-                    Variabili.Info_Activity.old_data += Label4B_9.Text & "=" & sSQL
+                    soglia_precedente = Conver(CDbl(Variabili.ds_infonet_server.Tables(0).Rows(itm).Item("al_high_9").ToString), Variabili.ds_infonet_server.Tables(0).Rows(itm).Item("res_9").ToString)
+                    Variabili.Info_Activity.old_data += Label4B_9.Text & "=" & soglia_precedente
                 End If
 
                 If Variabili.fg_req_ED_thu_10 = True Then
@@ -218,8 +215,8 @@ Partial Public Class FormDeviceSetup
                     End If
 
                     Variabili.Info_Activity.new_data += Label4B_10.Text & "=" & NumericUpDown4B_10B.Value.ToString
-                    sSQL = Conver(CDbl(Variabili.ds_infonet_server.Tables(0).Rows(itm).Item("al_high_10").ToString), Variabili.ds_infonet_server.Tables(0).Rows(itm).Item("res_10").ToString)
-                    Variabili.Info_Activity.old_data += Label4B_10.Text & "=" & sSQL
+                    soglia_precedente = Conver(CDbl(Variabili.ds_infonet_server.Tables(0).Rows(itm).Item("al_high_10").ToString), Variabili.ds_infonet_server.Tables(0).Rows(itm).Item("res_10").ToString)
+                    Variabili.Info_Activity.old_data += Label4B_10.Text & "=" & soglia_precedente
                 End If
 
                 If Variabili.fg_req_ED_thu_11 = True Then
@@ -234,8 +231,8 @@ Partial Public Class FormDeviceSetup
                     End If
 
                     Variabili.Info_Activity.new_data += Label4B_11.Text & "=" & NumericUpDown4B_11B.Value.ToString
-                    sSQL = Conver(CDbl(Variabili.ds_infonet_server.Tables(0).Rows(itm).Item("al_high_11").ToString), Variabili.ds_infonet_server.Tables(0).Rows(itm).Item("res_11").ToString)
-                    Variabili.Info_Activity.old_data += Label4B_11.Text & "=" & sSQL
+                    soglia_precedente = Conver(CDbl(Variabili.ds_infonet_server.Tables(0).Rows(itm).Item("al_high_11").ToString), Variabili.ds_infonet_server.Tables(0).Rows(itm).Item("res_11").ToString)
+                    Variabili.Info_Activity.old_data += Label4B_11.Text & "=" & soglia_precedente
                 End If
 
                 If Variabili.fg_req_ED_thu_12 = True Then
@@ -250,8 +247,8 @@ Partial Public Class FormDeviceSetup
                     End If
 
                     Variabili.Info_Activity.new_data += Label4B_12.Text & "=" & NumericUpDown4B_12B.Value.ToString
-                    sSQL = Conver(CDbl(Variabili.ds_infonet_server.Tables(0).Rows(itm).Item("al_high_12").ToString), Variabili.ds_infonet_server.Tables(0).Rows(itm).Item("res_12").ToString)
-                    Variabili.Info_Activity.old_data += Label4B_12.Text & "=" & sSQL
+                    soglia_precedente = Conver(CDbl(Variabili.ds_infonet_server.Tables(0).Rows(itm).Item("al_high_12").ToString), Variabili.ds_infonet_server.Tables(0).Rows(itm).Item("res_12").ToString)
+                    Variabili.Info_Activity.old_data += Label4B_12.Text & "=" & soglia_precedente
                 End If
 
                 ' The device addrid goes in angle brackets ahead of the command. With no channel

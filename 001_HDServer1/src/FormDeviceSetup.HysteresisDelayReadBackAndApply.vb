@@ -34,14 +34,12 @@ Partial Public Class FormDeviceSetup
                 Info_Activity.old_data = ""
                 txt_cmd = ""
                 If fg_req_ED_isteresi_1 Then
-                    Dim txt1 As String
                     ' SelectedIndex is sent as the channel's value, so the combo item order
                     ' defines the code the device receives. With no selection, -1 is sent.
-                    txt1 = Convert.ToString(ComboBox_9B_I1.SelectedIndex)
                     ' Each flagged channel appends ";<channel 0-11>;<index>". Example: channels 1
                     ' and 3 flagged with indices 2 and 5 give ";0;2;2;5", queued as
                     ' "<addrid>Td;0;2;2;5". With no flag set, only "Td" is queued.
-                    txt_cmd = txt_cmd + ";0;" + txt1
+                    txt_cmd = txt_cmd + ";0;" + Convert.ToString(ComboBox_9B_I1.SelectedIndex)
                     '---------------------------------------------
                     If Info_Activity.new_data <> "" Then
                         Info_Activity.new_data += ";"
@@ -55,9 +53,7 @@ Partial Public Class FormDeviceSetup
                     Info_Activity.old_data += Label9B_1.Text + "=" + alarm_delay(CInt(CDec(ds_infonet_server.Tables(0).Rows(itm).Item("ch0_isteresi_temporale").ToString)))
                 End If
                 If fg_req_ED_isteresi_2 Then
-                    Dim txt1 As String
-                    txt1 = Convert.ToString(ComboBox_9B_I2.SelectedIndex)
-                    txt_cmd = txt_cmd + ";1;" + txt1
+                    txt_cmd = txt_cmd + ";1;" + Convert.ToString(ComboBox_9B_I2.SelectedIndex)
                     '---------------------------------------------
                     If Info_Activity.new_data <> "" Then
                         Info_Activity.new_data += ";"
@@ -69,9 +65,7 @@ Partial Public Class FormDeviceSetup
                     Info_Activity.old_data += Label9B_2.Text + "=" + alarm_delay(CInt(CDec(ds_infonet_server.Tables(0).Rows(itm).Item("ch1_isteresi_temporale").ToString)))
                 End If
                 If fg_req_ED_isteresi_3 Then
-                    Dim txt1 As String
-                    txt1 = Convert.ToString(ComboBox_9B_I3.SelectedIndex)
-                    txt_cmd = txt_cmd + ";2;" + txt1
+                    txt_cmd = txt_cmd + ";2;" + Convert.ToString(ComboBox_9B_I3.SelectedIndex)
                     '---------------------------------------------
                     If Info_Activity.new_data <> "" Then
                         Info_Activity.new_data += ";"
@@ -83,9 +77,7 @@ Partial Public Class FormDeviceSetup
                     Info_Activity.old_data += Label9B_3.Text + "=" + alarm_delay(CInt(CDec(ds_infonet_server.Tables(0).Rows(itm).Item("ch2_isteresi_temporale").ToString)))
                 End If
                 If fg_req_ED_isteresi_4 Then
-                    Dim txt1 As String
-                    txt1 = Convert.ToString(ComboBox_9B_I4.SelectedIndex)
-                    txt_cmd = txt_cmd + ";3;" + txt1
+                    txt_cmd = txt_cmd + ";3;" + Convert.ToString(ComboBox_9B_I4.SelectedIndex)
                     '---------------------------------------------
                     If Info_Activity.new_data <> "" Then
                         Info_Activity.new_data += ";"
@@ -97,9 +89,7 @@ Partial Public Class FormDeviceSetup
                     Info_Activity.old_data += Label9B_4.Text + "=" + alarm_delay(CInt(CDec(ds_infonet_server.Tables(0).Rows(itm).Item("ch3_isteresi_temporale").ToString)))
                 End If
                 If fg_req_ED_isteresi_5 Then
-                    Dim txt1 As String
-                    txt1 = Convert.ToString(ComboBox_9B_I5.SelectedIndex)
-                    txt_cmd = txt_cmd + ";4;" + txt1
+                    txt_cmd = txt_cmd + ";4;" + Convert.ToString(ComboBox_9B_I5.SelectedIndex)
                     '---------------------------------------------
                     If Info_Activity.new_data <> "" Then
                         Info_Activity.new_data += ";"
@@ -111,9 +101,7 @@ Partial Public Class FormDeviceSetup
                     Info_Activity.old_data += Label9B_5.Text + "=" + alarm_delay(CInt(CDec(ds_infonet_server.Tables(0).Rows(itm).Item("ch4_isteresi_temporale").ToString)))
                 End If
                 If fg_req_ED_isteresi_6 Then
-                    Dim txt1 As String
-                    txt1 = Convert.ToString(ComboBox_9B_I6.SelectedIndex)
-                    txt_cmd = txt_cmd + ";5;" + txt1
+                    txt_cmd = txt_cmd + ";5;" + Convert.ToString(ComboBox_9B_I6.SelectedIndex)
                     '---------------------------------------------
                     If Info_Activity.new_data <> "" Then
                         Info_Activity.new_data += ";"
@@ -125,9 +113,7 @@ Partial Public Class FormDeviceSetup
                     Info_Activity.old_data += Label9B_6.Text + "=" + alarm_delay(CInt(CDec(ds_infonet_server.Tables(0).Rows(itm).Item("ch5_isteresi_temporale").ToString)))
                 End If
                 If fg_req_ED_isteresi_7 Then
-                    Dim txt1 As String
-                    txt1 = Convert.ToString(ComboBox_9B_I7.SelectedIndex)
-                    txt_cmd = txt_cmd + ";6;" + txt1
+                    txt_cmd = txt_cmd + ";6;" + Convert.ToString(ComboBox_9B_I7.SelectedIndex)
                     '---------------------------------------------
                     If Info_Activity.new_data <> "" Then
                         Info_Activity.new_data += ";"
@@ -139,9 +125,7 @@ Partial Public Class FormDeviceSetup
                     Info_Activity.old_data += Label9B_7.Text + "=" + alarm_delay(CInt(CDec(ds_infonet_server.Tables(0).Rows(itm).Item("ch6_isteresi_temporale").ToString)))
                 End If
                 If fg_req_ED_isteresi_8 Then
-                    Dim txt1 As String
-                    txt1 = Convert.ToString(ComboBox_9B_I8.SelectedIndex)
-                    txt_cmd = txt_cmd + ";7;" + txt1
+                    txt_cmd = txt_cmd + ";7;" + Convert.ToString(ComboBox_9B_I8.SelectedIndex)
                     '---------------------------------------------
                     If Info_Activity.new_data <> "" Then
                         Info_Activity.new_data += ";"
@@ -153,9 +137,7 @@ Partial Public Class FormDeviceSetup
                     Info_Activity.old_data += Label9B_8.Text + "=" + alarm_delay(CInt(CDec(ds_infonet_server.Tables(0).Rows(itm).Item("ch7_isteresi_temporale").ToString)))
                 End If
                 If fg_req_ED_isteresi_9 Then
-                    Dim txt1 As String
-                    txt1 = Convert.ToString(ComboBox_9B_I9.SelectedIndex)
-                    txt_cmd = txt_cmd + ";8;" + txt1
+                    txt_cmd = txt_cmd + ";8;" + Convert.ToString(ComboBox_9B_I9.SelectedIndex)
                     '---------------------------------------------
                     If Info_Activity.new_data <> "" Then
                         Info_Activity.new_data += ";"
@@ -167,9 +149,7 @@ Partial Public Class FormDeviceSetup
                     Info_Activity.old_data += Label9B_9.Text + "=" + alarm_delay(CInt(CDec(ds_infonet_server.Tables(0).Rows(itm).Item("ch8_isteresi_temporale").ToString)))
                 End If
                 If fg_req_ED_isteresi_10 Then
-                    Dim txt1 As String
-                    txt1 = Convert.ToString(ComboBox_9B_I10.SelectedIndex)
-                    txt_cmd = txt_cmd + ";9;" + txt1
+                    txt_cmd = txt_cmd + ";9;" + Convert.ToString(ComboBox_9B_I10.SelectedIndex)
                     '---------------------------------------------
                     If Info_Activity.new_data <> "" Then
                         Info_Activity.new_data += ";"
@@ -181,9 +161,7 @@ Partial Public Class FormDeviceSetup
                     Info_Activity.old_data += Label9B_10.Text + "=" + alarm_delay(CInt(CDec(ds_infonet_server.Tables(0).Rows(itm).Item("ch9_isteresi_temporale").ToString)))
                 End If
                 If fg_req_ED_isteresi_11 Then
-                    Dim txt1 As String
-                    txt1 = Convert.ToString(ComboBox_9B_I11.SelectedIndex)
-                    txt_cmd = txt_cmd + ";10;" + txt1
+                    txt_cmd = txt_cmd + ";10;" + Convert.ToString(ComboBox_9B_I11.SelectedIndex)
                     '---------------------------------------------
                     If Info_Activity.new_data <> "" Then
                         Info_Activity.new_data += ";"
@@ -195,9 +173,7 @@ Partial Public Class FormDeviceSetup
                     Info_Activity.old_data += Label9B_11.Text + "=" + alarm_delay(CInt(CDec(ds_infonet_server.Tables(0).Rows(itm).Item("ch10_isteresi_temporale").ToString)))
                 End If
                 If fg_req_ED_isteresi_12 Then
-                    Dim txt1 As String
-                    txt1 = Convert.ToString(ComboBox_9B_I12.SelectedIndex)
-                    txt_cmd = txt_cmd + ";11;" + txt1
+                    txt_cmd = txt_cmd + ";11;" + Convert.ToString(ComboBox_9B_I12.SelectedIndex)
                     '---------------------------------------------
                     If Info_Activity.new_data <> "" Then
                         Info_Activity.new_data += ";"
@@ -303,7 +279,7 @@ Partial Public Class FormDeviceSetup
         End Select
     End Sub
 
-    Private Sub textBox1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox2B_1.TextChanged
+    Private Sub TextBox2B_1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox2B_1.TextChanged
         ' While fg_load_setupED is True, text changes are not treated as user edits.
         If fg_load_setupED Then Exit Sub
         ' 0 marks the user code as pending. The marker picture and Apply then flag the form as
@@ -315,7 +291,7 @@ Partial Public Class FormDeviceSetup
         fg_modifyvalue_ED = True
     End Sub
 
-    Private Sub TextBox2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox2B_2.TextChanged
+    Private Sub TextBox2B_2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox2B_2.TextChanged
         If fg_load_setupED Then Exit Sub
         fg_req_ED_group = 0
         PictureBox2B_3.Visible = True

@@ -11,7 +11,7 @@ Partial Public Class FormDeviceSetup
     ''' one-based. For example, ch = 3 reads ch3_isteresi_soglia, ch3_isteresi_temporale and type_4,
     ''' and fills S4 and I4. A ch outside 0 to 11 matches no case, so nothing changes.
     ''' </summary>
-    Private Sub loadIsteresi(ByVal addrED As Integer, ByVal ch As Integer)
+    Private Sub loadIsteresi(ByVal riga As Integer, ByVal ch As Integer)
 
         ' Each case repeats the same four steps with shifted names. A change to one channel's rule
         ' must be copied to all twelve.

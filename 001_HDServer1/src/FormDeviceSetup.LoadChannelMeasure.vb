@@ -13,7 +13,7 @@ Partial Public Class FormDeviceSetup
     ''' run the same steps, so a change to one case has to be repeated in the other eleven. A row
     ''' index outside the table's rows throws before any control is touched.
     ''' </summary>
-    Private Sub LoadValueMeas(ByVal addrED As Integer, ByVal ch As Integer)
+    Private Sub LoadValueMeas(ByVal riga As Integer, ByVal ch As Integer)
 
         ' tipo, um and res are Integers filled from cell text through implicit conversion. A
         ' non-numeric or empty cell, which includes DBNull through ToString, throws

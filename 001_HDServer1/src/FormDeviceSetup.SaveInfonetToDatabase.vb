@@ -62,7 +62,6 @@ Partial Public Class FormDeviceSetup
             ' n is reset for every device, so all devices get the same twelve colours: channel k
             ' takes entry k.
             n = 0
-            Dim queryString As String = ""
             ' The position of each value must match the column at the same position in the list
             ' below, because the placeholders are numbered in order. Channels ch0 to ch11 fill the
             ' columns with suffixes _1 to _12, but the chN_ columns keep the 0-based number. min_y
@@ -87,8 +86,8 @@ Partial Public Class FormDeviceSetup
                 CStr(temp_net(i).ch0.MaxTh), CStr(temp_net(i).ch1.MaxTh), CStr(temp_net(i).ch2.MaxTh), CStr(temp_net(i).ch3.MaxTh), CStr(temp_net(i).ch4.MaxTh), CStr(temp_net(i).ch5.MaxTh), CStr(temp_net(i).ch6.MaxTh), CStr(temp_net(i).ch7.MaxTh), CStr(temp_net(i).ch8.MaxTh), CStr(temp_net(i).ch9.MaxTh), CStr(temp_net(i).ch10.MaxTh), CStr(temp_net(i).ch11.MaxTh),
                 CStr(temp_net(i).ch0.MinTh), CStr(temp_net(i).ch1.MinTh), CStr(temp_net(i).ch2.MinTh), CStr(temp_net(i).ch3.MinTh), CStr(temp_net(i).ch4.MinTh), CStr(temp_net(i).ch5.MinTh), CStr(temp_net(i).ch6.MinTh), CStr(temp_net(i).ch7.MinTh), CStr(temp_net(i).ch8.MinTh), CStr(temp_net(i).ch9.MinTh), CStr(temp_net(i).ch10.MinTh), CStr(temp_net(i).ch11.MinTh),
                 fgCh0Increment, fgCh1Increment, fgCh2Increment, fgCh3Increment, fgCh4Increment, fgCh5Increment, fgCh6Increment, fgCh7Increment, fgCh8Increment, fgCh9Increment, fgCh10Increment, fgCh11Increment,
-                CStr(temp_net(i).ch0.isteresi_soglia), CStr(temp_net(i).ch1.isteresi_soglia), CStr(temp_net(i).ch2.isteresi_soglia), CStr(temp_net(i).ch3.isteresi_soglia), CStr(temp_net(i).ch4.isteresi_soglia), CStr(temp_net(i).ch5.isteresi_soglia), CStr(temp_net(i).ch6.isteresi_soglia), CStr(temp_net(i).ch7.isteresi_soglia), CStr(temp_net(i).ch8.isteresi_soglia), CStr(temp_net(i).ch9.isteresi_soglia), CStr(temp_net(i).ch10.isteresi_soglia), CStr(temp_net(i).ch11.isteresi_soglia),
-                CStr(temp_net(i).ch0.isteresi_temporale), CStr(temp_net(i).ch1.isteresi_temporale), CStr(temp_net(i).ch2.isteresi_temporale), CStr(temp_net(i).ch3.isteresi_temporale), CStr(temp_net(i).ch4.isteresi_temporale), CStr(temp_net(i).ch5.isteresi_temporale), CStr(temp_net(i).ch6.isteresi_temporale), CStr(temp_net(i).ch7.isteresi_temporale), CStr(temp_net(i).ch8.isteresi_temporale), CStr(temp_net(i).ch9.isteresi_temporale), CStr(temp_net(i).ch10.isteresi_temporale), CStr(temp_net(i).ch11.isteresi_temporale),
+                temp_net(i).ch0.isteresi_soglia, temp_net(i).ch1.isteresi_soglia, temp_net(i).ch2.isteresi_soglia, temp_net(i).ch3.isteresi_soglia, temp_net(i).ch4.isteresi_soglia, temp_net(i).ch5.isteresi_soglia, temp_net(i).ch6.isteresi_soglia, temp_net(i).ch7.isteresi_soglia, temp_net(i).ch8.isteresi_soglia, temp_net(i).ch9.isteresi_soglia, temp_net(i).ch10.isteresi_soglia, temp_net(i).ch11.isteresi_soglia,
+                temp_net(i).ch0.isteresi_temporale, temp_net(i).ch1.isteresi_temporale, temp_net(i).ch2.isteresi_temporale, temp_net(i).ch3.isteresi_temporale, temp_net(i).ch4.isteresi_temporale, temp_net(i).ch5.isteresi_temporale, temp_net(i).ch6.isteresi_temporale, temp_net(i).ch7.isteresi_temporale, temp_net(i).ch8.isteresi_temporale, temp_net(i).ch9.isteresi_temporale, temp_net(i).ch10.isteresi_temporale, temp_net(i).ch11.isteresi_temporale,
                 temp_net(i).RF_Log_Time, temp_net(i).Meas_Time, temp_net(i).LogMode, temp_net(i).LogStatus, temp_net(i).NLogPage, CStr(temp_net(i).fg_presenza_isteresi),
                 CStr(temp_net(i).ch0.fgUserCode), CStr(temp_net(i).ch1.fgUserCode), CStr(temp_net(i).ch2.fgUserCode), CStr(temp_net(i).ch3.fgUserCode), CStr(temp_net(i).ch4.fgUserCode), CStr(temp_net(i).ch5.fgUserCode), CStr(temp_net(i).ch6.fgUserCode), CStr(temp_net(i).ch7.fgUserCode), CStr(temp_net(i).ch8.fgUserCode), CStr(temp_net(i).ch9.fgUserCode), CStr(temp_net(i).ch10.fgUserCode), CStr(temp_net(i).ch11.fgUserCode)}
             ' Adding a column here needs a value inserted at the same position in values_net,
@@ -104,10 +103,8 @@ Partial Public Class FormDeviceSetup
             ' REPLACE deletes any existing row with the same primary or unique key and then
             ' inserts this one. Saving again therefore overwrites the device, and any column not
             ' listed falls back to its default.
-            queryString = "replace into hd35ap_s.infonet_server" & strCreate
-
             Try
-                Dim cmd As New MySql.Data.MySqlClient.MySqlCommand(queryString, ms_conn)
+                Dim cmd As New MySql.Data.MySqlClient.MySqlCommand("replace into hd35ap_s.infonet_server" & strCreate, ms_conn)
                 For p As Integer = 0 To values_net.Length - 1
                     ' A Nothing field is stored as an empty string, not as NULL.
                     cmd.Parameters.AddWithValue("@p" & p.ToString(), If(values_net(p), ""))

@@ -229,7 +229,6 @@ Partial Public Class FormDeviceSetup
 
         Try
 
-            Dim serial As String = ""
             Dim dta As DateTime = Now
             ' Four-digit year then two-digit fields: 14 digits, read by MySQL as YYYYMMDDhhmmss.
             Dim dt_time As String = String.Format("{0:00}", dta.Year) & _
@@ -341,11 +340,9 @@ Retry:
             ipAddr = System.Net.IPAddress.Parse(TcpAddress)
         Catch ex As Exception
             Try
-                Dim ipE As System.Net.IPHostEntry = System.Net.Dns.GetHostEntry(TcpAddress)
-                Dim ipA() As System.Net.IPAddress = ipE.AddressList
-                ipAddr = ipA(0)
+                ipAddr = System.Net.Dns.GetHostEntry(TcpAddress).AddressList(0)
             Catch ex1 As Exception
-                MessageBox.Show(ex.Message.ToString, "HDServer1", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                MessageBox.Show(ex.Message, "HDServer1", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 StopReadTimer()
                 statoConnessione = 0
                 fg_connect = True
@@ -440,8 +437,7 @@ Retry:
 
             Case 0
                 fg_CMD_P1 = 1
-                Dim sc As String = "<000>P1"
-                Me.ListBox_SerCmd.Items.Add(sc)
+                Me.ListBox_SerCmd.Items.Add("<000>P1")
                 cntTimeOut = 3000
                 Exit Sub
 
@@ -492,9 +488,7 @@ Retry:
                         mysql_connection.Open()
 
                         Try
-                            Dim str_scmd As String
-                            str_scmd = "select * from hd35ap_s.ap_cfr21 where serial = @serial;"
-                            Dim _sql As New MySqlDataAdapter(str_scmd, mysql_connection)
+                            Dim _sql As New MySqlDataAdapter("select * from hd35ap_s.ap_cfr21 where serial = @serial;", mysql_connection)
                             ' A Nothing serial is searched as an empty string.
                             _sql.SelectCommand.Parameters.AddWithValue("@serial", If(Info_AP.InstrSN, ""))
                             Dim commandBuilder As New MySqlCommandBuilder(_sql)
@@ -640,10 +634,8 @@ Retry:
                         fg_CMD_PC = -1
                         fg_CMD_P1 = -1
                         SetED_state = ste
-                        Dim msgBoxStr As String
                         ' The resource string takes the application name as its {0} argument.
-                        msgBoxStr = String.Format(StringaTesto(3966), "HDServer1")
-                        MessageBox.Show(msgBoxStr, "HDServer1", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                        MessageBox.Show(String.Format(StringaTesto(3966), "HDServer1"), "HDServer1", MessageBoxButtons.OK, MessageBoxIcon.Warning)
 
                     Case 2  'L app cfr21 e solo in ricezione
                         fg_CMD_PC = -1
@@ -727,8 +719,7 @@ Retry:
                 cntTimeOut = 3000
                 ' The command carries the addrid and instrsn of the selected row, separated by
                 ' semicolons.
-                Dim s As String = "<000>g2;" + ds_infonet_server.Tables(0).Rows(itm)("addrid").ToString + ";" + ds_infonet_server.Tables(0).Rows(itm)("instrsn").ToString
-                Me.ListBox_SerCmd.Items.Add(s)
+                Me.ListBox_SerCmd.Items.Add("<000>g2;" + ds_infonet_server.Tables(0).Rows(itm)("addrid").ToString + ";" + ds_infonet_server.Tables(0).Rows(itm)("instrsn").ToString)
                 Exit Sub
 
             Case 1
@@ -772,8 +763,7 @@ Retry:
             Case 0
                 fg_CMD_DG_sC = 1
                 cntTimeOut = 3000
-                Dim s As String = "<000>DGsC"
-                Me.ListBox_SerCmd.Items.Add(s)
+                Me.ListBox_SerCmd.Items.Add("<000>DGsC")
                 Exit Sub
 
             Case 1

@@ -157,7 +157,7 @@ Partial Public Class FormDeviceSetup
     Private Function InviaDato(ByVal send_text As String) As Boolean
         Dim txt As String
         Dim bytes() As Byte
-        Dim result As Integer
+        Dim i As Integer
 
         ' Every command is terminated with CR before sending.
         txt = send_text + Chr(13)
@@ -165,10 +165,10 @@ Partial Public Class FormDeviceSetup
         ' The array gets txt.Length elements, one per character, ending with the CR.
         ReDim bytes(txt.Length - 1)
 
-        For result = 0 To c.Length - 1
+        For i = 0 To c.Length - 1
             ' Convert.ToByte throws for characters above 255. This runs outside the Try, so such a
             ' command raises to the caller instead of returning False.
-            bytes(result) = Convert.ToByte(c(result))
+            bytes(i) = Convert.ToByte(c(i))
         Next
 
         ' invia messaggio
@@ -450,46 +450,46 @@ Partial Public Class FormDeviceSetup
 
     End Sub
 
-    Private Sub loadUserCodeMeasure(ByRef temp_net() As struct_info_NET, ByVal a As Integer, ByVal b As String, ByVal c As String)
-        ' b is matched as exact text "0".."11". Forms such as "01" or " 1" match no case and are
+    Private Sub loadUserCodeMeasure(ByRef temp_net() As struct_info_NET, ByVal indice As Integer, ByVal canale As String, ByVal codice As String)
+        ' canale is matched as exact text "0".."11". Forms such as "01" or " 1" match no case and are
         ' ignored.
-        Select Case b
+        Select Case canale
             Case "0"
-                temp_net(a).ch0.fgUserCode = True
-                temp_net(a).ch0.UserCode = c
+                temp_net(indice).ch0.fgUserCode = True
+                temp_net(indice).ch0.UserCode = codice
             Case "1"
-                temp_net(a).ch1.fgUserCode = True
-                temp_net(a).ch1.UserCode = c
+                temp_net(indice).ch1.fgUserCode = True
+                temp_net(indice).ch1.UserCode = codice
             Case "2"
-                temp_net(a).ch2.fgUserCode = True
-                temp_net(a).ch2.UserCode = c
+                temp_net(indice).ch2.fgUserCode = True
+                temp_net(indice).ch2.UserCode = codice
             Case "3"
-                temp_net(a).ch3.fgUserCode = True
-                temp_net(a).ch3.UserCode = c
+                temp_net(indice).ch3.fgUserCode = True
+                temp_net(indice).ch3.UserCode = codice
             Case "4"
-                temp_net(a).ch4.fgUserCode = True
-                temp_net(a).ch4.UserCode = c
+                temp_net(indice).ch4.fgUserCode = True
+                temp_net(indice).ch4.UserCode = codice
             Case "5"
-                temp_net(a).ch5.fgUserCode = True
-                temp_net(a).ch5.UserCode = c
+                temp_net(indice).ch5.fgUserCode = True
+                temp_net(indice).ch5.UserCode = codice
             Case "6"
-                temp_net(a).ch6.fgUserCode = True
-                temp_net(a).ch6.UserCode = c
+                temp_net(indice).ch6.fgUserCode = True
+                temp_net(indice).ch6.UserCode = codice
             Case "7"
-                temp_net(a).ch7.fgUserCode = True
-                temp_net(a).ch7.UserCode = c
+                temp_net(indice).ch7.fgUserCode = True
+                temp_net(indice).ch7.UserCode = codice
             Case "8"
-                temp_net(a).ch8.fgUserCode = True
-                temp_net(a).ch8.UserCode = c
+                temp_net(indice).ch8.fgUserCode = True
+                temp_net(indice).ch8.UserCode = codice
             Case "9"
-                temp_net(a).ch9.fgUserCode = True
-                temp_net(a).ch9.UserCode = c
+                temp_net(indice).ch9.fgUserCode = True
+                temp_net(indice).ch9.UserCode = codice
             Case "10"
-                temp_net(a).ch10.fgUserCode = True
-                temp_net(a).ch10.UserCode = c
+                temp_net(indice).ch10.fgUserCode = True
+                temp_net(indice).ch10.UserCode = codice
             Case "11"
-                temp_net(a).ch11.fgUserCode = True
-                temp_net(a).ch11.UserCode = c
+                temp_net(indice).ch11.fgUserCode = True
+                temp_net(indice).ch11.UserCode = codice
         End Select
     End Sub
 

@@ -75,18 +75,6 @@ Partial Public Class FormDeviceSetup
     Private Sub setED_soglia()
         Const stato As Integer = 55 ' stato memorizzato
         Dim tmpRiga As String
-        Dim S1 As String
-        Dim S2 As String
-        Dim S3 As String
-        Dim S4 As String
-        Dim S5 As String
-        Dim S6 As String
-        Dim S7 As String
-        Dim S8 As String
-        Dim S9 As String
-        Dim S10 As String
-        Dim S11 As String
-        Dim S12 As String
 
         '--------------------------------------------------------------------------
         '       SetED_Soglia
@@ -112,8 +100,7 @@ Partial Public Class FormDeviceSetup
                 tmpRiga = ""
 
                 If fg_req_ED_soglia_1 Then
-                    S1 = Convert.ToString(NumericUpDown_9B_S1.Value)
-                    tmpRiga = tmpRiga & ";" & "0;" & S1
+                    tmpRiga = tmpRiga & ";" & "0;" & Convert.ToString(NumericUpDown_9B_S1.Value)
                     ' The audit strings get a ";" only between entries, so they never start with
                     ' one. tmpRiga, by contrast, always starts with ";" because it follows "TH"
                     ' directly.
@@ -127,11 +114,10 @@ Partial Public Class FormDeviceSetup
                     ' "<label>=5". old_data takes the value stored for that channel in the unit's
                     ' row.
                     Info_Activity.new_data &= Label9B_1.Text & "=" & NumericUpDown_9B_S1.Value.ToString()
-                    Info_Activity.old_data &= Label9B_1.Text & "=" & ds_infonet_server.Tables(0).Rows(itm).Item("ch0_isteresi_soglia").ToString().ToString
+                    Info_Activity.old_data &= Label9B_1.Text & "=" & ds_infonet_server.Tables(0).Rows(itm).Item("ch0_isteresi_soglia").ToString()
                 End If
                 If fg_req_ED_soglia_2 Then
-                    S2 = Convert.ToString(NumericUpDown_9B_S2.Value)
-                    tmpRiga = tmpRiga & ";" & "1;" & S2
+                    tmpRiga = tmpRiga & ";" & "1;" & Convert.ToString(NumericUpDown_9B_S2.Value)
                     If Info_Activity.new_data <> "" Then
                         Info_Activity.new_data &= ";"
                     End If
@@ -139,11 +125,10 @@ Partial Public Class FormDeviceSetup
                         Info_Activity.old_data &= ";"
                     End If
                     Info_Activity.new_data &= Label9B_2.Text & "=" & NumericUpDown_9B_S2.Value.ToString()
-                    Info_Activity.old_data &= Label9B_2.Text & "=" & ds_infonet_server.Tables(0).Rows(itm).Item("ch1_isteresi_soglia").ToString().ToString
+                    Info_Activity.old_data &= Label9B_2.Text & "=" & ds_infonet_server.Tables(0).Rows(itm).Item("ch1_isteresi_soglia").ToString()
                 End If
                 If fg_req_ED_soglia_3 Then
-                    S3 = Convert.ToString(NumericUpDown_9B_S3.Value)
-                    tmpRiga = tmpRiga & ";" & "2;" & S3
+                    tmpRiga = tmpRiga & ";" & "2;" & Convert.ToString(NumericUpDown_9B_S3.Value)
                     If Info_Activity.new_data <> "" Then
                         Info_Activity.new_data &= ";"
                     End If
@@ -151,11 +136,10 @@ Partial Public Class FormDeviceSetup
                         Info_Activity.old_data &= ";"
                     End If
                     Info_Activity.new_data &= Label9B_3.Text & "=" & NumericUpDown_9B_S3.Value.ToString()
-                    Info_Activity.old_data &= Label9B_3.Text & "=" & ds_infonet_server.Tables(0).Rows(itm).Item("ch2_isteresi_soglia").ToString().ToString
+                    Info_Activity.old_data &= Label9B_3.Text & "=" & ds_infonet_server.Tables(0).Rows(itm).Item("ch2_isteresi_soglia").ToString()
                 End If
                 If fg_req_ED_soglia_4 Then
-                    S4 = Convert.ToString(NumericUpDown_9B_S4.Value)
-                    tmpRiga = tmpRiga & ";" & "3;" & S4
+                    tmpRiga = tmpRiga & ";" & "3;" & Convert.ToString(NumericUpDown_9B_S4.Value)
                     If Info_Activity.new_data <> "" Then
                         Info_Activity.new_data &= ";"
                     End If
@@ -163,11 +147,10 @@ Partial Public Class FormDeviceSetup
                         Info_Activity.old_data &= ";"
                     End If
                     Info_Activity.new_data &= Label9B_4.Text & "=" & NumericUpDown_9B_S4.Value.ToString()
-                    Info_Activity.old_data &= Label9B_4.Text & "=" & ds_infonet_server.Tables(0).Rows(itm).Item("ch3_isteresi_soglia").ToString().ToString
+                    Info_Activity.old_data &= Label9B_4.Text & "=" & ds_infonet_server.Tables(0).Rows(itm).Item("ch3_isteresi_soglia").ToString()
                 End If
                 If fg_req_ED_soglia_5 Then
-                    S5 = Convert.ToString(NumericUpDown_9B_S5.Value)
-                    tmpRiga = tmpRiga & ";" & "4;" & S5
+                    tmpRiga = tmpRiga & ";" & "4;" & Convert.ToString(NumericUpDown_9B_S5.Value)
                     If Info_Activity.new_data <> "" Then
                         Info_Activity.new_data &= ";"
                     End If
@@ -175,11 +158,10 @@ Partial Public Class FormDeviceSetup
                         Info_Activity.old_data &= ";"
                     End If
                     Info_Activity.new_data &= Label9B_5.Text & "=" & NumericUpDown_9B_S5.Value.ToString()
-                    Info_Activity.old_data &= Label9B_5.Text & "=" & ds_infonet_server.Tables(0).Rows(itm).Item("ch4_isteresi_soglia").ToString().ToString
+                    Info_Activity.old_data &= Label9B_5.Text & "=" & ds_infonet_server.Tables(0).Rows(itm).Item("ch4_isteresi_soglia").ToString()
                 End If
                 If fg_req_ED_soglia_6 Then
-                    S6 = Convert.ToString(NumericUpDown_9B_S6.Value)
-                    tmpRiga = tmpRiga & ";" & "5;" & S6
+                    tmpRiga = tmpRiga & ";" & "5;" & Convert.ToString(NumericUpDown_9B_S6.Value)
                     If Info_Activity.new_data <> "" Then
                         Info_Activity.new_data &= ";"
                     End If
@@ -187,11 +169,10 @@ Partial Public Class FormDeviceSetup
                         Info_Activity.old_data &= ";"
                     End If
                     Info_Activity.new_data &= Label9B_6.Text & "=" & NumericUpDown_9B_S6.Value.ToString()
-                    Info_Activity.old_data &= Label9B_6.Text & "=" & ds_infonet_server.Tables(0).Rows(itm).Item("ch5_isteresi_soglia").ToString().ToString
+                    Info_Activity.old_data &= Label9B_6.Text & "=" & ds_infonet_server.Tables(0).Rows(itm).Item("ch5_isteresi_soglia").ToString()
                 End If
                 If fg_req_ED_soglia_7 Then
-                    S7 = Convert.ToString(NumericUpDown_9B_S7.Value)
-                    tmpRiga = tmpRiga & ";" & "6;" & S7
+                    tmpRiga = tmpRiga & ";" & "6;" & Convert.ToString(NumericUpDown_9B_S7.Value)
                     If Info_Activity.new_data <> "" Then
                         Info_Activity.new_data &= ";"
                     End If
@@ -199,11 +180,10 @@ Partial Public Class FormDeviceSetup
                         Info_Activity.old_data &= ";"
                     End If
                     Info_Activity.new_data &= Label9B_7.Text & "=" & NumericUpDown_9B_S7.Value.ToString()
-                    Info_Activity.old_data &= Label9B_7.Text & "=" & ds_infonet_server.Tables(0).Rows(itm).Item("ch6_isteresi_soglia").ToString().ToString
+                    Info_Activity.old_data &= Label9B_7.Text & "=" & ds_infonet_server.Tables(0).Rows(itm).Item("ch6_isteresi_soglia").ToString()
                 End If
                 If fg_req_ED_soglia_8 Then
-                    S8 = Convert.ToString(NumericUpDown_9B_S8.Value)
-                    tmpRiga = tmpRiga & ";" & "7;" & S8
+                    tmpRiga = tmpRiga & ";" & "7;" & Convert.ToString(NumericUpDown_9B_S8.Value)
                     If Info_Activity.new_data <> "" Then
                         Info_Activity.new_data &= ";"
                     End If
@@ -211,11 +191,10 @@ Partial Public Class FormDeviceSetup
                         Info_Activity.old_data &= ";"
                     End If
                     Info_Activity.new_data &= Label9B_8.Text & "=" & NumericUpDown_9B_S8.Value.ToString()
-                    Info_Activity.old_data &= Label9B_8.Text & "=" & ds_infonet_server.Tables(0).Rows(itm).Item("ch7_isteresi_soglia").ToString().ToString
+                    Info_Activity.old_data &= Label9B_8.Text & "=" & ds_infonet_server.Tables(0).Rows(itm).Item("ch7_isteresi_soglia").ToString()
                 End If
                 If fg_req_ED_soglia_9 Then
-                    S9 = Convert.ToString(NumericUpDown_9B_S9.Value)
-                    tmpRiga = tmpRiga & ";" & "8;" & S9
+                    tmpRiga = tmpRiga & ";" & "8;" & Convert.ToString(NumericUpDown_9B_S9.Value)
                     If Info_Activity.new_data <> "" Then
                         Info_Activity.new_data &= ";"
                     End If
@@ -223,11 +202,10 @@ Partial Public Class FormDeviceSetup
                         Info_Activity.old_data &= ";"
                     End If
                     Info_Activity.new_data &= Label9B_9.Text & "=" & NumericUpDown_9B_S9.Value.ToString()
-                    Info_Activity.old_data &= Label9B_9.Text & "=" & ds_infonet_server.Tables(0).Rows(itm).Item("ch8_isteresi_soglia").ToString().ToString
+                    Info_Activity.old_data &= Label9B_9.Text & "=" & ds_infonet_server.Tables(0).Rows(itm).Item("ch8_isteresi_soglia").ToString()
                 End If
                 If fg_req_ED_soglia_10 Then
-                    S10 = Convert.ToString(NumericUpDown_9B_S10.Value)
-                    tmpRiga = tmpRiga & ";" & "9;" & S10
+                    tmpRiga = tmpRiga & ";" & "9;" & Convert.ToString(NumericUpDown_9B_S10.Value)
                     If Info_Activity.new_data <> "" Then
                         Info_Activity.new_data &= ";"
                     End If
@@ -235,11 +213,10 @@ Partial Public Class FormDeviceSetup
                         Info_Activity.old_data &= ";"
                     End If
                     Info_Activity.new_data &= Label9B_10.Text & "=" & NumericUpDown_9B_S10.Value.ToString()
-                    Info_Activity.old_data &= Label9B_10.Text & "=" & ds_infonet_server.Tables(0).Rows(itm).Item("ch9_isteresi_soglia").ToString().ToString
+                    Info_Activity.old_data &= Label9B_10.Text & "=" & ds_infonet_server.Tables(0).Rows(itm).Item("ch9_isteresi_soglia").ToString()
                 End If
                 If fg_req_ED_soglia_11 Then
-                    S11 = Convert.ToString(NumericUpDown_9B_S11.Value)
-                    tmpRiga = tmpRiga & ";" & "10;" & S11
+                    tmpRiga = tmpRiga & ";" & "10;" & Convert.ToString(NumericUpDown_9B_S11.Value)
                     If Info_Activity.new_data <> "" Then
                         Info_Activity.new_data &= ";"
                     End If
@@ -247,11 +224,10 @@ Partial Public Class FormDeviceSetup
                         Info_Activity.old_data &= ";"
                     End If
                     Info_Activity.new_data &= Label9B_11.Text & "=" & NumericUpDown_9B_S11.Value.ToString()
-                    Info_Activity.old_data &= Label9B_11.Text & "=" & ds_infonet_server.Tables(0).Rows(itm).Item("ch10_isteresi_soglia").ToString().ToString
+                    Info_Activity.old_data &= Label9B_11.Text & "=" & ds_infonet_server.Tables(0).Rows(itm).Item("ch10_isteresi_soglia").ToString()
                 End If
                 If fg_req_ED_soglia_12 Then
-                    S12 = Convert.ToString(NumericUpDown_9B_S12.Value)
-                    tmpRiga = tmpRiga & ";" & "11;" & S12
+                    tmpRiga = tmpRiga & ";" & "11;" & Convert.ToString(NumericUpDown_9B_S12.Value)
                     If Info_Activity.new_data <> "" Then
                         Info_Activity.new_data &= ";"
                     End If
@@ -259,7 +235,7 @@ Partial Public Class FormDeviceSetup
                         Info_Activity.old_data &= ";"
                     End If
                     Info_Activity.new_data &= Label9B_12.Text & "=" & NumericUpDown_9B_S12.Value.ToString()
-                    Info_Activity.old_data &= Label9B_12.Text & "=" & ds_infonet_server.Tables(0).Rows(itm).Item("ch11_isteresi_soglia").ToString().ToString
+                    Info_Activity.old_data &= Label9B_12.Text & "=" & ds_infonet_server.Tables(0).Rows(itm).Item("ch11_isteresi_soglia").ToString()
                 End If
                 ' If no channel flag is set, the command is just "<addrid>TH" with no pairs, and
                 ' the audit row has empty old and new values.

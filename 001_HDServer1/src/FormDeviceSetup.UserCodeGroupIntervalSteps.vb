@@ -19,8 +19,7 @@ Partial Public Class FormDeviceSetup
                 Label5.Text = Dizionario.StringaTesto(2204)
                 ' Command text is "<addrid>D3;" plus the typed code, e.g. "<12>D3;4711" for addrid
                 ' 12.
-                Dim c As String = "<" & ds_infonet_server.Tables(0).Rows(itm).Item("addrid").ToString & ">D3;" & TextBox2B_1.Text
-                ListBox_SerCmd.Items.Add(c)
+                ListBox_SerCmd.Items.Add("<" & ds_infonet_server.Tables(0).Rows(itm).Item("addrid").ToString & ">D3;" & TextBox2B_1.Text)
 
                 'Tracciatura memoria Audit Trail
                 Info_Activity.dateActivity = Now
@@ -144,11 +143,9 @@ Partial Public Class FormDeviceSetup
                 ' CDbl and CInt on the stored text throw on an empty or non-numeric value, and
                 ' parsing follows the current culture's number format.
                 If new_RF_Log_time <> CDbl(ds_infonet_server.Tables(0).Rows(itm).Item("rf_log_time").ToString) Then
-                    Dim s As String
                     ' This command is prefixed with addr_AP and carries addrid as a field, e.g.
                     ' addr_AP & "MT;12;3" for addrid 12 and value 3.
-                    s = addr_AP & "MT;" & ds_infonet_server.Tables(0).Rows(itm).Item("addrid").ToString & ";" & (new_RF_Log_time).ToString
-                    ListBox_SerCmd.Items.Add(s)
+                    ListBox_SerCmd.Items.Add(addr_AP & "MT;" & ds_infonet_server.Tables(0).Rows(itm).Item("addrid").ToString & ";" & (new_RF_Log_time).ToString)
                     ' category is not set in this method, so the entry carries whatever
                     ' Info_Activity.category held last.
                     Info_Activity.dateActivity = Now
@@ -218,11 +215,9 @@ Partial Public Class FormDeviceSetup
             Case 0 ' do richiesta
                 fg_req_ED_meas_interval = 1 : cntTimeOut = 3000
                 Label5.Text = Dizionario.StringaTesto(2215)
-                Dim s As String
                 ' The selected index is sent as three digits: index 7 gives "007". With nothing
                 ' selected, SelectedIndex is -1, which formats as "-001".
-                s = "<" & ds_infonet_server.Tables(0).Rows(itm).Item("addrid").ToString & ">LT;" & String.Format("{0:000}", ComboBox3B_2.SelectedIndex)
-                ListBox_SerCmd.Items.Add(s)
+                ListBox_SerCmd.Items.Add("<" & ds_infonet_server.Tables(0).Rows(itm).Item("addrid").ToString & ">LT;" & String.Format("{0:000}", ComboBox3B_2.SelectedIndex))
                 Info_Activity.dateActivity = Now
                 Info_Activity.remark = Label5.Text
                 Info_Activity.old_data = table_RFTime(CInt(ds_infonet_server.Tables(0).Rows(itm).Item("meas_time").ToString)).Trim
@@ -261,8 +256,7 @@ Partial Public Class FormDeviceSetup
     ''' </summary>
     Private Function Conver(ByVal num As Double, ByVal res As String) As String
         num = num / 10 ^ CInt(res)
-        Dim s As String = num.ToString
-        Return s
+        Return num.ToString
     End Function
 
 End Class
