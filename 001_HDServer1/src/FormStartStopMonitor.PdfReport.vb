@@ -19,10 +19,6 @@ Partial Public Class FormStartStopMonitor
 
         Try
 
-            Dim format_date_1 As String = "MMMM dd, yyyy (dddd) HH:mm:ss"
-            Dim format_date_2 As String = "dddd dd MMMM yyyy HH:mm:ss"
-            Dim format_date_3 As String = "{0:dddd dd MMMM yyyy HH:mm:ss}"
-
             ' Every option and text is reset before the dialog opens. A value left from a previous
             ' report can then never leak into this one.
             fg_CheckBox_titolo = False
@@ -279,22 +275,22 @@ Partial Public Class FormStartStopMonitor
                 Dim elenco_dati_ As DataGridView() = New DataGridView(-1) {}
                 Dim tbl_ As PdfPTable() = New PdfPTable(-1) {}
                 Dim h_column_new As DataGridViewColumn = Nothing
-                Dim count_table_HD_Server4 As Integer = 0
+                Dim numero_griglie_dati As Integer = 0
 
 
                 If form_graph.Length > 0 Then
 
                     For c1 As Integer = 0 To form_graph.Length - 1
 
-                        count_table_HD_Server4 += form_graph(c1).dataGridView_Data.Length
+                        numero_griglie_dati += form_graph(c1).dataGridView_Data.Length
                     Next
 
-                    If count_table_HD_Server4 > 0 Then
+                    If numero_griglie_dati > 0 Then
 
                         ' One slot per data grid across all chart windows. c2 below advances once
                         ' for each data grid copied.
-                        ReDim elenco_dati_(count_table_HD_Server4 - 1)
-                        ReDim tbl_(count_table_HD_Server4 - 1)
+                        ReDim elenco_dati_(numero_griglie_dati - 1)
+                        ReDim tbl_(numero_griglie_dati - 1)
 
                     Else
 
@@ -385,8 +381,7 @@ Partial Public Class FormStartStopMonitor
                             For Each cell_row As DataGridViewCell In row.Cells
                                 Dim cell As PdfPCell
                                 If cell_row.ColumnIndex = 0 Then
-                                    Dim item_dt As String = Convert.ToString(cell_row.Value)
-                                    cell = New PdfPCell(New Phrase(item_dt, font_tabella))
+                                    cell = New PdfPCell(New Phrase(Convert.ToString(cell_row.Value), font_tabella))
                                 Else
                                     cell = New PdfPCell(New Phrase(Convert.ToString(cell_row.Value), font_tabella))
                                 End If

@@ -407,11 +407,9 @@ Partial Public Class FormStartStopMonitor
         RefreshfromDB()
         If ListView_devices.SelectedItems.Count > 0 Then ListView_devices.SelectedItems(0).Selected = True
 
-        Dim tmp As String
-        tmp = Variabili.Language
         ' The code is saved only after the interface has been reloaded. DirectoryIni is joined
         ' without a separator, so it must already end with one.
-        System.IO.File.WriteAllText(Variabili.DirectoryIni + "Language.txt", tmp & Variabili.CR, System.Text.Encoding.ASCII)
+        System.IO.File.WriteAllText(Variabili.DirectoryIni + "Language.txt", Variabili.Language & Variabili.CR, System.Text.Encoding.ASCII)
 
     End Sub
 
@@ -427,9 +425,7 @@ Partial Public Class FormStartStopMonitor
         RefreshfromDB()
         If ListView_devices.SelectedItems.Count > 0 Then ListView_devices.SelectedItems(0).Selected = True
 
-        Dim tmp As String
-        tmp = Variabili.Language
-        System.IO.File.WriteAllText(Variabili.DirectoryIni + "Language.txt", tmp & Variabili.CR, System.Text.Encoding.ASCII)
+        System.IO.File.WriteAllText(Variabili.DirectoryIni + "Language.txt", Variabili.Language & Variabili.CR, System.Text.Encoding.ASCII)
 
     End Sub
 
@@ -445,9 +441,7 @@ Partial Public Class FormStartStopMonitor
         RefreshfromDB()
         If ListView_devices.SelectedItems.Count > 0 Then ListView_devices.SelectedItems(0).Selected = True
 
-        Dim tmp As String
-        tmp = Variabili.Language
-        System.IO.File.WriteAllText(Variabili.DirectoryIni + "Language.txt", tmp & Variabili.CR, System.Text.Encoding.ASCII)
+        System.IO.File.WriteAllText(Variabili.DirectoryIni + "Language.txt", Variabili.Language & Variabili.CR, System.Text.Encoding.ASCII)
     End Sub
 
     Private Sub FrenchToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles FrenchToolStripMenuItem.Click
@@ -462,9 +456,7 @@ Partial Public Class FormStartStopMonitor
         RefreshfromDB()
         If ListView_devices.SelectedItems.Count > 0 Then ListView_devices.SelectedItems(0).Selected = True
 
-        Dim tmp As String
-        tmp = Variabili.Language
-        System.IO.File.WriteAllText(Variabili.DirectoryIni + "Language.txt", tmp & Variabili.CR, System.Text.Encoding.ASCII)
+        System.IO.File.WriteAllText(Variabili.DirectoryIni + "Language.txt", Variabili.Language & Variabili.CR, System.Text.Encoding.ASCII)
     End Sub
 
     Private Sub SpanishToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SpanishToolStripMenuItem.Click
@@ -479,9 +471,7 @@ Partial Public Class FormStartStopMonitor
         RefreshfromDB()
         If ListView_devices.SelectedItems.Count > 0 Then ListView_devices.SelectedItems(0).Selected = True
 
-        Dim tmp As String
-        tmp = Variabili.Language
-        System.IO.File.WriteAllText(Variabili.DirectoryIni + "Language.txt", tmp & Variabili.CR, System.Text.Encoding.ASCII)
+        System.IO.File.WriteAllText(Variabili.DirectoryIni + "Language.txt", Variabili.Language & Variabili.CR, System.Text.Encoding.ASCII)
     End Sub
 
     Private Sub JapanToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles JapanToolStripMenuItem.Click
@@ -496,9 +486,7 @@ Partial Public Class FormStartStopMonitor
         RefreshfromDB()
         If ListView_devices.SelectedItems.Count > 0 Then ListView_devices.SelectedItems(0).Selected = True
 
-        Dim tmp As String
-        tmp = Variabili.Language
-        System.IO.File.WriteAllText(Variabili.DirectoryIni + "Language.txt", tmp & Variabili.CR, System.Text.Encoding.ASCII)
+        System.IO.File.WriteAllText(Variabili.DirectoryIni + "Language.txt", Variabili.Language & Variabili.CR, System.Text.Encoding.ASCII)
     End Sub
 
     Private Sub UserToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles UserToolStripMenuItem.Click
@@ -513,9 +501,7 @@ Partial Public Class FormStartStopMonitor
         RefreshfromDB()
         If ListView_devices.SelectedItems.Count > 0 Then ListView_devices.SelectedItems(0).Selected = True
 
-        Dim tmp As String
-        tmp = Variabili.Language
-        System.IO.File.WriteAllText(Variabili.DirectoryIni + "Language.txt", tmp & Variabili.CR, System.Text.Encoding.ASCII)
+        System.IO.File.WriteAllText(Variabili.DirectoryIni + "Language.txt", Variabili.Language & Variabili.CR, System.Text.Encoding.ASCII)
 
     End Sub
 
@@ -536,7 +522,7 @@ Partial Public Class FormStartStopMonitor
     ''' <summary>
     ''' Each click flips the first panel of SplitContainer3 between collapsed and shown.
     ''' </summary>
-    Private Sub Button1_Click_2(sender As Object, e As EventArgs) Handles Button1.Click
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         With SplitContainer3
             .Panel1Collapsed = Not .Panel1Collapsed
         End With
@@ -702,7 +688,7 @@ Partial Public Class FormStartStopMonitor
 
         If CreoFormMonitor(ds_infonet_server) = True Then
             Label_device_list.Text = nameFile
-            Label_device_list.Tag = "infonet_server_" + id_TableName.ToString
+            Label_device_list.Tag = "infonet_server_" + id_TableName
             If nameFile = "infonet_server" Then
                 Label_device_list.Tag = "infonet_server"
             End If

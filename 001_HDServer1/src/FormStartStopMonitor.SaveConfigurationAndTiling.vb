@@ -137,7 +137,7 @@ Partial Public Class FormStartStopMonitor
             mysql_cn_p.Open()
             ' The table name comes from the "infonet_server" table of ds_infonet_server, so this
             ' reads that table from hd35ap_s.
-            query_str = String.Format("select * from hd35ap_s." & ds_infonet_server.Tables("infonet_server").TableName & ";")
+            query_str = "select * from hd35ap_s." & ds_infonet_server.Tables("infonet_server").TableName & ";"
             adp = New MySqlDataAdapter(query_str, mysql_cn_p)
             builder = New MySqlCommandBuilder(adp)
             Try
@@ -749,7 +749,7 @@ Partial Public Class FormStartStopMonitor
         Next
     End Sub
 
-    Private Sub ToolStripButton1_Click(sender As Object, e As EventArgs) Handles ToolStripButton_resize.Click
+    Private Sub ToolStripButton_resize_Click(sender As Object, e As EventArgs) Handles ToolStripButton_resize.Click
         ResizeAllMonitor()
     End Sub
     Private Sub View_new_configuration()

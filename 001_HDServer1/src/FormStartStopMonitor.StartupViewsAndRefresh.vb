@@ -42,8 +42,7 @@ Partial Public Class FormStartStopMonitor
     ''' than 12 characters throws from Substring.
     ''' </summary>
     Private Function format_datetime(d As String) As String
-        d = "20" + d.Substring(0, 2) + "/" + d.Substring(2, 2) + "/" + d.Substring(4, 2) + " " + d.Substring(6, 2) + ":" + d.Substring(8, 2) + ":" + d.Substring(10, 2)
-        Return d
+        Return "20" + d.Substring(0, 2) + "/" + d.Substring(2, 2) + "/" + d.Substring(4, 2) + " " + d.Substring(6, 2) + ":" + d.Substring(8, 2) + ":" + d.Substring(10, 2)
     End Function
     ''' <summary>
     ''' Date parts come from pickers 1 and 3 and time parts from pickers 2 and 4, so each bound
@@ -299,7 +298,7 @@ Partial Public Class FormStartStopMonitor
 
     End Sub
 
-    Private Sub Button1_Click_1(sender As Object, e As EventArgs) Handles AboutToolStripMenuItem.Click
+    Private Sub AboutToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AboutToolStripMenuItem.Click
         FormSplashScreen.ShowDialog()
     End Sub
 
@@ -414,8 +413,8 @@ Partial Public Class FormStartStopMonitor
                 Next
 
                 Dim s As Byte() = System.Text.Encoding.ASCII.GetBytes(s_n)
-                Dim e As Integer
-                Dim x As Boolean = False
+                Dim pos As Integer
+                Dim hashUguale As Boolean = False
                 Dim md5 As New Security.Cryptography.MD5CryptoServiceProvider()
                 Dim md5Hash As Byte() = md5.ComputeHash(s)
 
@@ -425,16 +424,16 @@ Partial Public Class FormStartStopMonitor
                 If Variabili.tmpHash.Length > 0 Then
                     If md5Hash.Length = Variabili.tmpHash.Length Then
 
-                        ' Bytes are compared one by one. x becomes True only when every byte of
+                        ' Bytes are compared one by one. hashUguale becomes True only when every byte of
                         ' the new MD5 matches the stored one.
-                        While (e < md5Hash.Length AndAlso md5Hash(e) = Variabili.tmpHash(e))
-                            e = e + 1
+                        While (pos < md5Hash.Length AndAlso md5Hash(pos) = Variabili.tmpHash(pos))
+                            pos = pos + 1
                         End While
-                        If e = md5Hash.Length Then
-                            x = True
+                        If pos = md5Hash.Length Then
+                            hashUguale = True
                         End If
                     End If
-                    If x Then ' se sonoa identici
+                    If hashUguale Then ' se sonoa identici
                         Return False
                     Else
                         Return True
@@ -539,7 +538,7 @@ Partial Public Class FormStartStopMonitor
 
     End Sub
 
-    Private Sub DeviceGroupToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ToolStripButton_monitor1.Click
+    Private Sub ToolStripButton_monitor1_Click(sender As Object, e As EventArgs) Handles ToolStripButton_monitor1.Click
         Seleziona(0)
     End Sub
     Private Sub ViewDashboardList()
@@ -711,9 +710,7 @@ Partial Public Class FormStartStopMonitor
         Dim mcb As MySqlCommandBuilder = New MySqlCommandBuilder(da_mysql)
 
         Try
-            Dim record_name As String = "resul"
-
-            da_mysql.Fill(Mydataset, record_name)
+            da_mysql.Fill(Mydataset, "resul")
 
         Catch ex As Exception
             Count_table = 0
