@@ -239,23 +239,9 @@ Public Class Form_privileges
 
 	Private Sub Load_datagridview()
 		' Expects exactly 21 grid rows and at least one row in each of the three tables.
-		For ind As Integer = 0 To 20
-			If dt_admin.Rows(0)(ind + 2) = 1 Then
-				dataGridView1.Rows(ind).Cells(2).Value = True
-			Else
-				dataGridView1.Rows(ind).Cells(2).Value = False
-			End If
-			If dt_superuser.Rows(0)(ind + 2) = 1 Then
-				dataGridView1.Rows(ind).Cells(3).Value = True
-			Else
-				dataGridView1.Rows(ind).Cells(3).Value = False
-			End If
-			If dt_user.Rows(0)(ind + 2) = 1 Then
-				dataGridView1.Rows(ind).Cells(4).Value = True
-			Else
-				dataGridView1.Rows(ind).Cells(4).Value = False
-			End If
-		Next
+		Carica_colonna(dt_admin, 2)
+		Carica_colonna(dt_superuser, 3)
+		Carica_colonna(dt_user, 4)
 
 	End Sub
 
