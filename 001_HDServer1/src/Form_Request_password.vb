@@ -56,14 +56,14 @@ Public Class Form_Request_Password
         ' Apply stays off until the text changes again.
         Button_Apply.Enabled = False
         Select Case TextBox1.Text
-            Case "9876" 'Password normale
+            Case password_accesso(0) 'Password normale
                 PictureBox1.Visible = True
                 PictureBox2.Visible = False
                 Label2.Text = StringaTesto(2741)    'Password corretta
                 Variabili.fg_verify_Password = 0
                 Timer1.Enabled = True
 
-            Case "9999"
+            Case password_accesso(1)
                 PictureBox1.Visible = True
                 PictureBox2.Visible = False
                 Label2.Text = StringaTesto(2741)    'Password corretta

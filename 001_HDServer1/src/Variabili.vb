@@ -223,6 +223,8 @@ Public Module Variabili
     Public newNameGraphMonitor As String
     Public old_user As UserDescription
     Public password_database_AP As String
+    ' The two passwords of Form_Request_Password: normal access, then the elevated level (Password.txt).
+    Public password_accesso() As String
     Public Password_MySQL_Text As String
     Public permission As SocketPermission = New SocketPermission(System.Security.Permissions.PermissionState.Unrestricted)
     Public Port_MySQL_Text As String
@@ -334,6 +336,7 @@ Public Module Variabili
         UserId_MySQL_Text = mysql(2)
         Password_MySQL_Text = mysql(3)
         fg_CFR21_part11 = LeggiImpostazione("CFR21.txt", "0") = "1"
+        password_accesso = LeggiImpostazione("Password.txt", "9876;9999").Split(";"c)
         Info_Activity.computer = Environment.MachineName
         LeggiImpostazione("View.txt", "1;100;1;80;1;80;1;160")
         LeggiImpostazione("ColorList.txt", String.Join(",", {Color.Blue, Color.Red, Color.Green, Color.Orange, Color.Magenta, Color.Brown, Color.DarkCyan, Color.Olive, Color.Purple, Color.Black, Color.Gray, Color.DeepPink}.Select(Function(c) c.ToArgb())))

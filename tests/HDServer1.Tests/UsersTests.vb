@@ -53,11 +53,21 @@ Public Class UsersTests
         Esegui("update hd35ap_s.members_rev1 set inactive = 0")
         Assert.Equal("", Login("admin", "Secret123"))
         Assert.Equal(2, Info_USER.profile)
-        Using pin As New Form_Request_Password
-            pin.TextBox1.Text = "1234"
-            Chiama(pin, "VerificaPsw")
-            Assert.Equal(-1, fg_verify_Password)
-        End Using
+        File.WriteAllText(DirectoryIni & "Password.txt", "4321;8765") ' the access passwords are a setting
+        CaricaImpostazioni()
+        Try
+            Using pin As New Form_Request_Password
+                pin.TextBox1.Text = "4321"
+                Chiama(pin, "VerificaPsw")
+                Assert.Equal(0, fg_verify_Password)
+                pin.TextBox1.Text = "9876"
+                Chiama(pin, "VerificaPsw")
+                Assert.Equal(-1, fg_verify_Password)
+            End Using
+        Finally
+            File.Delete(DirectoryIni & "Password.txt")
+            CaricaImpostazioni()
+        End Try
     End Sub
 
     <Fact>
