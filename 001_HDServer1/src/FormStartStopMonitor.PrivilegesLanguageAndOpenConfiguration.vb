@@ -574,9 +574,10 @@ Partial Public Class FormStartStopMonitor
 
     ''' <summary>
     ''' Handles both the double click on the list and the Open menu. The password is checked before
-    ''' the selected item is read, and an item must be selected.
+    ''' the selected item is read; with no item selected nothing happens.
     ''' </summary>
     Private Sub ViewToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ListView_files.DoubleClick, OpenToolStripMenuItem.Click
+        If ListView_files.SelectedItems.Count = 0 Then Exit Sub
 
         'richiesta password
         If verificaPassword() = False Then

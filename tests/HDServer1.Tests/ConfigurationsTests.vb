@@ -58,6 +58,9 @@ Public Class ConfigurationsTests
         Esegui_con_risposte("ToolStripButton_SaveAs_Click", Nome("Cfg1"))
         Dim posto As Drawing.Point = form_device(1).Location
         form_device(1).Location = New Drawing.Point(posto.X + 40, posto.Y + 30)
+        Files().SelectedItems.Clear()
+        Chiama(m, "ViewToolStripMenuItem_Click", Nothing, EventArgs.Empty) ' Open with nothing selected does nothing
+        Assert.NotEqual(posto, form_device(1).Location)
         Apri("Cfg1")
         Assert.Equal(posto, form_device(1).Location)
     End Sub
