@@ -479,8 +479,8 @@ Retry:
 
                     Dim dTable As New DataTable
 
-                    ' If the database or table cannot be created, neither the state nor fg_CMD_P1
-                    ' changes, so the next call tries the database again.
+                    ' If the database or table cannot be created, the step ends with no stored
+                    ' password, as when the lookup finds no row.
                     If creoDataBase_Instrument_cfr21_MySQL() Then
                         '***********************************************************************
                         Dim mysqlConStr As String = String.Format("server={0};port={1};user id={2}; password={3};Allow User Variables=True", Server_MySQL_Text, Port_MySQL_Text, UserId_MySQL_Text, Password_MySQL_Text)
@@ -515,6 +515,11 @@ Retry:
                         fg_CMD_P1 = -1
                         cntTimeOut = 3000
 
+                    Else
+                        password_database_AP = ""
+                        SetED_state = ste '****************
+                        fg_CMD_P1 = -1
+                        cntTimeOut = 3000
                     End If
 
                 Else
@@ -528,8 +533,8 @@ Retry:
     End Sub
 
     ''' <summary>
-    ''' Makes sure the hd35ap_s database and the ap_cfr21 table exist. Returns False if either
-    ''' statement fails.
+    ''' Makes sure the hd35ap_s database and the ap_cfr21 table exist. Returns False if the
+    ''' connection or either statement fails.
     ''' </summary>
     Private Function creoDataBase_Instrument_cfr21_MySQL() As Boolean
 
@@ -539,10 +544,10 @@ Retry:
         If Not fg_MySQL_Connect Then Return False
         Dim mysqlConStr As String = String.Format("server={0};port={1};user id={2}; password={3};Allow User Variables=True", Server_MySQL_Text, Port_MySQL_Text, UserId_MySQL_Text, Password_MySQL_Text)
         Dim mysql_connection = New MySqlConnection(mysqlConStr)
-        mysql_connection.Open()
 
         '**************
         Try
+            mysql_connection.Open()
             Dim cmd_mysql As New MySqlCommand("create database if not exists hd35ap_s;", mysql_connection)
             cmd_mysql.ExecuteNonQuery()
 

@@ -1660,6 +1660,11 @@ namespace HDServer1.IpScanner
 
 
                         }
+                        else
+                        {
+                            GetIni_NET = retNET;
+                            fg_CMD_P1 = -1;
+                        }
 
                     }
                     else

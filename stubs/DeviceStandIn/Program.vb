@@ -3,6 +3,7 @@
 ' code and reply parsers; keeps its settings in memory only and never connects anywhere.
 ' Usage: DeviceStandIn.exe <127.x.x.x> <port> <seconds> [--refuse-password] [--serial X] [--log file]
 '        [--ed-serial X] [--ed-mac X] [--ap-mac X]   (the identity of the end device and access point it plays)
+'        [--level X]   (the access point's level in its P1 reply, 0 when not given)
 Imports System.Collections.Generic
 Imports System.Globalization
 Imports System.IO
@@ -16,7 +17,7 @@ Module Program
     Const ED As Integer = 1, Password As String = "9876", Fw As String = "110", FwDate As String = "200115"
     ReadOnly Latin1 As Encoding = Encoding.GetEncoding(28591)
     Dim logFile As String = "", refusePw, unlocked As Boolean
-    Dim apSn As String = "12345678", apModel As String = "APSTUB", apMac As String = "020000000001", apCode As String = "AP-1", apGroup As String = "GROUP"
+    Dim apLevel As String = "0", apSn As String = "12345678", apModel As String = "APSTUB", apMac As String = "020000000001", apCode As String = "AP-1", apGroup As String = "GROUP"
     Dim edModel As String = "EDSTUB", edMac As String = "020000000002", edCode As String = "ED-1", edGroup As String = "GROUP", edSn As String
     Dim rfLog As String = "3", measIdx As String = "1", srvIp As String = "0.0.0.0", srvPort As String = "0", srvStatus As String = "0"
     ' One value per channel; G* are the channel vectors of the Bx dump, H*/Gmu its channel;value pairs.
@@ -30,7 +31,7 @@ Module Program
         Dim ip As IPAddress = Nothing, port, secs As Integer
         If args.Length < 3 OrElse Not IPAddress.TryParse(args(0), ip) OrElse ip.AddressFamily <> AddressFamily.InterNetwork OrElse
            ip.GetAddressBytes()(0) <> 127 OrElse Not Integer.TryParse(args(1), port) OrElse Not Integer.TryParse(args(2), secs) Then
-            Console.Error.WriteLine("usage: DeviceStandIn <127.x.x.x> <port> <seconds> [--refuse-password] [--serial X] [--log file] [--ed-serial X] [--ed-mac X] [--ap-mac X]")
+            Console.Error.WriteLine("usage: DeviceStandIn <127.x.x.x> <port> <seconds> [--refuse-password] [--serial X] [--log file] [--ed-serial X] [--ed-mac X] [--ap-mac X] [--level X]")
             Environment.Exit(2)
         End If
         refusePw = args.Contains("--refuse-password")
@@ -43,6 +44,7 @@ Module Program
         edSn = opt("--ed-serial", "E" & If(apSn.Length > 7, apSn.Substring(apSn.Length - 7), apSn))
         edMac = opt("--ed-mac", edMac)
         apMac = opt("--ap-mac", apMac)
+        apLevel = opt("--level", apLevel)
         Dim stopAt As DateTime = DateTime.Now.AddSeconds(secs)
         Dim l As New TcpListener(ip, port)
         l.Start()
@@ -156,7 +158,7 @@ Module Program
 
     ' model;type;SN;user code;fw;fw date;env;group;level;5 spare;MAC;2 spare (ParseData P1, both layouts)
     Function P1Fields() As String
-        Return String.Join(";", apModel, "1", apSn, apCode, Fw, FwDate, "0", apGroup, "0", "0", "0", "0", "0", "0", apMac, "0", "0")
+        Return String.Join(";", apModel, "1", apSn, apCode, Fw, FwDate, "0", apGroup, apLevel, "0", "0", "0", "0", "0", apMac, "0", "0")
     End Function
 
     Function Dump() As String

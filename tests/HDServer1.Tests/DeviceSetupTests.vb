@@ -34,9 +34,9 @@ Public Class DeviceSetupTests
     End Function
 
     ' The stand-in playing this device on the loopback port.
-    Private Sub AvviaDevice()
+    Private Sub AvviaDevice(Optional ByVal altro As String = "")
         logDevice = Path.GetTempFileName()
-        device = StandIn("DeviceStandIn", String.Format("127.0.0.1 {0} 120 --log ""{1}"" --ed-serial {2} --ed-mac 0000{2} --ap-mac AP{2}", porta, logDevice, Sn))
+        device = StandIn("DeviceStandIn", String.Format("127.0.0.1 {0} 120 --log ""{1}"" --ed-serial {2} --ed-mac 0000{2} --ap-mac AP{2} {3}", porta, logDevice, Sn, altro))
     End Sub
 
     Private Shared Function Controllo(ByVal f As Form, ByVal nome As String) As Object
@@ -121,6 +121,36 @@ Public Class DeviceSetupTests
                      Attendi(Function() SetED_state = -1)
                      Assert.Contains("<001>D6;Lab ->", File.ReadAllText(logDevice))
                      Assert.Equal("Lab", Leggi("select groupname from hd35ap_s.infonet_server where instrsn = @p0", Sn).Rows(0)(0))
+                 End Sub)
+    End Sub
+
+    ' A level-1 access point in 21 CFR Part 11 mode, with a database login that may not create the ap_cfr21 table.
+    <Fact>
+    Public Sub Level1DeviceAppliesWhenTheRegistrationTableCannotBeMade()
+        Dim m As FormStartStopMonitor = Monitor()
+        AvviaDevice("--level 1")
+        Dim utente As String = UserId_MySQL_Text, password As String = Password_MySQL_Text
+        Setup(m, Sub(f)
+                     Controllo(f, "TextBox2B_1").Text = "Cella 8"
+                     fg_CFR21_part11 = True
+                     SenzaDiritti()
+                     Try
+                         ConDialoghi(Sub()
+                                         Controllo(f, "Button_Apply").PerformClick()
+                                         Attendi(Function() SetED_state > 2) ' past the P1 step
+                                     End Sub, Su(Of Form_Request_Password)(Sub(d)
+                                                                              d.TextBox1.Text = password_accesso(0)
+                                                                              Chiama(d, "VerificaPsw")
+                                                                              d.Close()
+                                                                          End Sub))
+                     Finally
+                         fg_CFR21_part11 = False
+                         UserId_MySQL_Text = utente
+                         Password_MySQL_Text = password
+                         Attendi(Function() SetED_state = -1)
+                     End Try
+                     Assert.Contains("<000>PC; ->", File.ReadAllText(logDevice))
+                     Assert.Contains("<001>D3;Cella 8 ->", File.ReadAllText(logDevice))
                  End Sub)
     End Sub
 

@@ -82,4 +82,36 @@ Public Class ScannerTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub ScanOfALevel1DeviceEndsWhenTheRegistrationTableCannotBeMade()
+        TestDb.Avvia()
+        File.WriteAllText(DirectoryIni & "tcpclientport.txt", Porta.ToString)
+        Dim d = Device("127.0.0.3", Path.GetTempPath & "dev3.log", "--serial", "33333333", "--level", "1")
+        Try
+            Using f As New frmMain
+                f.Show()
+                Application.DoEvents()
+                CType(Campo(f, "txtIpFrom"), TextBox).Text = "127.0.0.3"
+                CType(Campo(f, "txtIpTo"), TextBox).Text = "127.0.0.3"
+                CType(Campo(f, "chkMacList"), CheckBox).Checked = False
+                fg_CFR21_part11 = True
+                Dim utente As String = UserId_MySQL_Text, password As String = Password_MySQL_Text, ridati As Boolean
+                SenzaDiritti()
+                ' The scan runs on this thread: if it is still at the lookup after 30 s, the rights come back so that it can end.
+                Using t As New Threading.Timer(Sub(x)
+                                                   ridati = True
+                                                   UserId_MySQL_Text = utente
+                                                   Password_MySQL_Text = password
+                                               End Sub, Nothing, 30000, Threading.Timeout.Infinite)
+                    Premi(f, "cmdScan_Click")
+                    Attendi(Function() CType(Campo(f, "cmdScan"), Button).Enabled, 60)
+                End Using
+                Assert.False(ridati)
+                Assert.Equal("33333333", CType(Campo(f, "lvwHosts"), ListView).Items(0).SubItems(3).Text)
+            End Using
+        Finally
+            If Not d.HasExited Then d.Kill()
+        End Try
+    End Sub
+
 End Class

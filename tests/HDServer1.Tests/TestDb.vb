@@ -19,6 +19,15 @@ Public Module TestDb
         Return String.Format("server={0};port={1};user id={2}; password={3};Allow User Variables=True", Server_MySQL_Text, Port_MySQL_Text, UserId_MySQL_Text, Password_MySQL_Text)
     End Function
 
+    ' From here on the program logs in to MariaDB as a user with no rights: it connects, and every statement is refused.
+    Public Sub SenzaDiritti()
+        For Each h As String In {"127.0.0.1", "localhost"}
+            Esegui("create user if not exists 'hdnone'@'" & h & "' identified by 'hdnone'")
+        Next
+        UserId_MySQL_Text = "hdnone"
+        Password_MySQL_Text = "hdnone"
+    End Sub
+
     Public Sub Esegui(ByVal query As String, ParamArray valori() As Object)
         Using c As New MySqlConnection(Connessione())
             c.Open()
